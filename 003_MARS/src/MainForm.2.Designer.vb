@@ -1,0 +1,75 @@
+Option Strict Off
+Option Explicit On
+Partial Class MainForm
+	Inherits System.Windows.Forms.Form
+    Friend WithEvents OtherLookupCombo As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents NameNoteGrid As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents HelpTabControl As Infragistics.Win.UltraWinTabControl.UltraTabControl
+	Friend WithEvents WelcomeRichTextBox As System.Windows.Forms.RichTextBox
+    Friend WithEvents LookupRichTextBox As System.Windows.Forms.RichTextBox
+	Friend WithEvents NamesRichTextBox As System.Windows.Forms.RichTextBox
+	Friend WithEvents AltEmailButton As System.Windows.Forms.Button
+    Friend WithEvents NameAssociateGrid As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents UltraLabel28 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents MasterIDBox As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents MasterNameBox As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents GoToButton As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents AddNewButton2 As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents StartBatchButton As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents EndBatchButton As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraLabel34 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents UltraGroupBox20 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents LastBatchIDBox As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents UltraLabel38 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents LastNameIDBox As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents DatabaseLocationLabel As System.Windows.Forms.Label
+    Friend WithEvents LogMeOnCheckbox As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents ContactGroupBox As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents MembershipGroupBox As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents ActivityGroupBox As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents UltraLabel39 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents MergeDirectoryBrowseButton As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents MergeDirectoryBox As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents MainTabControl As Infragistics.Win.UltraWinTabControl.UltraTabControl
+    Friend WithEvents UltraTabPageControl24 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents PreviewButton As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ImportNamesButton As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BlankTemplateButton As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents CreateNewDatabaseButton As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UpgradeLabel As System.Windows.Forms.Label
+    Friend WithEvents UpgradeLink As System.Windows.Forms.LinkLabel
+    Friend WithEvents LogActivityDateCombo As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents OtherActivityLookupBox As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents OtherActivityLookupCombo As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents NoTransactionDateFrom As Infragistics.Win.UltraWinSchedule.UltraCalendarCombo
+    Friend WithEvents SetupActivityOnlyGrid As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents SetupActivityTypeOnlyGrid As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents ActivityTypeCombo As Infragistics.Win.UltraWinGrid.UltraCombo
+    Friend WithEvents DatabaseTaskButton As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents DatabaseTaskCombo As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents DatabaseTaskGroupBox As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents UltraTabPageControl25 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents UltraGroupBox1 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents MARSVersionLabel As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents UltraLabel43 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents UltraLabel44 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents WebsiteLinkLabel As System.Windows.Forms.LinkLabel
+    Friend WithEvents EmailLinkLabel As System.Windows.Forms.LinkLabel
+    Friend WithEvents UltraLabel45 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents UltraLabel47 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents UltraLabel48 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents LicensedToLabel As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents LicenseNumberLabel As Infragistics.Win.Misc.UltraLabel
+
+End Class
