@@ -1,0 +1,21 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>
+''' Typed wrapper around the NameZipSummary.rpt report definition.
+''' </summary>
+Public Class NameZipSummary
+    Inherits ReportClass
+
+    ''' <summary>
+    ''' The setter ignores its value; this name is always returned.
+    ''' </summary>
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "NameZipSummary.rpt"
+        End Get
+        Set(ByVal Value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+End Class
