@@ -236,7 +236,7 @@ Public Class MARSName
         Dim FirstName, LastName, Honorific As String
         Dim FormalGreeting, InformalGreeting As String
         ' The mail-to option is read once and applied to every associate in this pass.
-        Dim DefaultMailTo As Integer = GetOption(LocalOptionsEnum.Name_DefaultMailTo, gMainForm.theLocalSetting.LocalOptions)
+        Dim DefaultMailTo As Integer = GetOption(LocalSetting.DatabaseOptions.doInformalSalutationHonLastName, gMainForm.theLocalSetting.LocalOptions)
 
 
         'defaults the informal and formal greetings if the user has not supplied 

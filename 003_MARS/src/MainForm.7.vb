@@ -599,6 +599,50 @@ Partial Public Class MainForm
 
     End Sub
 
+    Private Sub InitializeName(ByVal NameID As Long)
+        ' Body: Name tab issue
+    End Sub
+
+    Private Sub GetName(ByVal NameID As Long)
+        ' Body: Name tab issue
+    End Sub
+
+    Private Sub UpdateName()
+        ' Body: Name tab issue
+    End Sub
+
+    Private Sub GetActivity(ByVal ActivityID As Long, ByVal Flag As Boolean)
+        ' Body: Activity tab issue
+    End Sub
+
+    Private Sub UpdateActivity()
+        ' Body: Activity tab issue
+    End Sub
+
+    Private Sub UpdateActivityGrid()
+        ' Body: Setup tab issue
+    End Sub
+
+    Private Sub UpdateActivityTypeGrid()
+        ' Body: Setup tab issue
+    End Sub
+
+    Private Sub UpdateParticipationGrid()
+        ' Body: Setup tab issue
+    End Sub
+
+    Private Sub UpdateAccountGrid()
+        ' Body: Setup tab issue
+    End Sub
+
+    Private Sub UpdateRelationshipGrid()
+        ' Body: Setup tab issue
+    End Sub
+
+    Private Sub UpdateUserGrid()
+        ' Body: Setup tab issue
+    End Sub
+
     Private Property gNameID As Long
     Private Property gActivityID As Long
 End Class
