@@ -600,6 +600,8 @@ Partial Friend Class sqlpopbase
 
             HoldFrom = BuildFromClause(myTableList)
 
+            HoldSelect = mySelect
+            HoldGroupBy = myGroupBy
             HoldSQL = mySelect & HoldFrom & HoldWhere & myGroupBy & HoldOrderBy
 
             Return HoldErrNumber
@@ -745,6 +747,17 @@ Partial Friend Class sqlpopbase
                         LineNum = 3000
                         myValue = 0
 
+                        ' A single word after ANY/ALL that names one of the list's index sets
+                        ' (Checked, Selected) takes those items. Each item's value is then the item
+                        ' itself, or its ValueMember column when the items are data rows.
+                        If mySelectedPropertyname = "" AndAlso Not myControl.GetType.GetProperty(myListPropertyName & "Indices", _
+                        System.Reflection.BindingFlags.IgnoreCase Or System.Reflection.BindingFlags.Public Or _
+                        System.Reflection.BindingFlags.Instance) Is Nothing Then
+                            mySelectedPropertyname = myListPropertyName
+                            mySearchControl.SelectedPropertyName = myListPropertyName
+                            myListPropertyName = CallByName(myControl, "ValueMember", CallType.Get) & ""
+                        End If
+
                         Do
                             LineNum = 3001
 
@@ -764,7 +777,7 @@ Partial Friend Class sqlpopbase
 
                             LineNum = 3004
 
-                            mySearchControl.Selected(myValue) = False
+                            mySearchControl.SelectedItem(myValue) = False
 
 
                             LineNum = 3005
@@ -780,7 +793,7 @@ Partial Friend Class sqlpopbase
                                 If GetControlArrayPropertyValue(myControl, mySelectedPropertyname, _
                                 myValue, "B", myString, myBoolean) Then
 
-                                    mySearchControl.Selected(myValue) = myBoolean
+                                    mySearchControl.SelectedItem(myValue) = myBoolean
 
                                     HoldDump = HoldDump & "Selected Array: " & mySelectedPropertyname & _
                                  "(" & myValue & "): " & myBoolean & vbNewLine
@@ -921,7 +934,7 @@ Partial Friend Class sqlpopbase
 
                     myNewControl.TextItem(myValue) = myNewString
 
-                    myNewControl.Selected(myValue) = False
+                    myNewControl.SelectedItem(myValue) = False
 
                     myNewControl.TextArraySize = myValue + 1
 
@@ -955,6 +968,102 @@ Partial Friend Class sqlpopbase
 #End Region
 
 #Region "Private Functions"
+    Private Function GenerateSQLPhrase(ByVal theSearchControl As sqlpopnet.SearchControl, _
+                                       ByVal theNumber As Integer) As String
+
+        ' The control's phrase for part theNumber with its property token replaced by the
+        ' control's value; "" when the control gives no value. A list gives one phrase per taken
+        ' item, joined with OR (ANY) or AND (ALL). Under ALL every item after the first reads its
+        ' table through a new alias, so that one result row can match all the items.
+
+        Dim myPhrase As String
+        Dim myToken As String
+        Dim myAllOrAny As String
+        Dim myItemPhrase As String
+        Dim myTable As String
+        Dim myAlias As String
+        Dim myResult As String = ""
+        Dim myCount As Integer
+        Dim myIndex As Long
+        Dim myTakeAll As Boolean
+
+        If theNumber = 1 Then
+            myPhrase = theSearchControl.SQLPhrase
+            myToken = theSearchControl.Token
+            myAllOrAny = theSearchControl.AllOrAny
+        Else
+            myPhrase = theSearchControl.SQLPhrase2
+            myToken = theSearchControl.Token2
+            myAllOrAny = theSearchControl.AllOrAny2
+        End If
+
+        If myToken = "" Then
+            Return myPhrase
+        End If
+
+        If myAllOrAny <> "ALL" And myAllOrAny <> "ANY" Then
+            Return ReplacePropertyTokens(myPhrase, theSearchControl.Text)
+        End If
+
+        ' With no word naming which items to take, every listed item is taken.
+        myTakeAll = (theSearchControl.SelectedPropertyName & theSearchControl.SelectedPropertyName2 = "")
+
+        For myIndex = 0 To theSearchControl.TextArraySize - 1
+            If myTakeAll OrElse theSearchControl.SelectedItem(myIndex) Then
+                myItemPhrase = ReplacePropertyTokens(myPhrase, CleanInjection(theSearchControl.TextItem(myIndex) & ""))
+                If myItemPhrase > "" Then
+                    If myAllOrAny = "ALL" And myCount > 0 Then
+                        myTable = ExtractTables(myPhrase, True)(0)
+                        myAlias = BuildJoinAlias(myTable)
+                        If myAlias = "" Then
+                            Return ""
+                        End If
+                        myItemPhrase = Mid(Replace(" " & myItemPhrase, LeftDelimiter & myTable & RightDelimiter & ".", _
+                        LeftDelimiter & myAlias & RightDelimiter & "."), 2)
+                    End If
+
+                    If myCount = 1 Then
+                        myResult = "(" & myResult & ")"
+                    End If
+                    If myCount > 0 Then
+                        myResult = myResult & IIf(myAllOrAny = "ALL", " AND ", " OR ") & "(" & myItemPhrase & ")"
+                    Else
+                        myResult = myItemPhrase
+                    End If
+                    myCount = myCount + 1
+                End If
+            End If
+        Next
+
+        HoldDump = HoldDump & "Phrase for " & theSearchControl.Name & ": " & myResult & vbNewLine
+
+        Return myResult
+
+    End Function
+    Private Function ReplacePropertyTokens(ByVal thePhrase As String, ByVal theValue As String) As String
+
+        ' Every property token in the phrase replaced by theValue; "" when there is no value.
+        ' Tokens are replaced from the last to the first so that the value can't be read as a
+        ' token.
+
+        Dim myPositions(,) As Integer
+        Dim myResult As String = thePhrase
+        Dim myIndex As Integer
+
+        If theValue & "" = "" Then
+            Return ""
+        End If
+
+        myPositions = pjGetKeywordPositionArray(thePhrase, HoldPropertyDelimiter, HoldPropertyDelimiter, True)
+        If myPositions(0, 0) > 0 Then
+            For myIndex = UBound(myPositions, 2) + 1 To 1 Step -1
+                myResult = pjReplaceKeyword(myResult, theValue, HoldPropertyDelimiter, HoldPropertyDelimiter, myIndex, True)
+            Next
+        End If
+
+        Return myResult
+
+    End Function
     Private Function CreateControl(ByVal theName As String, _
                                    ByVal theTag As String) As sqlpopnet.SearchControl
 
@@ -1209,7 +1318,7 @@ Partial Friend Class sqlpopbase
             Exit Function
         End If
 
-        thePhraseToken2 = FindTokenKeyword(theControl.Token, "AllOrAny")
+        thePhraseToken2 = FindTokenKeyword(theControl.Token2, "AllOrAny")
         If Microsoft.VisualBasic.Left(thePhraseToken2, 5) = "Error" Then
             HoldErrNumber = 502
             PostControl = 502
@@ -1229,7 +1338,7 @@ Partial Friend Class sqlpopbase
         theControl.Operator = GetFirstOperator(theControl.SQLPhrase)
 
         If theControl.AllOrAny = "ALL" Or theControl.AllOrAny = "ANY" Or _
-        theControl.AllOrAny2 = "ALL" Or theControl.AllOrAny2 = "ALL" Then
+        theControl.AllOrAny2 = "ALL" Or theControl.AllOrAny2 = "ANY" Then
             theControl.ControlType = "Listbox"
         Else
             If theControl.TrueFalseString > "" Or theControl.TrueFalseString2 > "" Then
@@ -2289,7 +2398,9 @@ Partial Friend Class sqlpopbase
 
             If StringOrBoolean = "B" Then
 
-                If theControl.selectedindices.contains(theIndex) Then
+                ' The word names the list's index set: Selected reads SelectedIndices, Checked
+                ' reads CheckedIndices.
+                If CallByName(theControl, theProperty & "Indices", CallType.Get).Contains(theIndex) Then
 
                     theBooleanValue = True
                 Else
