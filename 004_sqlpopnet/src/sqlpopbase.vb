@@ -2387,11 +2387,13 @@ Partial Friend Class sqlpopbase
 
             If StringOrBoolean = "S" Then
 
-                If theControl.items(theIndex).GetType Is GetType(DataRowView) Then
-                    myDataView = theControl.items(theIndex)
+                ' Items is read before it is indexed: a CheckedListBox hides ListBox.Items with its
+                ' own, and the late binder can't index the two at once.
+                If theControl.items.item(theIndex).GetType Is GetType(DataRowView) Then
+                    myDataView = theControl.items.item(theIndex)
                     theStringValue = myDataView(theProperty)
                 Else
-                    theStringValue = theControl.items(theIndex) & ""
+                    theStringValue = theControl.items.item(theIndex) & ""
                 End If
 
             End If
