@@ -747,15 +747,11 @@ Partial Friend Class sqlpopbase
                         LineNum = 3000
                         myValue = 0
 
-                        ' A single word after ANY/ALL that names one of the list's index sets
-                        ' (Checked, Selected) takes those items. Each item's value is then the item
-                        ' itself, or its ValueMember column when the items are data rows.
-                        If mySelectedPropertyname = "" AndAlso Not myControl.GetType.GetProperty(myListPropertyName & "Indices", _
-                        System.Reflection.BindingFlags.IgnoreCase Or System.Reflection.BindingFlags.Public Or _
-                        System.Reflection.BindingFlags.Instance) Is Nothing Then
-                            mySelectedPropertyname = myListPropertyName
-                            mySearchControl.SelectedPropertyName = myListPropertyName
-                            myListPropertyName = CallByName(myControl, "ValueMember", CallType.Get) & ""
+                        ' When the one word names the items to take (Checked, Selected), each item's
+                        ' value is the item itself, or its ValueMember column when the items are rows.
+                        If myListPropertyName = mySelectedPropertyname Then
+                            GetControlPropertyValue(myControl, "ValueMember", "S", myString, myAttribsFound)
+                            myListPropertyName = myString
                         End If
 
                         Do
@@ -2057,6 +2053,10 @@ Partial Friend Class sqlpopbase
             theAllOrAnyString = theOrder1
             thePropertyName = theOrder2
             theSelectedProperty = theOrder3
+            ' A single word that names a selection (Checked, Selected) also says which items to take
+            If theSelectedProperty = "" And (thePropertyName = "CHECKED" Or thePropertyName = "SELECTED") Then
+                theSelectedProperty = thePropertyName
+            End If
         Else
             thePropertyName = theOrder1
             theSelectedProperty = theOrder2

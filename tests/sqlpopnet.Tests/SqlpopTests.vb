@@ -61,7 +61,6 @@ Public Class SqlpopTests
         Assert.Equal(" WHERE ([Name].[City] = 'Boston')", pop.SQLWhere)
 
         pop.Clear()
-        pop.TableDelimiter = sqlpop.TableDelimiters.spSquareBrackets
         Assert.Equal(0L, pop.ScanControls(f))
         Assert.Equal(0L, pop.GenerateSQL())
         Assert.Equal(" WHERE ([Name].[City] = 'Boston')", pop.SQLWhere)
@@ -118,19 +117,22 @@ Public Class SqlpopTests
         Assert.Equal(" WHERE (([Name].[MembershipCategory] = 'BD') OR ([Name].[MembershipCategory] = 'VL'))", pop.SQLWhere)
     End Sub
 
-    ' Job 4: ANY joins the selected items with OR; ALL joins them with AND, each further item on
-    ' its own alias of the table so that one row can match them all.
+    ' Job 4: ANY joins the selected items with OR. ALL, here switched on by a CheckBox that refers
+    ' to the list, joins them with AND, each further item on its own alias of the table so that
+    ' one row can match them all.
     <Fact>
     Public Sub AnyJoinsWithOrAndAllJoinsAliasedWithAnd()
-        Dim pop As sqlpop = Generate(NewSqlpop(), StateList("sql where [Name].[State] = '@ANY Selected@'", 0, 2))
-        Assert.Equal(" WHERE (([Name].[State] = 'MA') OR ([Name].[State] = 'VT'))", pop.SQLWhere)
+        Dim results As New List(Of sqlpop)
+        For Each useAll As Boolean In {False, True}
+            Dim pop As sqlpop = NewSqlpop()
+            pop.DeclareJoin("INNER JOIN", "[Name].[NameID] = [Activity].[NameKey]")
+            results.Add(Generate(pop, StateList("sql where [Activity].[Category] = '@ANY Selected@'", 0, 1),
+                Gate("AllBox", useAll, "sql StateList: TRUE Checked where [Activity].[Category] = '@ALL Selected@'")))
+        Next
 
-        pop = NewSqlpop()
-        pop.DeclareJoin("INNER JOIN", "[Name].[NameID] = [Activity].[NameKey]")
-        Dim list As ListBox = StateList("sql where [Activity].[Category] = '@ALL Selected@'", 0, 1)
-        Generate(pop, list)
-        Assert.Equal(" WHERE (([Activity].[Category] = 'MA') AND ([Activity_1].[Category] = 'NH'))", pop.SQLWhere)
-        Assert.Equal(" FROM ( ( [Name] INNER JOIN [Activity] ON [Name].[NameID] = [Activity].[NameKey] )  INNER JOIN [Activity] AS [Activity_1] ON [Activity].[NameKey] = [Activity_1].[NameKey] ) ", pop.SQLFrom)
+        Assert.Equal(" WHERE (([Activity].[Category] = 'MA') OR ([Activity].[Category] = 'NH'))", results(0).SQLWhere)
+        Assert.Equal(" WHERE (([Activity].[Category] = 'MA') AND ([Activity_1].[Category] = 'NH'))", results(1).SQLWhere)
+        Assert.Equal(" FROM ( ( [Name] INNER JOIN [Activity] ON [Name].[NameID] = [Activity].[NameKey] )  INNER JOIN [Activity] AS [Activity_1] ON [Activity].[NameKey] = [Activity_1].[NameKey] ) ", results(1).SQLFrom)
     End Sub
 
     ' Job 5: a declared join builds the FROM; a control added in code takes part like a scanned one.
