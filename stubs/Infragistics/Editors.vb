@@ -3,6 +3,7 @@
 ' MARS calls.
 Imports System.Collections.ObjectModel
 Imports System.ComponentModel
+Imports System.Drawing
 Imports System.Globalization
 Imports System.Windows.Forms
 
@@ -194,8 +195,7 @@ Namespace Infragistics.Win.UltraWinEditors
             Try
                 Controls.Clear()
                 For Each item As ValueListItem In _items
-                    Dim rb As New RadioButton With {.Text = item.DisplayText, .AutoSize = True, .Tag = item,
-                        .Margin = New Padding(3, 0, 3 + ItemSpacingHorizontal, ItemSpacingVertical)}
+                    Dim rb As New RadioButton With {.Text = item.DisplayText, .Tag = item, .Margin = New Padding(0, 0, 4 + ItemSpacingHorizontal, 0)}
                     If _itemAppearance IsNot Nothing Then _itemAppearance.ApplyTo(rb)
                     If item.Appearance IsNot Nothing Then item.Appearance.ApplyTo(rb)
                     AddHandler rb.CheckedChanged, AddressOf Button_CheckedChanged
@@ -204,8 +204,28 @@ Namespace Infragistics.Win.UltraWinEditors
             Finally
                 _updating = False
             End Try
+            SizeItems()
             _checkedIndex = -1
             CheckIndex(_items.IndexOfValue(keep))
+        End Sub
+
+        ''' <summary>
+        ''' Items are as tall as the set's height shared among as many rows as fit; those that do
+        ''' not fit in a column go on to the next, so a low, wide set lays its items in a row.
+        ''' </summary>
+        Private Sub SizeItems()
+            If Controls.Count = 0 Then Return
+            Dim textHeight As Integer = Math.Max(1, TextRenderer.MeasureText("Ag", Font).Height - 3)
+            Dim rows As Integer = Math.Max(1, Math.Min(Controls.Count, ClientSize.Height \ textHeight))
+            Dim h As Integer = Math.Max(textHeight, ClientSize.Height \ rows)
+            For Each c As Control In Controls
+                c.Size = New Size(c.PreferredSize.Width, h)
+            Next
+        End Sub
+
+        Protected Overrides Sub OnResize(ByVal eventargs As EventArgs)
+            MyBase.OnResize(eventargs)
+            SizeItems()
         End Sub
 
         Private Sub CheckIndex(ByVal index As Integer)
@@ -250,6 +270,7 @@ Namespace Infragistics.Win.UltraWinEditors
         Private _appearance As Appearance
         Private _lastValue As Object
         Private _syncing As Boolean
+        Private _refusedText As String
 
         Public Event ValueChanged As EventHandler
         Public Event ItemNotInList As EventHandler(Of ValidationErrorEventArgs)
@@ -362,6 +383,7 @@ Namespace Infragistics.Win.UltraWinEditors
 
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
             MyBase.OnTextChanged(e)
+            _refusedText = Nothing
             CheckValueChanged()
         End Sub
 
@@ -375,10 +397,16 @@ Namespace Infragistics.Win.UltraWinEditors
                 End If
             Next
             If Not LimitToList Then Return
+            ' Refused once already: the focus stays without asking again.
+            If _refusedText IsNot Nothing AndAlso _refusedText = Text Then
+                e.Cancel = True
+                Return
+            End If
             Dim args As New ValidationErrorEventArgs(Text)
             RaiseEvent ItemNotInList(Me, args)
             If args.RetainFocus Then
                 e.Cancel = True
+                _refusedText = Text
             Else
                 Value = Nothing
             End If

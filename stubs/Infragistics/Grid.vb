@@ -354,6 +354,43 @@ Namespace Infragistics.Win.UltraWinGrid
             SetEditorList()
         End Sub
 
+        ''' <summary>The text that the editor control's list shows for a value, or Nothing when its list has no such value.</summary>
+        Friend Function DisplayTextFor(ByVal value As Object) As Object
+            If TypeOf EditorControl Is UltraComboEditor Then
+                Dim items As ValueListItemsCollection = CType(EditorControl, UltraComboEditor).Items
+                Dim i As Integer = items.IndexOfValue(value)
+                Return If(i < 0, Nothing, items(i).DisplayText)
+            End If
+            Dim combo As UltraCombo = TryCast(EditorControl, UltraCombo)
+            If combo Is Nothing OrElse combo.ListSource Is Nothing OrElse combo.ValueMember = "" Then Return Nothing
+            Dim table As DataTable = CType(combo.ListSource, DataTable)
+            If Not table.Columns.Contains(combo.ValueMember) Then Return Nothing
+            Dim shown As String = If(combo.DisplayMember <> "" AndAlso table.Columns.Contains(combo.DisplayMember), combo.DisplayMember, combo.ValueMember)
+            For Each r As DataRow In table.Rows
+                If r.RowState <> DataRowState.Deleted AndAlso ValueListItemsCollection.ValuesEqual(r(combo.ValueMember), value) Then Return r(shown)
+            Next
+            Return Nothing
+        End Function
+
+        ''' <summary>The value of the editor control's list item that shows the given text, or Nothing.</summary>
+        Friend Function ValueForText(ByVal text As String) As Object
+            If TypeOf EditorControl Is UltraComboEditor Then
+                For Each item As ValueListItem In CType(EditorControl, UltraComboEditor).Items
+                    If item.DisplayText = text Then Return item.DataValue
+                Next
+                Return Nothing
+            End If
+            Dim combo As UltraCombo = TryCast(EditorControl, UltraCombo)
+            If combo Is Nothing OrElse combo.ListSource Is Nothing OrElse combo.ValueMember = "" Then Return Nothing
+            Dim table As DataTable = CType(combo.ListSource, DataTable)
+            Dim shown As String = If(combo.DisplayMember <> "" AndAlso table.Columns.Contains(combo.DisplayMember), combo.DisplayMember, combo.ValueMember)
+            If Not table.Columns.Contains(combo.ValueMember) Then Return Nothing
+            For Each r As DataRow In table.Rows
+                If r.RowState <> DataRowState.Deleted AndAlso r(shown).ToString() = text Then Return r(combo.ValueMember)
+            Next
+            Return Nothing
+        End Function
+
         ''' <summary>Gives a drop-down column the list of its editor control.</summary>
         Private Sub SetEditorList()
             Dim c As DataGridViewComboBoxColumn = TryCast(_gridColumn, DataGridViewComboBoxColumn)
@@ -812,16 +849,22 @@ Namespace Infragistics.Win.UltraWinGrid
 
     ''' <summary>
     ''' A grid that shows and edits the table it is bound to (DataSource and DataMember, or
-    ''' SetDataBinding). Band 0 of DisplayLayout lays out the columns (order, captions, hidden,
-    ''' editors); table columns the layout does not name are added after them (hidden when
-    ''' SetDataBinding is told so). Override decides whether the user may add (new-row line), delete
-    ''' (Delete key) and change rows. Raises InitializeRow for each row shown, AfterCellUpdate when a
+    ''' SetDataBinding): its Text as a caption above, the rows in a DataGridView, and the add box's
+    ''' button below. Band 0 of DisplayLayout lays out the columns (order, captions, hidden, editors);
+    ''' table columns the layout does not name are added after them (hidden when SetDataBinding is
+    ''' told so). Override decides whether the user may add rows (the add box's button), delete them
+    ''' (Delete key) and change them. Raises InitializeRow for each row shown, AfterCellUpdate when a
     ''' cell's value changes, DoubleClickRow and ClickCellButton.
     ''' </summary>
     Public Class UltraGrid
-        Inherits DataGridView
+        Inherits UserControl
+        Implements ISupportInitialize
 
         Private ReadOnly _layout As UltraGridLayout
+        Private ReadOnly _view As GridView
+        Private ReadOnly _caption As New Label With {.Dock = DockStyle.Top, .Height = 18, .Visible = False, .TextAlign = ContentAlignment.MiddleLeft, .BackColor = SystemColors.ControlDark, .ForeColor = SystemColors.ControlLightLight}
+        Private ReadOnly _addBox As New Panel With {.Dock = DockStyle.Bottom, .Height = 26, .Visible = False}
+        Private ReadOnly _addButton As New Misc.UltraButton With {.Left = 2, .Top = 2, .Height = 22, .Width = 140}
         Private _dataSource As Object
         Private _dataMember As String = ""
         Private _binding As Boolean
@@ -833,13 +876,21 @@ Namespace Infragistics.Win.UltraWinGrid
         Public Event ClickCellButton As EventHandler(Of CellEventArgs)
 
         Public Sub New()
+            _view = New GridView(Me)
             _layout = New UltraGridLayout(AddressOf ApplyLayout)
-            AutoGenerateColumns = False
-            AllowUserToAddRows = False
-            AllowUserToDeleteRows = False
-            BackgroundColor = SystemColors.Window
-            RowHeadersWidth = 24
+            _addBox.Controls.Add(_addButton)
+            AddHandler _addButton.Click, AddressOf AddButton_Click
+            Controls.Add(_view)
+            Controls.Add(_caption)
+            Controls.Add(_addBox)
         End Sub
+
+        ''' <summary>The DataGridView that shows the rows.</summary>
+        Friend ReadOnly Property View() As DataGridView
+            Get
+                Return _view
+            End Get
+        End Property
 
         Public ReadOnly Property DisplayLayout() As UltraGridLayout
             Get
@@ -847,7 +898,19 @@ Namespace Infragistics.Win.UltraWinGrid
             End Get
         End Property
 
-        Public Shadows Property DataSource() As Object
+        ''' <summary>The caption shown above the rows.</summary>
+        Public Overrides Property Text() As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(ByVal value As String)
+                MyBase.Text = value
+                _caption.Text = value
+                _caption.Visible = Not String.IsNullOrEmpty(value)
+            End Set
+        End Property
+
+        Public Property DataSource() As Object
             Get
                 Return _dataSource
             End Get
@@ -856,7 +919,7 @@ Namespace Infragistics.Win.UltraWinGrid
             End Set
         End Property
 
-        Public Shadows Property DataMember() As String
+        Public Property DataMember() As String
             Get
                 Return _dataMember
             End Get
@@ -866,7 +929,7 @@ Namespace Infragistics.Win.UltraWinGrid
         End Property
 
         ''' <summary>The data rows shown.</summary>
-        Public Shadows ReadOnly Property Rows() As RowsCollection
+        Public ReadOnly Property Rows() As RowsCollection
             Get
                 Return New RowsCollection(Me)
             End Get
@@ -875,17 +938,17 @@ Namespace Infragistics.Win.UltraWinGrid
         ''' <summary>The row holding the current cell, or Nothing.</summary>
         Public Property ActiveRow() As UltraGridRow
             Get
-                If CurrentRow Is Nothing OrElse CurrentRow.IsNewRow Then Return Nothing
-                Return New UltraGridRow(CurrentRow, _band)
+                If _view.CurrentRow Is Nothing OrElse _view.CurrentRow.IsNewRow Then Return Nothing
+                Return New UltraGridRow(_view.CurrentRow, _band)
             End Get
             Set(ByVal value As UltraGridRow)
                 If value Is Nothing OrElse value.GridRow Is Nothing Then
-                    CurrentCell = Nothing
+                    _view.CurrentCell = Nothing
                     Return
                 End If
                 For Each cell As DataGridViewCell In value.GridRow.Cells
                     If cell.Visible Then
-                        CurrentCell = cell
+                        _view.CurrentCell = cell
                         Return
                     End If
                 Next
@@ -895,7 +958,7 @@ Namespace Infragistics.Win.UltraWinGrid
         Friend ReadOnly Property DataRows() As List(Of UltraGridRow)
             Get
                 Dim list As New List(Of UltraGridRow)
-                For Each r As DataGridViewRow In MyBase.Rows
+                For Each r As DataGridViewRow In _view.Rows
                     If Not r.IsNewRow Then list.Add(New UltraGridRow(r, _band))
                 Next
                 Return list
@@ -909,13 +972,13 @@ Namespace Infragistics.Win.UltraWinGrid
             Dim table As DataTable = TableOf(dataSource, _dataMember)
             _binding = True
             Try
-                MyBase.DataSource = Nothing
-                MyBase.DataMember = ""
+                _view.DataSource = Nothing
+                _view.DataMember = ""
                 For Each c As UltraGridColumn In If(_band Is Nothing, New List(Of UltraGridColumn), New List(Of UltraGridColumn)(_band.Columns))
                     c.Detach()
                     If c.AddedByBinding Then _band.Columns.Remove(c)
                 Next
-                Columns.Clear()
+                _view.Columns.Clear()
                 If table IsNot Nothing Then
                     If _layout.Bands.Count = 0 Then _layout.Bands.Add(New UltraGridBand(table.TableName, -1))
                     _band = _layout.Bands(0)
@@ -940,13 +1003,11 @@ Namespace Infragistics.Win.UltraWinGrid
                     For Each c As UltraGridColumn In ordered
                         Dim dc As DataColumn = If(table.Columns.Contains(c.Key), table.Columns(c.Key), Nothing)
                         Dim gc As DataGridViewColumn = c.CreateGridColumn(Me, dc)
-                        Columns.Add(gc)
+                        _view.Columns.Add(gc)
                         c.Attach(Me, gc)
                     Next
-                    If dataSource IsNot Nothing Then
-                        If TypeOf dataSource Is DataSet Then MyBase.DataMember = table.TableName
-                        MyBase.DataSource = dataSource
-                    End If
+                    If TypeOf dataSource Is DataSet Then _view.DataMember = table.TableName
+                    _view.DataSource = dataSource
                 End If
             Finally
                 _binding = False
@@ -956,40 +1017,101 @@ Namespace Infragistics.Win.UltraWinGrid
                 For Each c As UltraGridColumn In _band.Columns
                     If c.SortIndicator = SortIndicator.Ascending OrElse c.SortIndicator = SortIndicator.Descending Then
                         If c.GridColumn IsNot Nothing AndAlso c.GridColumn.DataPropertyName <> "" Then
-                            Sort(c.GridColumn, If(c.SortIndicator = SortIndicator.Ascending, ListSortDirection.Ascending, ListSortDirection.Descending))
+                            _view.Sort(c.GridColumn, If(c.SortIndicator = SortIndicator.Ascending, ListSortDirection.Ascending, ListSortDirection.Descending))
                         End If
                     End If
                 Next
             End If
-            For Each r As DataGridViewRow In MyBase.Rows
+            For Each r As DataGridViewRow In _view.Rows
                 RaiseInitializeRow(r)
             Next
         End Sub
 
         ''' <summary>Ends the edit in progress and commits the current row to the bound table.</summary>
         Public Sub UpdateData()
-            EndEdit()
-            If MyBase.DataSource Is Nothing OrElse BindingContext Is Nothing Then Return
-            Dim cm As BindingManagerBase = BindingContext(MyBase.DataSource, MyBase.DataMember)
-            cm.EndCurrentEdit()
+            _view.EndEdit()
+            Dim cm As BindingManagerBase = Manager()
+            If cm IsNot Nothing Then cm.EndCurrentEdit()
         End Sub
 
-        Private Sub RaiseInitializeRow(ByVal r As DataGridViewRow)
-            If r.IsNewRow OrElse r.Index < 0 Then Return
+        Private Function Manager() As BindingManagerBase
+            If _view.DataSource Is Nothing OrElse _view.BindingContext Is Nothing Then Return Nothing
+            Return _view.BindingContext(_view.DataSource, _view.DataMember)
+        End Function
+
+        ''' <summary>The add box's button: a new row of the bound table (with each column's DefaultCellValue) to type into.</summary>
+        Private Sub AddButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+            Dim table As DataTable = TableOf(_dataSource, _dataMember)
+            If table Is Nothing Then Return
+            UpdateData()
+            Dim row As DataRow = table.NewRow()
+            If _band IsNot Nothing Then
+                For Each c As UltraGridColumn In _band.Columns
+                    If c.DefaultCellValue IsNot Nothing AndAlso table.Columns.Contains(c.Key) Then row(c.Key) = c.DefaultCellValue
+                Next
+            End If
+            table.Rows.Add(row)
+            _view.Focus()
+            For Each r As DataGridViewRow In _view.Rows
+                Dim drv As DataRowView = TryCast(r.DataBoundItem, DataRowView)
+                If drv IsNot Nothing AndAlso drv.Row Is row Then
+                    For Each cell As DataGridViewCell In r.Cells
+                        If cell.Visible AndAlso Not cell.ReadOnly Then
+                            _view.CurrentCell = cell
+                            Exit For
+                        End If
+                    Next
+                    Exit For
+                End If
+            Next
+        End Sub
+
+        Friend Sub RaiseInitializeRow(ByVal r As DataGridViewRow)
+            If _binding OrElse r.IsNewRow OrElse r.Index < 0 Then Return
             RaiseEvent InitializeRow(Me, New InitializeRowEventArgs(New UltraGridRow(r, _band), False))
+        End Sub
+
+        Friend Sub RaiseAfterCellUpdate(ByVal rowIndex As Integer, ByVal columnIndex As Integer)
+            If _binding Then Return
+            RaiseEvent AfterCellUpdate(Me, New CellEventArgs(New UltraGridCell(New UltraGridRow(_view.Rows(rowIndex), _band), _view.Columns(columnIndex).Name)))
+        End Sub
+
+        ''' <summary>A drop-down cell that was given an item's text (not a value of the list) is given that item's value.</summary>
+        Friend Sub StoreListValue(ByVal rowIndex As Integer, ByVal columnIndex As Integer)
+            Dim c As UltraGridColumn = LayoutColumn(_view.Columns(columnIndex))
+            Dim cell As New UltraGridCell(New UltraGridRow(_view.Rows(rowIndex), _band), _view.Columns(columnIndex).Name)
+            Dim v As Object = cell.Value
+            If c Is Nothing OrElse v Is Nothing OrElse IsDBNull(v) OrElse c.DisplayTextFor(v) IsNot Nothing Then Return
+            Dim stored As Object = c.ValueForText(v.ToString())
+            If stored IsNot Nothing Then cell.Value = stored
+        End Sub
+
+        Friend Sub RaiseDoubleClickRow(ByVal rowIndex As Integer)
+            RaiseEvent DoubleClickRow(Me, New DoubleClickRowEventArgs(New UltraGridRow(_view.Rows(rowIndex), _band)))
+        End Sub
+
+        Friend Sub RaiseClickCellButton(ByVal rowIndex As Integer, ByVal columnIndex As Integer)
+            RaiseEvent ClickCellButton(Me, New CellEventArgs(New UltraGridCell(New UltraGridRow(_view.Rows(rowIndex), _band), _view.Columns(columnIndex).Name)))
         End Sub
 
         ''' <summary>Shows the layout's settings on the grid.</summary>
         Private Sub ApplyLayout()
             If _layout Is Nothing OrElse _binding Then Return
             Dim o As UltraGridOverride = _layout.Override
-            AllowUserToAddRows = o.AllowAddNew <> AllowAddNew.Default AndAlso o.AllowAddNew <> AllowAddNew.No
-            AllowUserToDeleteRows = o.AllowDelete = DefaultableBoolean.True
-            [ReadOnly] = o.AllowUpdate = DefaultableBoolean.False
+            Dim canAdd As Boolean = o.AllowAddNew <> AllowAddNew.Default AndAlso o.AllowAddNew <> AllowAddNew.No
+            _addBox.Visible = canAdd AndAlso Not _layout.AddNewBox.Hidden
+            _view.AllowUserToDeleteRows = o.AllowDelete = DefaultableBoolean.True
+            _view.ReadOnly = o.AllowUpdate = DefaultableBoolean.False
+            _addButton.Enabled = _view.DataSource IsNot Nothing
+            Dim firstBand As UltraGridBand = If(_band, If(_layout.Bands.Count > 0, _layout.Bands(0), Nothing))
+            If firstBand IsNot Nothing Then
+                _addButton.Text = If(firstBand.AddButtonCaption <> "", firstBand.AddButtonCaption, "Add " & firstBand.Key)
+                _addButton.Width = TextRenderer.MeasureText(_addButton.Text, _addButton.Font).Width + 24
+            End If
             If _band IsNot Nothing Then
-                ColumnHeadersVisible = _band.ColHeadersVisible
+                _view.ColumnHeadersVisible = _band.ColHeadersVisible
                 Dim rowAppearance As Appearance = If(_band.Override.RowAppearance, o.RowAppearance)
-                If rowAppearance IsNot Nothing Then rowAppearance.ApplyTo(RowsDefaultCellStyle, Font)
+                If rowAppearance IsNot Nothing Then rowAppearance.ApplyTo(_view.RowsDefaultCellStyle, Font)
                 Dim lastVisible As DataGridViewColumn = Nothing
                 For Each c As UltraGridColumn In _band.Columns
                     ApplyColumn(c)
@@ -1016,7 +1138,7 @@ Namespace Infragistics.Win.UltraWinGrid
             End Try
         End Sub
 
-        Private Function LayoutColumn(ByVal gridColumn As DataGridViewColumn) As UltraGridColumn
+        Friend Function LayoutColumn(ByVal gridColumn As DataGridViewColumn) As UltraGridColumn
             If _band Is Nothing OrElse gridColumn Is Nothing Then Return Nothing
             For Each c As UltraGridColumn In _band.Columns
                 If c.GridColumn Is gridColumn Then Return c
@@ -1024,33 +1146,63 @@ Namespace Infragistics.Win.UltraWinGrid
             Return Nothing
         End Function
 
-        Protected Overrides Sub OnRowsAdded(ByVal e As DataGridViewRowsAddedEventArgs)
-            MyBase.OnRowsAdded(e)
-            If _binding Then Return
-            For i As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
-                If i < MyBase.Rows.Count Then RaiseInitializeRow(MyBase.Rows(i))
-            Next
-        End Sub
-
-        Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
-            MyBase.OnUserAddedRow(e)
-            If e.Row.Index > 0 Then RaiseInitializeRow(MyBase.Rows(e.Row.Index - 1))
-        End Sub
-
         ''' <summary>A new row starts with each column's DefaultCellValue.</summary>
-        Protected Overrides Sub OnDefaultValuesNeeded(ByVal e As DataGridViewRowEventArgs)
-            MyBase.OnDefaultValuesNeeded(e)
+        Friend Sub SetDefaultValues(ByVal row As DataGridViewRow)
             If _band Is Nothing Then Return
             For Each c As UltraGridColumn In _band.Columns
-                If c.DefaultCellValue IsNot Nothing AndAlso c.GridColumn IsNot Nothing Then e.Row.Cells(c.GridColumn.Index).Value = c.DefaultCellValue
+                If c.DefaultCellValue IsNot Nothing AndAlso c.GridColumn IsNot Nothing Then row.Cells(c.GridColumn.Index).Value = c.DefaultCellValue
             Next
+        End Sub
+
+        ''' <summary>Leaving the grid commits the row being edited, so the bound table holds it.</summary>
+        Friend Sub CommitOnLeave()
+            Try
+                UpdateData()
+            Catch ex As Exception When TypeOf ex Is DataException OrElse TypeOf ex Is ArgumentException OrElse TypeOf ex Is InvalidOperationException
+                ' The row breaks a rule of its table; it stays being edited.
+            End Try
+        End Sub
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    ''' <summary>The DataGridView inside an UltraGrid: it reports its rows and cells to the grid and shows cells the way the layout says.</summary>
+    Friend Class GridView
+        Inherits DataGridView
+
+        Private ReadOnly _owner As UltraGrid
+
+        Public Sub New(ByVal owner As UltraGrid)
+            _owner = owner
+            Dock = DockStyle.Fill
+            AutoGenerateColumns = False
+            AllowUserToAddRows = False
+            AllowUserToDeleteRows = False
+            BackgroundColor = SystemColors.Window
+            RowHeadersWidth = 24
+        End Sub
+
+        Protected Overrides Sub OnRowsAdded(ByVal e As DataGridViewRowsAddedEventArgs)
+            MyBase.OnRowsAdded(e)
+            For i As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
+                If i < Rows.Count Then _owner.RaiseInitializeRow(Rows(i))
+            Next
+        End Sub
+
+        Protected Overrides Sub OnDefaultValuesNeeded(ByVal e As DataGridViewRowEventArgs)
+            MyBase.OnDefaultValuesNeeded(e)
+            _owner.SetDefaultValues(e.Row)
         End Sub
 
         Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
             MyBase.OnCellValueChanged(e)
-            If _binding OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
-            Dim row As New UltraGridRow(MyBase.Rows(e.RowIndex), _band)
-            RaiseEvent AfterCellUpdate(Me, New CellEventArgs(New UltraGridCell(row, Columns(e.ColumnIndex).Name)))
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            If TypeOf Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn Then _owner.StoreListValue(e.RowIndex, e.ColumnIndex)
+            _owner.RaiseAfterCellUpdate(e.RowIndex, e.ColumnIndex)
         End Sub
 
         ''' <summary>A check box takes effect when clicked, not when the cell is left.</summary>
@@ -1061,24 +1213,27 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Protected Overrides Sub OnCellDoubleClick(ByVal e As DataGridViewCellEventArgs)
             MyBase.OnCellDoubleClick(e)
-            If e.RowIndex < 0 OrElse e.RowIndex >= MyBase.Rows.Count OrElse MyBase.Rows(e.RowIndex).IsNewRow Then Return
-            RaiseEvent DoubleClickRow(Me, New DoubleClickRowEventArgs(New UltraGridRow(MyBase.Rows(e.RowIndex), _band)))
+            If e.RowIndex >= 0 AndAlso e.RowIndex < Rows.Count AndAlso Not Rows(e.RowIndex).IsNewRow Then _owner.RaiseDoubleClickRow(e.RowIndex)
         End Sub
 
         Protected Overrides Sub OnCellContentClick(ByVal e As DataGridViewCellEventArgs)
             MyBase.OnCellContentClick(e)
-            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf Columns(e.ColumnIndex) Is DataGridViewButtonColumn Then Return
-            Dim row As New UltraGridRow(MyBase.Rows(e.RowIndex), _band)
-            RaiseEvent ClickCellButton(Me, New CellEventArgs(New UltraGridCell(row, Columns(e.ColumnIndex).Name)))
+            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso TypeOf Columns(e.ColumnIndex) Is DataGridViewButtonColumn Then _owner.RaiseClickCellButton(e.RowIndex, e.ColumnIndex)
         End Sub
 
-        ''' <summary>Password columns show stars.</summary>
+        ''' <summary>Password columns show stars; drop-down columns show their list's text.</summary>
         Protected Overrides Sub OnCellFormatting(ByVal e As DataGridViewCellFormattingEventArgs)
             MyBase.OnCellFormatting(e)
             If e.ColumnIndex < 0 Then Return
-            Dim c As UltraGridColumn = LayoutColumn(Columns(e.ColumnIndex))
-            If c IsNot Nothing AndAlso c.IsPassword AndAlso e.Value IsNot Nothing AndAlso Not IsDBNull(e.Value) Then
+            Dim c As UltraGridColumn = _owner.LayoutColumn(Columns(e.ColumnIndex))
+            If c Is Nothing OrElse e.Value Is Nothing OrElse IsDBNull(e.Value) Then Return
+            If c.IsPassword Then
                 e.Value = New String(CType(c.EditorControl, TextBox).PasswordChar, e.Value.ToString().Length)
+                e.FormattingApplied = True
+            ElseIf TypeOf Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn Then
+                ' A value shows as its list's text; a value the list lacks shows as it is.
+                Dim shown As Object = c.DisplayTextFor(e.Value)
+                e.Value = If(shown, e.Value).ToString()
                 e.FormattingApplied = True
             End If
         End Sub
@@ -1087,24 +1242,19 @@ Namespace Infragistics.Win.UltraWinGrid
             MyBase.OnEditingControlShowing(e)
             Dim box As TextBox = TryCast(e.Control, TextBox)
             If box Is Nothing Then Return
-            Dim c As UltraGridColumn = LayoutColumn(CurrentCell.OwningColumn)
+            Dim c As UltraGridColumn = _owner.LayoutColumn(CurrentCell.OwningColumn)
             box.PasswordChar = If(c IsNot Nothing AndAlso c.IsPassword, CType(c.EditorControl, TextBox).PasswordChar, Nothing)
         End Sub
 
-        ''' <summary>A value that the column's list does not hold shows blank rather than an error box.</summary>
+        ''' <summary>A value that a column cannot show or take leaves the cell as it was rather than raising an error box.</summary>
         Protected Overrides Sub OnDataError(ByVal displayErrorDialogIfNoHandler As Boolean, ByVal e As DataGridViewDataErrorEventArgs)
             e.ThrowException = False
             MyBase.OnDataError(False, e)
         End Sub
 
-        ''' <summary>Leaving the grid commits the row being edited, so the bound table holds it.</summary>
         Protected Overrides Sub OnLeave(ByVal e As EventArgs)
             MyBase.OnLeave(e)
-            Try
-                UpdateData()
-            Catch ex As Exception When TypeOf ex Is DataException OrElse TypeOf ex Is ArgumentException OrElse TypeOf ex Is InvalidOperationException
-                ' The row breaks a rule of its table; it stays being edited.
-            End Try
+            _owner.CommitOnLeave()
         End Sub
     End Class
 
@@ -1122,6 +1272,7 @@ Namespace Infragistics.Win.UltraWinGrid
         Private _lastValue As Object
         Private _table As DataTable
         Private _rebinding As Boolean
+        Private _refusedText As String
 
         Public Event ValueChanged As EventHandler
         Public Event ItemNotInList As EventHandler(Of ValidationErrorEventArgs)
@@ -1252,6 +1403,7 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
             MyBase.OnTextChanged(e)
+            _refusedText = Nothing
             CheckValueChanged()
         End Sub
 
@@ -1265,10 +1417,16 @@ Namespace Infragistics.Win.UltraWinGrid
                 End If
             Next
             If Not LimitToList Then Return
+            ' Refused once already: the focus stays without asking again.
+            If _refusedText IsNot Nothing AndAlso _refusedText = Text Then
+                e.Cancel = True
+                Return
+            End If
             Dim args As New ValidationErrorEventArgs(Text)
             RaiseEvent ItemNotInList(Me, args)
             If args.RetainFocus Then
                 e.Cancel = True
+                _refusedText = Text
             Else
                 Value = Nothing
             End If

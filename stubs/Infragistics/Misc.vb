@@ -23,6 +23,46 @@ Namespace Infragistics.Win.Misc
         End Property
 
         Public Property ButtonStyle() As UIElementButtonStyle
+
+        Private _pressed As Boolean
+
+        ''' <summary>
+        ''' Draws the button with its text on one line centred, so that a caption taller than the
+        ''' button's inner margin still shows.
+        ''' </summary>
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            Dim r As Rectangle = ClientRectangle
+            ControlPaint.DrawButton(e.Graphics, r, If(Not Enabled, ButtonState.Inactive, If(_pressed, ButtonState.Pushed, ButtonState.Normal)))
+            If BackColor <> SystemColors.Control AndAlso BackColor <> Color.Transparent Then
+                Using b As New SolidBrush(BackColor)
+                    e.Graphics.FillRectangle(b, Rectangle.Inflate(r, -2, -2))
+                End Using
+            End If
+            If _pressed Then r.Offset(1, 1)
+            TextRenderer.DrawText(e.Graphics, Text, Font, r, If(Enabled, ForeColor, SystemColors.GrayText),
+                TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine)
+            If Focused AndAlso ShowFocusCues Then ControlPaint.DrawFocusRectangle(e.Graphics, Rectangle.Inflate(ClientRectangle, -3, -3))
+        End Sub
+
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            If e.Button = MouseButtons.Left Then
+                _pressed = True
+                Invalidate()
+            End If
+            MyBase.OnMouseDown(e)
+        End Sub
+
+        Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
+            _pressed = False
+            Invalidate()
+            MyBase.OnMouseUp(e)
+        End Sub
+
+        Protected Overrides Sub OnMouseLeave(ByVal e As EventArgs)
+            _pressed = False
+            Invalidate()
+            MyBase.OnMouseLeave(e)
+        End Sub
     End Class
 
     Public Class UltraLabel

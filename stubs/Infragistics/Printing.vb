@@ -117,12 +117,13 @@ Namespace Infragistics.Win.UltraWinGrid
             _rows = New List(Of String())
             _nextRow = 0
             If Grid Is Nothing Then Return
-            Grid.EndEdit()
-            For Each c As DataGridViewColumn In Grid.Columns
+            Dim view As DataGridView = Grid.View
+            view.EndEdit()
+            For Each c As DataGridViewColumn In view.Columns
                 If c.Visible Then _columns.Add(c)
             Next
             _columns.Sort(Function(a, b) a.DisplayIndex.CompareTo(b.DisplayIndex))
-            For Each r As DataGridViewRow In CType(Grid, DataGridView).Rows
+            For Each r As DataGridViewRow In view.Rows
                 If r.IsNewRow Then Continue For
                 Dim texts(_columns.Count - 1) As String
                 For i As Integer = 0 To _columns.Count - 1

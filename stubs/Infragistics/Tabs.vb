@@ -183,6 +183,18 @@ Namespace Infragistics.Win.UltraWinTabControl
 
         Public Sub New()
             _tabs = New UltraTabsCollection(Me)
+            DrawMode = TabDrawMode.OwnerDrawFixed
+        End Sub
+
+        ''' <summary>Tab captions are drawn on one line, across the tab whatever side the tabs are on; a disabled tab's in grey.</summary>
+        Protected Overrides Sub OnDrawItem(ByVal e As DrawItemEventArgs)
+            If e.Index < 0 OrElse e.Index >= TabPages.Count Then Return
+            Dim page As TabPage = TabPages(e.Index)
+            Dim t As UltraTab = TabFor(page)
+            Dim enabled As Boolean = t Is Nothing OrElse t.Enabled
+            TextRenderer.DrawText(e.Graphics, page.Text, Font, e.Bounds, If(enabled, ForeColor, SystemColors.GrayText),
+                TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine)
+            MyBase.OnDrawItem(e)
         End Sub
 
         Public ReadOnly Property Tabs() As UltraTabsCollection
