@@ -34,7 +34,7 @@ Namespace Infragistics.Win.UltraWinSchedule
     ''' <summary>
     ''' A date chooser that may be empty. Value is a Date (the day, without time) or DBNull.Value when
     ''' empty; it takes a Date, a date string, or Nothing / DBNull / "" to empty it. Delete or Backspace
-    ''' empties it; choosing a day fills it. ValueChanged is raised for each change, empty included.
+    ''' empties it; choosing a day, or a digit or arrow key in an empty one, fills it. ValueChanged is raised for each change, empty included.
     ''' </summary>
     Public Class UltraCalendarCombo
         Inherits DateTimePicker
@@ -119,12 +119,15 @@ Namespace Infragistics.Win.UltraWinSchedule
         Public Property NonAutoSizeHeight() As Integer
 
         Private Sub ShowFormat()
+            Dim hadFocus As Boolean = Focused
             If _isNull Then
                 Format = DateTimePickerFormat.Custom
                 CustomFormat = If(_nullDateLabel = "", " ", "'" & _nullDateLabel.Replace("'", "") & "'")
             Else
                 Format = DateTimePickerFormat.Short
             End If
+            ' A new format may rebuild the control's window, which loses the focus.
+            If hadFocus AndAlso Not Focused Then Focus()
         End Sub
 
         Protected Overrides Sub OnValueChanged(ByVal eventargs As EventArgs)
@@ -142,10 +145,13 @@ Namespace Infragistics.Win.UltraWinSchedule
             If _isNull Then Value = MyBase.Value
         End Sub
 
+        ''' <summary>Delete or Backspace empties the combo; a digit or arrow key in an empty one starts from today.</summary>
         Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
             If e.KeyCode = Keys.Delete OrElse e.KeyCode = Keys.Back Then
                 Value = DBNull.Value
                 e.Handled = True
+            ElseIf _isNull AndAlso (e.KeyCode = Keys.Up OrElse e.KeyCode = Keys.Down OrElse (e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9) OrElse (e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9)) Then
+                Value = Date.Today
             End If
             MyBase.OnKeyDown(e)
         End Sub
