@@ -868,6 +868,7 @@ Namespace Infragistics.Win.UltraWinGrid
         Private _dataSource As Object
         Private _dataMember As String = ""
         Private _binding As Boolean
+        Private _initializing As Boolean
         Private _band As UltraGridBand
 
         Public Event InitializeRow As EventHandler(Of InitializeRowEventArgs)
@@ -1066,13 +1067,26 @@ Namespace Infragistics.Win.UltraWinGrid
             Next
         End Sub
 
+        ''' <summary>
+        ''' Raises InitializeRow once for each row the grid makes (the grid makes its rows afresh when
+        ''' it binds or its list is reset, and the unbound cells start empty each time).
+        ''' </summary>
         Friend Sub RaiseInitializeRow(ByVal r As DataGridViewRow)
-            If _binding OrElse r.IsNewRow OrElse r.Index < 0 Then Return
-            RaiseEvent InitializeRow(Me, New InitializeRowEventArgs(New UltraGridRow(r, _band), False))
+            If _binding OrElse r.IsNewRow OrElse r.Index < 0 OrElse r.Tag Is InitializedMark Then Return
+            r.Tag = InitializedMark
+            _initializing = True
+            Try
+                RaiseEvent InitializeRow(Me, New InitializeRowEventArgs(New UltraGridRow(r, _band), False))
+            Finally
+                _initializing = False
+            End Try
         End Sub
 
+        Private Shared ReadOnly InitializedMark As New Object
+
+        ''' <summary>Values that InitializeRow's handler sets are not cell updates.</summary>
         Friend Sub RaiseAfterCellUpdate(ByVal rowIndex As Integer, ByVal columnIndex As Integer)
-            If _binding Then Return
+            If _binding OrElse _initializing Then Return
             RaiseEvent AfterCellUpdate(Me, New CellEventArgs(New UltraGridCell(New UltraGridRow(_view.Rows(rowIndex), _band), _view.Columns(columnIndex).Name)))
         End Sub
 
@@ -1110,6 +1124,10 @@ Namespace Infragistics.Win.UltraWinGrid
             End If
             If _band IsNot Nothing Then
                 _view.ColumnHeadersVisible = _band.ColHeadersVisible
+                If _band.ColHeaderLines > 1 Then
+                    _view.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+                    _view.ColumnHeadersHeight = _band.ColHeaderLines * Font.Height + 8
+                End If
                 Dim rowAppearance As Appearance = If(_band.Override.RowAppearance, o.RowAppearance)
                 If rowAppearance IsNot Nothing Then rowAppearance.ApplyTo(_view.RowsDefaultCellStyle, Font)
                 Dim lastVisible As DataGridViewColumn = Nothing
@@ -1193,14 +1211,36 @@ Namespace Infragistics.Win.UltraWinGrid
             Next
         End Sub
 
+        Protected Overrides Sub OnDataBindingComplete(ByVal e As DataGridViewBindingCompleteEventArgs)
+            MyBase.OnDataBindingComplete(e)
+            For Each r As DataGridViewRow In Rows
+                _owner.RaiseInitializeRow(r)
+            Next
+        End Sub
+
         Protected Overrides Sub OnDefaultValuesNeeded(ByVal e As DataGridViewRowEventArgs)
             MyBase.OnDefaultValuesNeeded(e)
             _owner.SetDefaultValues(e.Row)
         End Sub
 
+        Private _editCell As Point = New Point(-1, -1)
+        Private _editStartValue As Object
+
+        Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
+            MyBase.OnCellBeginEdit(e)
+            _editCell = New Point(e.ColumnIndex, e.RowIndex)
+            _editStartValue = Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+        End Sub
+
+        ''' <summary>A cell left with the value it had when its edit began is not updated.</summary>
         Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
             MyBase.OnCellValueChanged(e)
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            If _editCell = New Point(e.ColumnIndex, e.RowIndex) Then
+                _editCell = New Point(-1, -1)
+                Dim v As Object = Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+                If ValueListItemsCollection.ValuesEqual(v, _editStartValue) AndAlso (v Is Nothing OrElse _editStartValue Is Nothing OrElse v.GetType() Is _editStartValue.GetType()) Then Return
+            End If
             If TypeOf Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn Then _owner.StoreListValue(e.RowIndex, e.ColumnIndex)
             _owner.RaiseAfterCellUpdate(e.RowIndex, e.ColumnIndex)
         End Sub
@@ -1211,9 +1251,30 @@ Namespace Infragistics.Win.UltraWinGrid
             If IsCurrentCellDirty AndAlso TypeOf CurrentCell Is DataGridViewCheckBoxCell Then CommitEdit(DataGridViewDataErrorContexts.Commit)
         End Sub
 
+        Protected Overrides Sub OnCellMouseUp(ByVal e As DataGridViewCellMouseEventArgs)
+            MyBase.OnCellMouseUp(e)
+            If TypeOf CurrentCell Is DataGridViewCheckBoxCell AndAlso IsCurrentCellInEditMode AndAlso Not Equals(CurrentCell.EditedFormattedValue, CurrentCell.FormattedValue) Then EndEdit()
+        End Sub
+
         Protected Overrides Sub OnCellDoubleClick(ByVal e As DataGridViewCellEventArgs)
             MyBase.OnCellDoubleClick(e)
             If e.RowIndex >= 0 AndAlso e.RowIndex < Rows.Count AndAlso Not Rows(e.RowIndex).IsNewRow Then _owner.RaiseDoubleClickRow(e.RowIndex)
+        End Sub
+
+        ''' <summary>Button cells are drawn with their caption on one line, so that it shows in a low row.</summary>
+        Protected Overrides Sub OnCellPainting(ByVal e As DataGridViewCellPaintingEventArgs)
+            MyBase.OnCellPainting(e)
+            If e.Handled OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf Columns(e.ColumnIndex) Is DataGridViewButtonColumn Then Return
+            e.PaintBackground(e.CellBounds, False)
+            Dim r As Rectangle = Rectangle.Inflate(e.CellBounds, -2, -2)
+            ControlPaint.DrawButton(e.Graphics, r, ButtonState.Normal)
+            Dim c As UltraGridColumn = _owner.LayoutColumn(Columns(e.ColumnIndex))
+            Dim f As Font = If(c IsNot Nothing AndAlso c.CellButtonAppearance IsNot Nothing, c.CellButtonAppearance.FontFor(e.CellStyle.Font), Nothing)
+            Dim caption As String = If(e.FormattedValue, "").ToString()
+            If caption = "" AndAlso c IsNot Nothing Then caption = c.NullText
+            TextRenderer.DrawText(e.Graphics, caption, If(f, e.CellStyle.Font), r, SystemColors.ControlText,
+                TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine)
+            e.Handled = True
         End Sub
 
         Protected Overrides Sub OnCellContentClick(ByVal e As DataGridViewCellEventArgs)
