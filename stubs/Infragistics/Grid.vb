@@ -354,39 +354,37 @@ Namespace Infragistics.Win.UltraWinGrid
             SetEditorList()
         End Sub
 
-        ''' <summary>The text that the editor control's list shows for a value, or Nothing when its list has no such value.</summary>
-        Friend Function DisplayTextFor(ByVal value As Object) As Object
+        ''' <summary>The editor control's list: each item's value and the text it shows.</summary>
+        Private Function EditorList() As List(Of KeyValuePair(Of Object, String))
+            Dim list As New List(Of KeyValuePair(Of Object, String))
             If TypeOf EditorControl Is UltraComboEditor Then
-                Dim items As ValueListItemsCollection = CType(EditorControl, UltraComboEditor).Items
-                Dim i As Integer = items.IndexOfValue(value)
-                Return If(i < 0, Nothing, items(i).DisplayText)
+                For Each item As ValueListItem In CType(EditorControl, UltraComboEditor).Items
+                    list.Add(New KeyValuePair(Of Object, String)(item.DataValue, item.DisplayText))
+                Next
+            ElseIf TypeOf EditorControl Is UltraCombo Then
+                Dim combo As UltraCombo = CType(EditorControl, UltraCombo)
+                Dim table As DataTable = CType(combo.ListSource, DataTable)
+                If table Is Nothing OrElse Not table.Columns.Contains(combo.ValueMember) Then Return list
+                Dim shown As String = If(table.Columns.Contains(combo.DisplayMember), combo.DisplayMember, combo.ValueMember)
+                For Each r As DataRow In table.Rows
+                    If r.RowState <> DataRowState.Deleted Then list.Add(New KeyValuePair(Of Object, String)(r(combo.ValueMember), r(shown).ToString()))
+                Next
             End If
-            Dim combo As UltraCombo = TryCast(EditorControl, UltraCombo)
-            If combo Is Nothing OrElse combo.ListSource Is Nothing OrElse combo.ValueMember = "" Then Return Nothing
-            Dim table As DataTable = CType(combo.ListSource, DataTable)
-            If Not table.Columns.Contains(combo.ValueMember) Then Return Nothing
-            Dim shown As String = If(combo.DisplayMember <> "" AndAlso table.Columns.Contains(combo.DisplayMember), combo.DisplayMember, combo.ValueMember)
-            For Each r As DataRow In table.Rows
-                If r.RowState <> DataRowState.Deleted AndAlso ValueListItemsCollection.ValuesEqual(r(combo.ValueMember), value) Then Return r(shown)
+            Return list
+        End Function
+
+        ''' <summary>The text that the editor control's list shows for a value, or Nothing when its list has no such value.</summary>
+        Friend Function DisplayTextFor(ByVal value As Object) As String
+            For Each item As KeyValuePair(Of Object, String) In EditorList()
+                If ValueListItemsCollection.ValuesEqual(item.Key, value) Then Return item.Value
             Next
             Return Nothing
         End Function
 
         ''' <summary>The value of the editor control's list item that shows the given text, or Nothing.</summary>
         Friend Function ValueForText(ByVal text As String) As Object
-            If TypeOf EditorControl Is UltraComboEditor Then
-                For Each item As ValueListItem In CType(EditorControl, UltraComboEditor).Items
-                    If item.DisplayText = text Then Return item.DataValue
-                Next
-                Return Nothing
-            End If
-            Dim combo As UltraCombo = TryCast(EditorControl, UltraCombo)
-            If combo Is Nothing OrElse combo.ListSource Is Nothing OrElse combo.ValueMember = "" Then Return Nothing
-            Dim table As DataTable = CType(combo.ListSource, DataTable)
-            Dim shown As String = If(combo.DisplayMember <> "" AndAlso table.Columns.Contains(combo.DisplayMember), combo.DisplayMember, combo.ValueMember)
-            If Not table.Columns.Contains(combo.ValueMember) Then Return Nothing
-            For Each r As DataRow In table.Rows
-                If r.RowState <> DataRowState.Deleted AndAlso r(shown).ToString() = text Then Return r(combo.ValueMember)
+            For Each item As KeyValuePair(Of Object, String) In EditorList()
+                If item.Value = text Then Return item.Key
             Next
             Return Nothing
         End Function
