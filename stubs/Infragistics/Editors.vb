@@ -176,14 +176,8 @@ Namespace Infragistics.Win.UltraWinEditors
             End Set
         End Property
 
+        ''' <summary>None (what the designer sets) shows no border.</summary>
         Public Shadows Property BorderStyle() As UIElementBorderStyle
-            Get
-                Return If(MyBase.BorderStyle = System.Windows.Forms.BorderStyle.None, UIElementBorderStyle.None, UIElementBorderStyle.Solid)
-            End Get
-            Set(ByVal value As UIElementBorderStyle)
-                MyBase.BorderStyle = If(value = UIElementBorderStyle.None, System.Windows.Forms.BorderStyle.None, System.Windows.Forms.BorderStyle.FixedSingle)
-            End Set
-        End Property
 
         Public Property ItemSpacingHorizontal() As Integer
         Public Property ItemSpacingVertical() As Integer
@@ -319,14 +313,8 @@ Namespace Infragistics.Win.UltraWinEditors
             End Set
         End Property
 
+        ''' <summary>DropDown (what the designer sets): text may be typed as well as chosen.</summary>
         Public Shadows Property DropDownStyle() As DropDownStyle
-            Get
-                Return If(MyBase.DropDownStyle = ComboBoxStyle.DropDownList, Infragistics.Win.DropDownStyle.DropDownList, Infragistics.Win.DropDownStyle.DropDown)
-            End Get
-            Set(ByVal value As DropDownStyle)
-                MyBase.DropDownStyle = If(value = Infragistics.Win.DropDownStyle.DropDownList, ComboBoxStyle.DropDownList, ComboBoxStyle.DropDown)
-            End Set
-        End Property
 
         Public Property LimitToList() As Boolean
 

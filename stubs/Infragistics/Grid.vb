@@ -15,42 +15,31 @@ Namespace Infragistics.Win.UltraWinGrid
         [Default]
         Yes
         No
-        TemplateOnBottom
-        TemplateOnTop
     End Enum
 
     Public Enum AutoFitStyle
         None
-        ResizeAllColumns
         ExtendLastColumn
     End Enum
 
     Public Enum AddNewBoxStyle
         [Default]
-        Full
         Compact
     End Enum
 
     Public Enum HeaderClickAction
         [Default]
-        [Select]
         SortSingle
         SortMulti
     End Enum
 
     Public Enum ColumnStyle
         [Default]
-        Edit
-        EditButton
         CheckBox
-        TriStateCheckBox
         DropDown
         DropDownList
         DropDownValidate
         Button
-        DropDownCalendar
-        [Date]
-        DateWithoutDropDown
         DateWithSpin
         DateTime
         Currency
@@ -58,81 +47,56 @@ Namespace Infragistics.Win.UltraWinGrid
 
     Public Enum CellDisplayStyle
         [Default]
-        FullEditorDisplay
         FormattedText
         PlainText
     End Enum
 
     Public Enum Activation
         AllowEdit
-        ActivateOnly
         NoEdit
-        Disabled
     End Enum
 
     Public Enum Nullable
         Automatic
-        Null
-        EmptyString
-        [Nothing]
         Disallow
     End Enum
 
     Public Enum SortIndicator
         None
         Ascending
-        Descending
-        Disabled
     End Enum
 
     Public Enum RowLayoutSizing
         None
-        Horizontal
-        Vertical
         Both
     End Enum
 
     Public Enum InvalidValueBehavior
         [Default]
         RetainValueAndFocus
-        RevertValue
-        RevertValueAndRetainFocus
     End Enum
 
     Public Enum FilterUIType
         [Default]
         HeaderIcons
-        FilterRow
     End Enum
 
     Public Enum FilterOperatorDefaultValue
         Equals
-        NotEquals
-        StartsWith
-        Contains
     End Enum
 
     Public Enum FilterClearButtonLocation
         [Default]
-        Row
-        Cell
         RowAndCell
-        Hidden
     End Enum
 
     Public Enum CellClickAction
         [Default]
-        Edit
-        EditAndSelectText
-        RowSelect
         CellSelect
     End Enum
 
     Public Enum ButtonDisplayStyle
         Always
-        OnMouseEnter
-        OnRowActivate
-        OnCellActivate
     End Enum
 
     Public Enum UltraComboStyle
@@ -143,9 +107,6 @@ Namespace Infragistics.Win.UltraWinGrid
     Public Enum RowPropertyCategories
         None
         Appearances
-        Description
-        Hidden
-        All
     End Enum
 
     Public Class ColumnHeader
@@ -323,7 +284,7 @@ Namespace Infragistics.Win.UltraWinGrid
             End If
             If Format <> "" Then
                 c.DefaultCellStyle.Format = Format
-            ElseIf TypeOf EditorControl Is UltraWinSchedule.UltraCalendarCombo OrElse Style = ColumnStyle.Date OrElse Style = ColumnStyle.DateWithSpin Then
+            ElseIf TypeOf EditorControl Is UltraWinSchedule.UltraCalendarCombo OrElse Style = ColumnStyle.DateWithSpin Then
                 c.DefaultCellStyle.Format = "d"
             ElseIf Style = ColumnStyle.Currency Then
                 c.DefaultCellStyle.Format = "N2"
@@ -567,15 +528,6 @@ Namespace Infragistics.Win.UltraWinGrid
             _changed = changed
         End Sub
 
-        Default Public Overloads ReadOnly Property Item(ByVal key As String) As UltraGridBand
-            Get
-                For Each b As UltraGridBand In Me
-                    If String.Equals(b.Key, key, StringComparison.OrdinalIgnoreCase) Then Return b
-                Next
-                Throw New KeyNotFoundException("No band has the key '" & key & "'.")
-            End Get
-        End Property
-
         Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As UltraGridBand)
             MyBase.InsertItem(index, item)
             item.Changed = _changed
@@ -683,18 +635,6 @@ Namespace Infragistics.Win.UltraWinGrid
                 End If
             End Set
         End Property
-
-        ''' <summary>The value as the grid shows it.</summary>
-        Public ReadOnly Property Text() As String
-            Get
-                If _row.GridRow IsNot Nothing AndAlso _row.GridRow.Index >= 0 Then
-                    Dim f As Object = _row.GridRow.Cells(_key).FormattedValue
-                    Return If(f Is Nothing, "", f.ToString())
-                End If
-                Dim v As Object = Value
-                Return If(v Is Nothing OrElse IsDBNull(v), "", v.ToString())
-            End Get
-        End Property
     End Class
 
     Public Class CellsCollection
@@ -707,13 +647,6 @@ Namespace Infragistics.Win.UltraWinGrid
         Default Public ReadOnly Property Item(ByVal key As String) As UltraGridCell
             Get
                 Return New UltraGridCell(_row, key)
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal index As Integer) As UltraGridCell
-            Get
-                If _row.GridRow IsNot Nothing Then Return New UltraGridCell(_row, _row.GridRow.Cells(index).OwningColumn.Name)
-                Return New UltraGridCell(_row, CType(_row.ListObject, DataRowView).Row.Table.Columns(index).ColumnName)
             End Get
         End Property
     End Class
@@ -753,7 +686,7 @@ Namespace Infragistics.Win.UltraWinGrid
             End Get
         End Property
 
-        Public ReadOnly Property Band() As UltraGridBand
+        Friend ReadOnly Property Band() As UltraGridBand
             Get
                 Return _band
             End Get
@@ -1014,10 +947,8 @@ Namespace Infragistics.Win.UltraWinGrid
             ApplyLayout()
             If _band IsNot Nothing Then
                 For Each c As UltraGridColumn In _band.Columns
-                    If c.SortIndicator = SortIndicator.Ascending OrElse c.SortIndicator = SortIndicator.Descending Then
-                        If c.GridColumn IsNot Nothing AndAlso c.GridColumn.DataPropertyName <> "" Then
-                            _view.Sort(c.GridColumn, If(c.SortIndicator = SortIndicator.Ascending, ListSortDirection.Ascending, ListSortDirection.Descending))
-                        End If
+                    If c.SortIndicator = SortIndicator.Ascending AndAlso c.GridColumn IsNot Nothing AndAlso c.GridColumn.DataPropertyName <> "" Then
+                        _view.Sort(c.GridColumn, ListSortDirection.Ascending)
                     End If
                 Next
             End If
@@ -1145,7 +1076,7 @@ Namespace Infragistics.Win.UltraWinGrid
             gc.Visible = Not c.Hidden
             gc.HeaderText = c.Header.Caption
             If c.Width > 0 AndAlso gc.Width <> c.Width Then gc.Width = c.Width
-            If c.CellActivation = Activation.NoEdit OrElse c.CellActivation = Activation.Disabled Then gc.ReadOnly = True
+            If c.CellActivation = Activation.NoEdit Then gc.ReadOnly = True
             Dim sortable As Boolean = c.Header.Enabled AndAlso (_layout.Override.HeaderClickAction = HeaderClickAction.SortSingle OrElse _layout.Override.HeaderClickAction = HeaderClickAction.SortMulti)
             Try
                 gc.SortMode = If(sortable, DataGridViewColumnSortMode.Automatic, DataGridViewColumnSortMode.NotSortable)

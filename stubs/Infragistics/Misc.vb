@@ -82,11 +82,15 @@ Namespace Infragistics.Win.Misc
 
         Public Property BorderStyleInner() As UIElementBorderStyle
 
+        Private _borderStyleOuter As UIElementBorderStyle
+
+        ''' <summary>A border other than None shows as the label's sunken border.</summary>
         Public Property BorderStyleOuter() As UIElementBorderStyle
             Get
-                Return If(BorderStyle = System.Windows.Forms.BorderStyle.None, UIElementBorderStyle.None, UIElementBorderStyle.Inset)
+                Return _borderStyleOuter
             End Get
             Set(ByVal value As UIElementBorderStyle)
+                _borderStyleOuter = value
                 BorderStyle = If(value = UIElementBorderStyle.None OrElse value = UIElementBorderStyle.Default, System.Windows.Forms.BorderStyle.None, System.Windows.Forms.BorderStyle.Fixed3D)
             End Set
         End Property

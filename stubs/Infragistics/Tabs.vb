@@ -11,30 +11,17 @@ Namespace Infragistics.Win.UltraWinTabs
 
     Public Enum TabOrientation
         [Default]
-        TopLeft
-        TopRight
-        BottomLeft
-        BottomRight
         LeftTop
-        LeftBottom
-        RightTop
-        RightBottom
     End Enum
 
     Public Enum TabLayoutStyle
         [Default]
-        SingleRowAutoSize
         SingleRowFixed
-        SingleRowSizeToFit
-        MultiRowAutoSize
-        MultiRowFixed
-        MultiRowSizeToFit
     End Enum
 
     Public Enum TextOrientation
         [Default]
         Horizontal
-        Vertical
     End Enum
 
 End Namespace
@@ -44,8 +31,6 @@ Namespace Infragistics.Win.UltraWinTabControl
     Public Enum ViewStyle
         [Default]
         Standard
-        Flat
-        Office2003
     End Enum
 
     ''' <summary>A tab: its key, its header text and the page it shows.</summary>
@@ -220,25 +205,15 @@ Namespace Infragistics.Win.UltraWinTabControl
             End Get
         End Property
 
-        ''' <summary>Tabs on the left or right side put the tab strip there.</summary>
+        ''' <summary>LeftTop puts the tabs down the left side.</summary>
         Public Property TabOrientation() As UltraWinTabs.TabOrientation
             Get
                 Return _orientation
             End Get
             Set(ByVal value As UltraWinTabs.TabOrientation)
                 _orientation = value
-                Select Case value
-                    Case UltraWinTabs.TabOrientation.LeftTop, UltraWinTabs.TabOrientation.LeftBottom
-                        Multiline = True
-                        Alignment = TabAlignment.Left
-                    Case UltraWinTabs.TabOrientation.RightTop, UltraWinTabs.TabOrientation.RightBottom
-                        Multiline = True
-                        Alignment = TabAlignment.Right
-                    Case UltraWinTabs.TabOrientation.BottomLeft, UltraWinTabs.TabOrientation.BottomRight
-                        Alignment = TabAlignment.Bottom
-                    Case Else
-                        Alignment = TabAlignment.Top
-                End Select
+                Multiline = value = UltraWinTabs.TabOrientation.LeftTop
+                Alignment = If(value = UltraWinTabs.TabOrientation.LeftTop, TabAlignment.Left, TabAlignment.Top)
             End Set
         End Property
 

@@ -14,7 +14,6 @@ Namespace Infragistics.Win
 
     Public Enum HAlign
         [Default]
-        Left
         Center
         Right
     End Enum
@@ -23,55 +22,36 @@ Namespace Infragistics.Win
         [Default]
         Opaque
         Transparent
-        UseAlphaLevel
     End Enum
 
     Public Enum GradientAlignment
         [Default]
         Element
-        Client
-        Form
     End Enum
 
     Public Enum GradientStyle
         [Default]
-        None
         Vertical
-        Horizontal
     End Enum
 
     Public Enum UIElementBorderStyle
         [Default]
         None
-        Solid
-        Inset
         InsetSoft
-        Raised
-        RaisedSoft
     End Enum
 
     Public Enum UIElementButtonStyle
         [Default]
-        Button
-        Button3D
-        Flat
         Borderless
-        PopupBorderless
-        PopupSoftBorderless
-        Office2003ToolbarButton
     End Enum
 
     Public Enum ButtonDisplayStyle
         Always
-        OnMouseEnter
-        OnMouseHover
-        Never
     End Enum
 
     Public Enum DropDownStyle
         [Default]
         DropDown
-        DropDownList
     End Enum
 
     ''' <summary>An integer setting that may be left at its default.</summary>
@@ -156,7 +136,6 @@ Namespace Infragistics.Win
             Select Case TextHAlign
                 Case HAlign.Right : style.Alignment = DataGridViewContentAlignment.MiddleRight
                 Case HAlign.Center : style.Alignment = DataGridViewContentAlignment.MiddleCenter
-                Case HAlign.Left : style.Alignment = DataGridViewContentAlignment.MiddleLeft
             End Select
         End Sub
     End Class
@@ -266,9 +245,6 @@ Namespace Infragistics.Win.UltraWinMaskedEdit
     Public Enum MaskMode
         Raw
         IncludeLiterals
-        IncludePromptChars
-        IncludeBoth
-        IncludeLiteralsWithPadding
     End Enum
 
 End Namespace
