@@ -9,6 +9,65 @@ Partial Public Class MainForm
 	'========================================================================
 	'                   MAIN FORM ROUTINES
 	'========================================================================
+	Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+		Try
+			theName = New MARSName
+			theActivity = New Activity
+			theNotes = New Notes
+			theCategory = New Category
+			theParticipation = New Participation
+			theAccount = New Account
+			theRelationship = New Relationship
+			theUser = New Users
+			theLocalSetting = New LocalSetting
+			theErrorLog = New ErrorLog
+			sqlpop1 = New sqlpopnet.sqlpop
+
+			LoadLocalSetting()
+			If theLocalSetting.DatabaseVersion < 203 Then UpdateDatabaseTo203()
+			If theLocalSetting.DatabaseVersion < 204 Then UpdateDatabaseTo204()
+
+			CategoryDS = theCategory.CategoryDS
+			MemberCategoryDS = theCategory.MemberCategoryDS
+			CategoryOnlyUpdateableDS = theCategory.CategoryOnlyUpdateableDS
+			CategoryTypeOnlyUpdateableDS = theCategory.CategoryTypeOnlyUpdateableDS
+			ParticipationDS = theParticipation.ParticipationDS
+			ParticipationUpdateableDS = theParticipation.ParticipationUpdateableDS
+			AccountDS = theAccount.AccountDS
+			RelationshipDS = theRelationship.RelationshipDS
+			UsersDS = theUser.UsersDS
+
+			LoadUserSettings()
+			LoadLicense()
+			LoadActivityCodes()
+			LoadParticipationCodes()
+			LoadAccounts()
+			LoadRelationships()
+			ApplyUserSecurity()
+			ResetReportCombo()
+
+			MARSVersionLabel.Text = "MARS Version " & MARSVersion
+			If gLicensed Then
+				LicensedToLabel.Text = myLicense.GetSetting("Licensee")
+				LicenseNumberLabel.Text = myLicense.GetSetting("LicenseNumber")
+			Else
+				LicensedToLabel.Text = "Single user license"
+				LicenseNumberLabel.Text = ""
+			End If
+			DatabaseLocationLabel.Text = mySettings.GetSetting("DatabasePath")
+			UpgradeLabel.Text = BuildWebMessage()
+			If UpgradeLabel.Text.Length < 1 Then UpgradeLink.Visible = False
+
+			HelpTabControl_ActiveTabChanged(HelpTabControl, Nothing)
+			If gSplashScreen IsNot Nothing Then gSplashScreen.Hide()
+		Catch ex As Exception
+			PostErrorLog("M936", "Unable to open the main form: " & ex.Message, "MainForm", "MainForm_Load")
+		End Try
+	End Sub
+
+	Private Sub MainForm_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+		EndTheProgram()
+	End Sub
 
 	' control local setting routines on main form
 	' workstation local security settings (per user instance)

@@ -14,6 +14,11 @@ Private components As System.ComponentModel.IContainer
 
 #Region " Windows Form Designer generated code "
 
+	Public Sub New()
+		MyBase.New()
+		InitializeComponent()
+	End Sub
+
 	''' <summary>
 	''' Every control field here is declared WithEvents, so handlers elsewhere in this partial class
 	''' can attach to it with a Handles clause. Renaming a field breaks every Handles clause that
