@@ -1,0 +1,121 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Mono.Data.Sqlite
+Imports Xunit
+
+' WinForms on Mono runs one form at a time here: every MARS test shares the program's globals.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' What the tests need around the program: a database made from MARS's own schema, the way in
+''' behind the licence check (as Login.DoTheResults does), and a user who answers dialogs.
+''' </summary>
+Friend Module Session
+
+    ''' <summary>A new database from mars.sql, alone in a new folder.</summary>
+    Function NewDatabase() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "mars-tests", Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim db As String = Path.Combine(folder, "marsdata.mdb")
+        Sql(db, File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "mars.sql")))
+        Return db
+    End Function
+
+    ''' <summary>Runs SQL on the database file directly, beside the program.</summary>
+    Function Sql(ByVal db As String, ByVal text As String) As Object
+        Using c As New SqliteConnection("Data Source=" & db)
+            c.Open()
+            Using cmd As SqliteCommand = c.CreateCommand()
+                cmd.CommandText = text
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Behind the licence check: the database in the settings, the user checked as Login does,
+    ''' and the main form created and shown as Login.DoTheResults does.
+    ''' </summary>
+    Function OpenMainForm(ByVal db As String, Optional ByVal user As String = "admin", Optional ByVal password As String = "") As MainForm
+        gMARSDirectory = Path.GetDirectoryName(db)
+        gUserSettingsFilename = Path.Combine(gMARSDirectory, "mars.ini")
+        gMergeDocumentsDirectory = Path.Combine(gMARSDirectory, "MergeDocuments")
+        gLicenseFilename = Path.Combine(gMARSDirectory, "License.ini")
+        GetUserSettings()
+        GetLicenseFile()
+        mySettings.SetSetting("DatabasePath", db)
+        Dim hash As String = ""
+        Assert.Equal("OK", theUser.CheckUserPassword(user, password, hash))
+        gMainForm = New MainForm
+        gMainForm.Show()
+        Application.DoEvents()
+        Return gMainForm
+    End Function
+
+    ''' <summary>Takes the form down without ending the test run (closing it ends the program).</summary>
+    Sub Dispose(ByVal form As Form)
+        form.Hide()
+        form.Dispose()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Raises a control's event the way a user's action does, e.g. Raise(button, "Click").</summary>
+    Sub Raise(ByVal control As Object, ByVal eventName As String, Optional ByVal e As EventArgs = Nothing)
+        Dim m As MethodInfo = control.GetType().GetMethod("On" & eventName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        m.Invoke(control, New Object() {If(e, EventArgs.Empty)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>A private member of the form, e.g. Field(form, "gLookupCount").</summary>
+    Function Field(ByVal form As Object, ByVal name As String) As Object
+        Dim t As Type = form.GetType()
+        Dim f As FieldInfo = t.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        If f IsNot Nothing Then Return f.GetValue(form)
+        Return t.GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(form, Nothing)
+    End Function
+
+    ''' <summary>Calls a private routine of the form, e.g. Invoke(form, "GetName", 3L).</summary>
+    Function Invoke(ByVal form As Object, ByVal name As String, ParamArray args() As Object) As Object
+        Return form.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(form, args)
+    End Function
+End Module
+
+''' <summary>
+''' Answers every message box while it lives, the way a user would: the given answer (OK when it is
+''' not one of the box's buttons is not a concern of the program), and keeps what each box said.
+''' </summary>
+Friend Class Dialogs
+    Implements IDisposable
+
+    Private WithEvents _Timer As New Timer With {.Interval = 50}
+    Public ReadOnly Seen As New List(Of String)
+    Public Answer As DialogResult
+
+    Public Sub New(Optional ByVal answer As DialogResult = DialogResult.OK)
+        Me.Answer = answer
+        _Timer.Start()
+    End Sub
+
+    Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _Timer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                Dim text As Object = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
+                Seen.Add(f.Text & ": " & CStr(text))
+                f.DialogResult = Answer
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Everything the boxes said, one line each.</summary>
+    Public ReadOnly Property Said As String
+        Get
+            Return String.Join(vbLf, Seen)
+        End Get
+    End Property
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _Timer.Stop()
+        _Timer.Dispose()
+    End Sub
+End Class
