@@ -377,6 +377,8 @@ Namespace Infragistics.Win.UltraWinEditors
 
         Protected Overrides Sub OnValidating(ByVal e As CancelEventArgs)
             MyBase.OnValidating(e)
+            ' Only a combo being left is checked; closing the form validates every control.
+            If Not ContainsFocus Then Return
             If SelectedIndex >= 0 AndAlso Text = _items(SelectedIndex).DisplayText Then Return
             For i As Integer = 0 To _items.Count - 1
                 If String.Equals(_items(i).DisplayText, Text, StringComparison.CurrentCultureIgnoreCase) Then

@@ -1399,6 +1399,8 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Protected Overrides Sub OnValidating(ByVal e As CancelEventArgs)
             MyBase.OnValidating(e)
+            ' Only a combo being left is checked; closing the form validates every control.
+            If Not ContainsFocus Then Return
             If SelectedIndex >= 0 AndAlso Text = GetItemText(SelectedItem) Then Return
             For i As Integer = 0 To Items.Count - 1
                 If String.Equals(GetItemText(Items(i)), Text, StringComparison.CurrentCultureIgnoreCase) Then

@@ -194,6 +194,8 @@ Namespace Infragistics.Win.UltraWinTabControl
             End Get
             Set(ByVal value As UltraTab)
                 If value IsNot Nothing AndAlso value.TabPage IsNot Nothing Then SelectedTab = value.TabPage
+                ' Without a handle the TabControl changes page without raising its event.
+                SyncActiveTab()
             End Set
         End Property
 
