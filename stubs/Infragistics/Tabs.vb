@@ -309,6 +309,20 @@ Namespace Infragistics.Win.UltraWinTabControl
             MoveSharedControls()
         End Sub
 
+        ''' <summary>
+        ''' The pages take the control's scaled size before their own controls are scaled: their
+        ''' layout waits until then, so anchored controls keep their distance from the page's edges.
+        ''' </summary>
+        Protected Overrides Sub ScaleCore(ByVal dx As Single, ByVal dy As Single)
+            For Each page As TabPage In TabPages
+                page.SuspendLayout()
+            Next
+            MyBase.ScaleCore(dx, dy)
+            For Each page As TabPage In TabPages
+                page.ResumeLayout()
+            Next
+        End Sub
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
