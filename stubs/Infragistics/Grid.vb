@@ -938,8 +938,9 @@ Namespace Infragistics.Win.UltraWinGrid
                         _view.Columns.Add(gc)
                         c.Attach(Me, gc)
                     Next
-                    If TypeOf dataSource Is DataSet Then _view.DataMember = table.TableName
+                    ' Source before member: Mono's grid, once it has a handle, drops the member when its source changes.
                     _view.DataSource = dataSource
+                    If TypeOf dataSource Is DataSet Then _view.DataMember = table.TableName
                 End If
             Finally
                 _binding = False
