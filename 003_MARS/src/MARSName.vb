@@ -386,6 +386,32 @@ Public Class MARSName
         Return NewID
     End Function
 
+    'delete a name record with its activity and notes; a TransferToID above 0 names the record
+    'that takes over the activity first
+    Public Function DeleteName(ByVal NameID As Long, ByVal TransferToID As Long) As Boolean
+        Dim cmd As OleDbCommand
+
+        conn.ConnectionString = MARSConnectionString
+        conn.Open()
+        Try
+            If TransferToID > 0 Then
+                cmd = New OleDbCommand("update Activity set NameKey = ? where NameKey = ?", conn)
+                cmd.Parameters.AddWithValue("@TransferToID", TransferToID)
+                cmd.Parameters.AddWithValue("@NameID", NameID)
+                cmd.ExecuteNonQuery()
+            End If
+
+            For Each theSQL As String In New String() {"delete from Activity where NameKey = ?", "delete from Notes where NameID = ?", "delete from [Name] where NameID = ?"}
+                cmd = New OleDbCommand(theSQL, conn)
+                cmd.Parameters.AddWithValue("@NameID", NameID)
+                cmd.ExecuteNonQuery()
+            Next
+            Return True
+        Finally
+            conn.Close()
+        End Try
+    End Function
+
     'search for a name given some characters -- do not place a wildcard at start or end
     Public Function SearchNames(ByVal theSQL As String) As DataSet
 

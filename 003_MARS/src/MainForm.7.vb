@@ -579,7 +579,7 @@ Partial Public Class MainForm
         If Me.UpgradeLabel.Text.Length < 1 Then Me.UpgradeLink.Visible = False
     End Sub
 
-    Private Sub MainForm_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub MainForm_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
 
         ' Esc reloads the current name or activity from storage, dropping unsaved edits on that
         ' tab. It does this only when a record is loaded (ID > 0); otherwise the key is not marked
@@ -597,18 +597,6 @@ Partial Public Class MainForm
             End If
         End If
 
-    End Sub
-
-    Private Sub InitializeName(ByVal NameID As Long)
-        ' Body: Name tab issue
-    End Sub
-
-    Private Sub GetName(ByVal NameID As Long)
-        ' Body: Name tab issue
-    End Sub
-
-    Private Sub UpdateName()
-        ' Body: Name tab issue
     End Sub
 
     Private Sub GetActivity(ByVal ActivityID As Long, ByVal Flag As Boolean)
