@@ -1398,17 +1398,28 @@ Namespace Infragistics.Win.UltraWinGrid
             CheckValueChanged()
         End Sub
 
+        ''' <summary>A combo being left has chosen the row its typed text names, as the control chooses it while the text is typed.</summary>
+        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            ChooseTypedRow()
+            MyBase.OnLeave(e)
+        End Sub
+
+        Private Function ChooseTypedRow() As Boolean
+            If SelectedIndex >= 0 AndAlso Text = GetItemText(SelectedItem) Then Return True
+            For i As Integer = 0 To Items.Count - 1
+                If String.Equals(GetItemText(Items(i)), Text, StringComparison.CurrentCultureIgnoreCase) Then
+                    SelectedIndex = i
+                    Return True
+                End If
+            Next
+            Return False
+        End Function
+
         Protected Overrides Sub OnValidating(ByVal e As CancelEventArgs)
             MyBase.OnValidating(e)
             ' Only a combo being left is checked; closing the form validates every control.
             If Not ContainsFocus Then Return
-            If SelectedIndex >= 0 AndAlso Text = GetItemText(SelectedItem) Then Return
-            For i As Integer = 0 To Items.Count - 1
-                If String.Equals(GetItemText(Items(i)), Text, StringComparison.CurrentCultureIgnoreCase) Then
-                    SelectedIndex = i
-                    Return
-                End If
-            Next
+            If ChooseTypedRow() Then Return
             If Not LimitToList Then Return
             ' Refused once already: the focus stays without asking again.
             If _refusedText IsNot Nothing AndAlso _refusedText = Text Then
