@@ -599,14 +599,6 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub GetActivity(ByVal ActivityID As Long, ByVal Flag As Boolean)
-        ' Body: Activity tab issue
-    End Sub
-
-    Private Sub UpdateActivity()
-        ' Body: Activity tab issue
-    End Sub
-
     Private Sub UpdateActivityGrid()
         ' Body: Setup tab issue
     End Sub

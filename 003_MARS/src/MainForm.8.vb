@@ -43,6 +43,7 @@ Partial Public Class MainForm
 			LoadParticipationCodes()
 			LoadAccounts()
 			LoadRelationships()
+			GetActivity(0, False)
 			ApplyUserSecurity()
 			ResetReportCombo()
 
