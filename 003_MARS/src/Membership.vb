@@ -136,7 +136,7 @@ Module Membership
         End If
 
         If dtActivityDate > dtMSEndingDate And gMainForm.theLocalSetting.RenewalStartsOnDay = 1 Then
-            dteRenewalEnd = MembershipEndDate(dtActivityDate)
+            dteRenewalEnd = MembershipEndDate(MembershipStartDate(dtActivityDate))
         End If
 
         If dtActivityDate <= dtMSEndingDate Then
