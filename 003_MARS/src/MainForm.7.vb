@@ -572,7 +572,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub LookupResultsLabel_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub LookupResultsLabel_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LookupResultsLabel.DoubleClick
         Utility.GetWebSettings("http://www.software.example/mars/mars.xml")
         Me.UpgradeLabel.Text = BuildWebMessage()
         ' With no message to show, the upgrade link is hidden.
