@@ -119,3 +119,38 @@ Friend Class Dialogs
         _Timer.Dispose()
     End Sub
 End Class
+
+''' <summary>
+''' Answers a file dialog of the program (e.g. form.SaveFileDialog1) while it lives, the way a user
+''' would: the next time it shows, the given file name is typed and Open/Save pressed.
+''' </summary>
+Friend Class FileDialogAnswer
+    Implements IDisposable
+
+    Private WithEvents _Timer As New Timer With {.Interval = 50}
+    Private ReadOnly _Dialog As FileDialog
+    Public FileName As String
+
+    Public Sub New(ByVal dialog As FileDialog, ByVal fileName As String)
+        _Dialog = dialog
+        Me.FileName = fileName
+        _Timer.Start()
+    End Sub
+
+    Private Function Part(ByVal name As String) As Object
+        Return GetType(FileDialog).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(_Dialog)
+    End Function
+
+    Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _Timer.Tick
+        Dim f As Form = CType(Part("form"), Form)
+        If f IsNot Nothing AndAlso f.Visible Then
+            CType(Part("fileNameComboBox"), ComboBox).Text = FileName
+            CType(Part("openSaveButton"), Button).PerformClick()
+        End If
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _Timer.Stop()
+        _Timer.Dispose()
+    End Sub
+End Class
