@@ -91,7 +91,7 @@ Partial Public Class MainForm
             sqlpop1.ScanControls(UltraTabPageControl1)
             sqlpop1.GenerateSQL()
             If sqlpop1.ErrNumber > 0 Then
-                PostErrorLog("M950", "Unable to build the lookup: " & sqlpop1.ErrDescription, "MainForm", "LookupButton")
+                PostErrorLog("M960", "Unable to build the lookup: " & sqlpop1.ErrDescription, "MainForm", "LookupButton")
                 Exit Sub
             End If
 
@@ -126,7 +126,7 @@ Partial Public Class MainForm
 
             ResetReportCombo()
         Catch ex As Exception
-            PostErrorLog("M951", "Unable to look up: " & ex.Message, "MainForm", "LookupButton")
+            PostErrorLog("M961", "Unable to look up: " & ex.Message, "MainForm", "LookupButton")
         End Try
     End Sub
 
@@ -160,7 +160,7 @@ Partial Public Class MainForm
             WriteDelimitedFile(SaveFileDialog1.FileName, ExportDS.Tables(0), Fields, 0)
             MsgBox("Export complete - exported " & ExportDS.Tables(0).Rows.Count & " records to " & SaveFileDialog1.FileName, MsgBoxStyle.Information, "Export")
         Catch ex As Exception
-            PostErrorLog("M952", "Unable to export the lookup results: " & ex.Message, "MainForm", "ExportButton")
+            PostErrorLog("M962", "Unable to export the lookup results: " & ex.Message, "MainForm", "ExportButton")
         End Try
     End Sub
 
@@ -192,7 +192,7 @@ Partial Public Class MainForm
             WriteDelimitedFile(Path.Combine(gMergeDataDirectory, "MergeData.txt"), MergeTable, Nothing, LabelNumber - 1)
             Process.Start(OpenFileDialog1.FileName)
         Catch ex As Exception
-            PostErrorLog("M953", "Unable to merge: " & ex.Message, "MainForm", "MergeRecords")
+            PostErrorLog("M963", "Unable to merge: " & ex.Message, "MainForm", "MergeRecords")
         End Try
     End Sub
 
@@ -280,7 +280,7 @@ Partial Public Class MainForm
 
             MsgBox("Email complete - sent " & Sent & " messages." & IIf(NotSent > 0, "  " & NotSent & " messages could not be sent: check the email settings on the Setup tab.", ""), MsgBoxStyle.Information, "Email")
         Catch ex As Exception
-            PostErrorLog("M954", "Unable to e-mail the lookup results: " & ex.Message, "MainForm", "LookupEmailButton")
+            PostErrorLog("M964", "Unable to e-mail the lookup results: " & ex.Message, "MainForm", "LookupEmailButton")
         End Try
     End Sub
 
@@ -318,7 +318,7 @@ Partial Public Class MainForm
             gReportMatchTable = False
             MsgBox("The lookup flag is now '" & Flag & "' on " & Updated & " activities.", MsgBoxStyle.Information, "Set Lookup Flag")
         Catch ex As Exception
-            PostErrorLog("M955", "Unable to set the lookup flag: " & ex.Message, "MainForm", "SetLookupFlag")
+            PostErrorLog("M965", "Unable to set the lookup flag: " & ex.Message, "MainForm", "SetLookupFlag")
         Finally
             conn.Close()
         End Try
