@@ -259,4 +259,15 @@ Partial Public Class MainForm
         ActivityNameDisplayBox.Text = ""
         MainTabControl.ActiveTab = MainTabControl.Tabs("Name")
     End Sub
+
+    ''' <summary>
+    ''' The open activity, saved, merged with its name (the Lookup tab's activity records) as the
+    ''' Lookup tab merges its results.
+    ''' </summary>
+    Private Sub MergeActivityButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MergeActivityButton.Click
+        If gActivityID = 0 Then Exit Sub
+        UpdateActivity()
+        Dim Found As New DataView(theActivity.NameActivityExpandedDS(Val(ActivityNameIDBox.Text)).Tables(0), "ActivityID = " & gActivityID, "", DataViewRowState.CurrentRows)
+        MergeRecords(Found.ToTable(), 1)
+    End Sub
 End Class

@@ -177,4 +177,11 @@ Partial Public Class MainForm
         theName.GetName(Val(MasterIDBox.Text))
         MasterNameBox.Text = Trim(theName.FirstName & " " & theName.LastName)
     End Sub
+
+    ''' <summary>The open name, saved, merged as the Lookup tab merges its results.</summary>
+    Private Sub MergeNameButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MergeNameButton.Click
+        If gNameID = 0 Then Exit Sub
+        UpdateName()
+        MergeRecords(myNameTable, Val(NameLabelNumberBox.Text))
+    End Sub
 End Class

@@ -366,4 +366,31 @@ Public Class ActivityTests
             Session.Dispose(form)
         End Try
     End Sub
+    ''' <summary>The open activity, saved, is the merge data with its name; its document opens.</summary>
+    <Fact>
+    Public Sub MergeThisActivity_WritesTheActivityWithItsName_AndOpensTheDocument()
+        Dim db As String = ActivityDatabase()
+        Using dialogs As New Dialogs
+            Dim form As MainForm = OpenActivityTab(db)
+            Try
+                gMergeDataDirectory = IO.Path.Combine(IO.Path.GetDirectoryName(db), "MergeData")
+                Lookup(form, "2")
+                form.CommentsBox.Text = "Paid"
+                Using New FileDialogAnswer(form.OpenFileDialog1, MergeDocument(db))
+                    Raise(form.MergeActivityButton, "Click")
+                End Using
+                Dim data() As String = IO.File.ReadAllLines(IO.Path.Combine(gMergeDataDirectory, "MergeData.txt"))
+                Assert.Equal(2, data.Length)
+                Dim fields As New List(Of String)(data(0).Split(ControlChars.Tab))
+                Dim values() As String = data(1).Split(ControlChars.Tab)
+                Assert.Equal("2", values(fields.IndexOf("ActivityID")))
+                Assert.Equal("Jones", values(fields.IndexOf("LastName")))
+                Assert.Equal("Paid", values(fields.IndexOf("Comments")))
+                Assert.True(DocumentOpened(db))
+                Assert.Equal("", dialogs.Said)
+            Finally
+                Session.Dispose(form)
+            End Try
+        End Using
+    End Sub
 End Class

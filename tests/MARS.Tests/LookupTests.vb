@@ -300,15 +300,11 @@ Public Class LookupTests
     Public Sub Merge_WritesTheMergeData_FromTheLabelNumber_AndOpensTheDocument()
         Dim db As String = LookupDatabase()
         Dim folder As String = Path.GetDirectoryName(db)
-        Dim opened As String = Path.Combine(folder, "opened.txt")
         Using dialogs As New Dialogs
             Dim form As MainForm = OpenMainForm(db)
             Try
                 gMergeDataDirectory = Path.Combine(folder, "MergeData")
-                Directory.CreateDirectory(gMergeDocumentsDirectory)
-                Dim document As String = Path.Combine(gMergeDocumentsDirectory, "Labels.sh")
-                File.WriteAllText(document, "#!/bin/sh" & vbLf & "echo ""$0"" > """ & opened & """" & vbLf)
-                Process.Start("chmod", "+x """ & document & """").WaitForExit()
+                Dim document As String = MergeDocument(db)
 
                 form.LookupCityBox.Text = "Boston"
                 Found(form)
@@ -323,11 +319,7 @@ Public Class LookupTests
                 Assert.Equal(data(1), data(2))
                 Assert.StartsWith("1" & vbTab, data(3))
                 Assert.StartsWith("2" & vbTab, data(4))
-                For i As Integer = 1 To 50
-                    If File.Exists(opened) Then Exit For
-                    Thread.Sleep(100)
-                Next
-                Assert.Equal(document, File.ReadAllText(opened).Trim())
+                Assert.True(DocumentOpened(db))
                 Assert.Equal("", dialogs.Said)
             Finally
                 Session.Dispose(form)

@@ -283,4 +283,31 @@ Public Class NameTests
             End Try
         End Using
     End Sub
+    ''' <summary>The open name, saved, is the merge data after the labels before its label number; its document opens.</summary>
+    <Fact>
+    Public Sub MergeThisName_WritesTheNameAfterTheSkippedLabels_AndOpensTheDocument()
+        Dim db As String = NamesDatabase()
+        Using dialogs As New Dialogs
+            Dim form As MainForm = OpenMainForm(db)
+            Try
+                gMergeDataDirectory = IO.Path.Combine(IO.Path.GetDirectoryName(db), "MergeData")
+                QuickLookup(form, "3")
+                form.CityBox.Text = "Salem"
+                form.NameLabelNumberBox.Text = "2"
+                Using New FileDialogAnswer(form.OpenFileDialog1, MergeDocument(db))
+                    Raise(form.MergeNameButton, "Click")
+                End Using
+                Dim data() As String = IO.File.ReadAllLines(IO.Path.Combine(gMergeDataDirectory, "MergeData.txt"))
+                Assert.Equal(3, data.Length)
+                Assert.StartsWith("NameID" & vbTab, data(0))
+                Assert.StartsWith("3" & vbTab, data(2))
+                Assert.Contains(vbTab & "Salem" & vbTab, data(2))
+                Assert.Equal("Salem", Sql(db, "select City from [Name] where NameID = 3"))
+                Assert.True(DocumentOpened(db))
+                Assert.Equal("", dialogs.Said)
+            Finally
+                Session.Dispose(form)
+            End Try
+        End Using
+    End Sub
 End Class

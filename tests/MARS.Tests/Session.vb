@@ -67,6 +67,28 @@ Friend Module Session
         Application.DoEvents()
     End Sub
 
+    ''' <summary>
+    ''' A merge document in the merge documents folder beside the database. The desktop cannot open
+    ''' a document here (Mono runs only programs), so the document is a script that notes its opening.
+    ''' </summary>
+    Function MergeDocument(ByVal db As String) As String
+        Directory.CreateDirectory(gMergeDocumentsDirectory)
+        Dim document As String = Path.Combine(gMergeDocumentsDirectory, "Labels.sh")
+        File.WriteAllText(document, "#!/bin/sh" & vbLf & "echo ""$0"" > """ & Path.Combine(Path.GetDirectoryName(db), "opened.txt") & """" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x """ & document & """").WaitForExit()
+        Return document
+    End Function
+
+    ''' <summary>Whether the merge document was opened (it notes so within a few seconds).</summary>
+    Function DocumentOpened(ByVal db As String) As Boolean
+        Dim opened As String = Path.Combine(Path.GetDirectoryName(db), "opened.txt")
+        For i As Integer = 1 To 50
+            If File.Exists(opened) AndAlso File.ReadAllText(opened).Trim() = Path.Combine(gMergeDocumentsDirectory, "Labels.sh") Then Return True
+            Threading.Thread.Sleep(100)
+        Next
+        Return False
+    End Function
+
     ''' <summary>A private member of the form, e.g. Field(form, "gLookupCount").</summary>
     Function Field(ByVal form As Object, ByVal name As String) As Object
         Dim t As Type = form.GetType()
