@@ -414,7 +414,7 @@ Namespace Infragistics.Win.UltraWinGrid
             If _changed IsNot Nothing Then _changed()
         End Sub
 
-        ''' <summary>Yes shows the new-row line at the bottom of the grid.</summary>
+        ''' <summary>Anything but No (Default too, as in Infragistics) lets the user add rows (the add box's button).</summary>
         Public Property AllowAddNew() As AllowAddNew
             Get
                 Return _allowAddNew
@@ -425,7 +425,7 @@ Namespace Infragistics.Win.UltraWinGrid
             End Set
         End Property
 
-        ''' <summary>True lets the user delete selected rows (Delete key).</summary>
+        ''' <summary>Anything but False (Default too) lets the user delete selected rows (Delete key).</summary>
         Public Property AllowDelete() As DefaultableBoolean
             Get
                 Return _allowDelete
@@ -948,8 +948,10 @@ Namespace Infragistics.Win.UltraWinGrid
             ApplyLayout()
             If _band IsNot Nothing Then
                 For Each c As UltraGridColumn In _band.Columns
+                    ' The rows keep their table's order (MARS selects them in it): sorting the bound view
+                    ' would move a row while its key is typed, which Mono's grid cannot follow.
                     If c.SortIndicator = SortIndicator.Ascending AndAlso c.GridColumn IsNot Nothing AndAlso c.GridColumn.DataPropertyName <> "" Then
-                        _view.Sort(c.GridColumn, ListSortDirection.Ascending)
+                        c.GridColumn.HeaderCell.SortGlyphDirection = SortOrder.Ascending
                     End If
                 Next
             End If
@@ -1042,9 +1044,9 @@ Namespace Infragistics.Win.UltraWinGrid
         Private Sub ApplyLayout()
             If _layout Is Nothing OrElse _binding Then Return
             Dim o As UltraGridOverride = _layout.Override
-            Dim canAdd As Boolean = o.AllowAddNew <> AllowAddNew.Default AndAlso o.AllowAddNew <> AllowAddNew.No
+            Dim canAdd As Boolean = o.AllowAddNew <> AllowAddNew.No
             _addBox.Visible = canAdd AndAlso Not _layout.AddNewBox.Hidden
-            _view.AllowUserToDeleteRows = o.AllowDelete = DefaultableBoolean.True
+            _view.AllowUserToDeleteRows = o.AllowDelete <> DefaultableBoolean.False
             _view.ReadOnly = o.AllowUpdate = DefaultableBoolean.False
             _addButton.Enabled = _view.DataSource IsNot Nothing
             Dim firstBand As UltraGridBand = If(_band, If(_layout.Bands.Count > 0, _layout.Bands(0), Nothing))

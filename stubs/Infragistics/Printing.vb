@@ -5,10 +5,56 @@
 Imports System.Collections.Generic
 Imports System.ComponentModel
 Imports System.Drawing
+Imports System.Drawing.Drawing2D
 Imports System.Drawing.Printing
 Imports System.Windows.Forms
 
 Namespace Infragistics.Win.Printing
+
+    ''' <summary>
+    ''' Draws one line of text in a box, cut to the box's width, as a filled outline of its letters: Mono's
+    ''' printer graphics place DrawString text at a scale of their own (points where the page counts
+    ''' hundredths of an inch), while outlines are placed like lines and boxes.
+    ''' </summary>
+    Friend Module PrintText
+        Friend Sub DrawText(ByVal g As Graphics, ByVal text As String, ByVal font As Font, ByVal box As RectangleF, ByVal align As StringAlignment)
+            Dim em As Single = font.SizeInPoints / 72 * UnitsPerInch(g)
+            Dim shown As String = text
+            Using path As New GraphicsPath
+                Do
+                    path.Reset()
+                    If shown <> "" Then path.AddString(shown, font.FontFamily, CInt(font.Style), em, PointF.Empty, StringFormat.GenericTypographic)
+                    If shown = "" OrElse path.GetBounds().Right <= box.Width Then Exit Do
+                    shown = shown.Substring(0, shown.Length - 1)
+                Loop
+                Dim width As Single = If(shown = "", 0, path.GetBounds().Right)
+                Dim height As Single = em * font.FontFamily.GetLineSpacing(font.Style) / font.FontFamily.GetEmHeight(font.Style)
+                Dim x As Single = If(align = StringAlignment.Near, box.Left, If(align = StringAlignment.Center, box.Left + (box.Width - width) / 2, box.Right - width))
+                Using place As New Matrix
+                    place.Translate(x, box.Top + (box.Height - height) / 2)
+                    path.Transform(place)
+                End Using
+                g.FillPath(Brushes.Black, path)
+            End Using
+        End Sub
+
+        Private Function UnitsPerInch(ByVal g As Graphics) As Single
+            Select Case g.PageUnit
+                Case GraphicsUnit.Display
+                    Return 100
+                Case GraphicsUnit.Point
+                    Return 72
+                Case GraphicsUnit.Inch
+                    Return 1
+                Case GraphicsUnit.Document
+                    Return 300
+                Case GraphicsUnit.Millimeter
+                    Return 25.4F
+                Case Else
+                    Return g.DpiY
+            End Select
+        End Function
+    End Module
 
     ''' <summary>A page's header, footer or page area: texts at the left, centre and right, and their look.</summary>
     Public Class PageSection
@@ -65,15 +111,13 @@ Namespace Infragistics.Win.Printing
             Dim aligns() As StringAlignment = {StringAlignment.Near, StringAlignment.Center, StringAlignment.Far}
             For i As Integer = 0 To 2
                 If texts(i) <> "" Then
-                    Using sf As New StringFormat With {.Alignment = aligns(i), .LineAlignment = StringAlignment.Center}
-                        g.DrawString(texts(i).Replace("[Page #]", _pageNumber.ToString()), font, Brushes.Black, area, sf)
-                    End Using
+                    DrawText(g, texts(i).Replace("[Page #]", _pageNumber.ToString()), font, area, aligns(i))
                 End If
             Next
         End Sub
     End Class
 
-    ''' <summary>The WinForms print preview dialog.</summary>
+    ''' <summary>The WinForms print preview dialog, whose print button prints the document.</summary>
     Public Class UltraPrintPreviewDialog
         Inherits PrintPreviewDialog
 
@@ -82,6 +126,29 @@ Namespace Infragistics.Win.Printing
 
         Public Sub New(ByVal container As IContainer)
             container.Add(Me)
+        End Sub
+
+        ''' <summary>Mono's dialog has a toolbar whose print button (tag 0) only writes a line; here it prints.</summary>
+        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+            MyBase.OnLoad(e)
+            For Each c As Control In Controls
+                Dim bar As ToolBar = TryCast(c, ToolBar)
+                If bar Is Nothing Then Continue For
+                RemoveHandler bar.ButtonClick, AddressOf ToolBarButtonClick
+                AddHandler bar.ButtonClick, AddressOf ToolBarButtonClick
+            Next
+        End Sub
+
+        Private Sub ToolBarButtonClick(ByVal sender As Object, ByVal e As ToolBarButtonClickEventArgs)
+            If Not (TypeOf e.Button.Tag Is Integer AndAlso CInt(e.Button.Tag) = 0 AndAlso Document IsNot Nothing) Then Return
+            ' The preview leaves its own controller on the document; printing needs the printer's.
+            Dim preview As PrintController = Document.PrintController
+            Document.PrintController = New StandardPrintController
+            Try
+                Document.Print()
+            Finally
+                Document.PrintController = preview
+            End Try
         End Sub
     End Class
 
@@ -154,16 +221,16 @@ Namespace Infragistics.Win.UltraWinGrid
             Next
             Dim scale As Single = If(total > m.Width, CSng(m.Width / total), 1.0F)
             Dim y As Single = m.Top
-            Using bold As New Font(font, FontStyle.Bold), sf As New StringFormat With {.Trimming = StringTrimming.EllipsisCharacter, .FormatFlags = StringFormatFlags.NoWrap, .LineAlignment = StringAlignment.Center}
+            Using bold As New Font(font, FontStyle.Bold)
                 Dim headers(_columns.Count - 1) As String
                 For i As Integer = 0 To _columns.Count - 1
                     headers(i) = _columns(i).HeaderText.Replace(vbCrLf, " ")
                 Next
                 g.FillRectangle(Brushes.LightGray, m.Left, y, total * scale, lineHeight)
-                DrawLine(g, headers, bold, sf, m.Left, y, lineHeight, scale)
+                DrawLine(g, headers, bold, m.Left, y, lineHeight, scale)
                 y += lineHeight
                 Do While _nextRow < _rows.Count AndAlso y + lineHeight <= m.Bottom
-                    DrawLine(g, _rows(_nextRow), font, sf, m.Left, y, lineHeight, scale)
+                    DrawLine(g, _rows(_nextRow), font, m.Left, y, lineHeight, scale)
                     y += lineHeight
                     _nextRow += 1
                 Loop
@@ -171,12 +238,12 @@ Namespace Infragistics.Win.UltraWinGrid
             e.HasMorePages = _nextRow < _rows.Count
         End Sub
 
-        Private Sub DrawLine(ByVal g As Graphics, ByVal texts() As String, ByVal font As Font, ByVal sf As StringFormat, ByVal left As Single, ByVal y As Single, ByVal height As Single, ByVal scale As Single)
+        Private Sub DrawLine(ByVal g As Graphics, ByVal texts() As String, ByVal font As Font, ByVal left As Single, ByVal y As Single, ByVal height As Single, ByVal scale As Single)
             Dim x As Single = left
             For i As Integer = 0 To _columns.Count - 1
                 Dim w As Single = _columns(i).Width * scale
                 g.DrawRectangle(Pens.Gray, x, y, w, height)
-                g.DrawString(texts(i), font, Brushes.Black, New RectangleF(x + 2, y, w - 4, height), sf)
+                Printing.PrintText.DrawText(g, texts(i), font, New RectangleF(x + 2, y, w - 4, height), StringAlignment.Near)
                 x += w
             Next
         End Sub
