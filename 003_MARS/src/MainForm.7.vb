@@ -225,7 +225,80 @@ Partial Public Class MainForm
 
     End Sub
 
+    ''' <summary>
+    ''' Runs the task chosen in DatabaseTaskCombo. A new database (CR, and CL before this one's codes
+    ''' go into it) is the template beside the program, copied as Startup copies it on first run.
+    ''' </summary>
+    Private Sub DatabaseTaskButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DatabaseTaskButton.Click
+        Dim TaskFile As String
+
+        Try
+            Select Case DatabaseTaskCombo.Value
+                Case "CR", "CL"
+                    TaskFile = AskForTaskFile("Save the new MARS database as...", "MARS Database Files|*.mdb", "mdb")
+                    If TaskFile = "" Then Exit Sub
+                    File.Copy(Application.StartupPath & "\mars.md_", TaskFile, True)
+                    If DatabaseTaskCombo.Value = "CL" Then CloneCodes(TaskFile)
+                    MsgBox("The new MARS database is '" & TaskFile & "'.  You may log into it with a logon ID of 'admin' and a blank password.", MsgBoxStyle.Information, DatabaseTaskCombo.Text)
+                Case "BT"
+                    TaskFile = AskForTaskFile("Save the blank import template as...", "MARS Import Names File|*.txt", "txt")
+                    If TaskFile = "" Then Exit Sub
+                    ' The header line names the columns ImportNames takes; NameID it never reads.
+                    Dim Columns As New List(Of String)
+                    For Each Column As DataColumn In theName.ImportNamesDS.Tables(0).Columns
+                        If Column.ColumnName <> "NameID" Then Columns.Add(Column.ColumnName)
+                    Next
+                    File.WriteAllText(TaskFile, String.Join(vbTab, Columns.ToArray) & vbCrLf)
+                    MsgBox("The blank template is '" & TaskFile & "'.  Fill in one name per line, tab-delimited, then import it.", MsgBoxStyle.Information, DatabaseTaskCombo.Text)
+                Case "IN"
+                    ImportNames()
+                Case "EE"
+                    TaskFile = AskForTaskFile("Save the error log as...", "XML Files|*.xml", "xml")
+                    If TaskFile = "" Then Exit Sub
+                    File.WriteAllText(TaskFile, theErrorLog.GetErrorLogXML)
+                    MsgBox("The error log is exported to '" & TaskFile & "'.", MsgBoxStyle.Information, DatabaseTaskCombo.Text)
+                Case "BC"
+                    CompactTheDatabase()
+            End Select
+        Catch ex As Exception
+            PostErrorLog("M971", "Unable to do the database task: " & ex.Message, "MainForm", "DatabaseTaskButton")
+        End Try
+    End Sub
+
+    ''' <summary>The file the user names for a task's output, or "" when the dialog is cancelled.</summary>
+    Private Function AskForTaskFile(ByVal Title As String, ByVal Filter As String, ByVal Extension As String) As String
+        SaveFileDialog1.Title = Title
+        SaveFileDialog1.Filter = Filter
+        SaveFileDialog1.DefaultExt = Extension
+        SaveFileDialog1.FileName = ""
+        SaveFileDialog1.InitialDirectory = gMARSDirectory
+        If SaveFileDialog1.ShowDialog <> Windows.Forms.DialogResult.OK Then Return ""
+        Return SaveFileDialog1.FileName
+    End Function
+
+    ''' <summary>
+    ''' Copies this database's code tables into another database. The rows are read as new rows, so
+    ''' the other database's adapter inserts every one of them.
+    ''' </summary>
+    Private Sub CloneCodes(ByVal DatabaseFile As String)
+        For Each CodeTable As String In New String() {"CategoryType", "Category", "Participation", "AccountNumber", "Relationship"}
+            Dim Codes As New DataSet
+            Dim FromAdapter As New OleDbDataAdapter("select * from " & CodeTable, New OleDbConnection(MARSConnectionString))
+            FromAdapter.AcceptChangesDuringFill = False
+            FromAdapter.Fill(Codes, CodeTable)
+
+            Dim ToAdapter As New OleDbDataAdapter("select * from " & CodeTable, New OleDbConnection("Provider='Microsoft.Jet.OLEDB.4.0';Data Source='" & DatabaseFile & "';"))
+            ToAdapter.InsertCommand = New OleDbCommandBuilder(ToAdapter).GetInsertCommand
+            ToAdapter.Update(Codes, CodeTable)
+        Next
+    End Sub
+
     Private Sub LicenseNumberBox_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LicenseNumberBox.Leave, LicenseeBox.Leave
+
+        ' The licence file keeps the entry as typed; Startup checks it again at every start.
+        myLicense.SetSetting("Licensee", Me.LicenseeBox.Text)
+        myLicense.SetSetting("LicenseNumber", Me.LicenseNumberBox.Text)
+        SaveLicenseFile()
 
         ' Both conditions are required: the number must match the one computed from the licensee,
         ' and the licensee must be at least two characters. This handler runs when either box
@@ -307,6 +380,59 @@ Partial Public Class MainForm
     Private Sub LoadLicense()
         Me.LicenseeBox.Text = Utility.myLicense.GetSetting("Licensee")
         Me.LicenseNumberBox.Text = Utility.myLicense.GetSetting("LicenseNumber")
+    End Sub
+
+    ''' <summary>
+    ''' My Settings go back into the user settings that EndTheProgram saves, in the form
+    ''' LoadUserSettings reads them.
+    ''' </summary>
+    Private Sub UpdateUserSettings()
+        Try
+            mySettings.SetSetting("DefaultPrinter", gPrinterName & "")
+            mySettings.SetSetting("AutoLogon", gAutoLogon & "")
+            mySettings.SetSetting("EmailAuthentication", IIf(ServerCheckbox.Checked, "Y", "N"))
+            mySettings.SetSetting("SMTPServer", Me.SMTPServerBox.Text)
+            mySettings.SetSetting("EmailAddress", Me.MyEmailAddressBox.Text)
+            mySettings.SetSetting("EmailAccount", Me.EmailAccountNameBox.Text)
+            mySettings.SetSetting("EmailPassword", EncryptTheString(Me.EmailPasswordBox.Text, "<EMAIL_PASSWORD_KEY>"))
+            mySettings.SetSetting("MergeDirectory", gMergeDocumentsDirectory)
+        Catch ex As Exception
+            PostErrorLog("M970", "Unable to keep your settings: " & ex.Message, "MainForm", "UpdateUserSettings")
+        End Try
+    End Sub
+
+    Private Sub NamePrinterButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NamePrinterButton.Click
+        ' The printer chosen here is the one print screen uses.
+        If gPrinterName > "" Then PrintDialog1.PrinterSettings.PrinterName = gPrinterName
+        If PrintDialog1.ShowDialog() = DialogResult.OK Then gPrinterName = PrintDialog1.PrinterSettings.PrinterName
+    End Sub
+
+    ' The user grid's permission check columns, at the Permissions bit each stands for (Users.UserPermissions).
+    Private ReadOnly PermissionColumns() As String = {"", "LookupNames", "LookupAll", "NameView", "NameEdit", "ActivityView", "ActivityEdit", "Admin"}
+
+    Private Sub UserGrid_InitializeRow(ByVal sender As Object, ByVal e As InitializeRowEventArgs) Handles UserGrid.InitializeRow
+        For Bit As Integer = 1 To 7
+            e.Row.Cells(PermissionColumns(Bit)).Value = CBool(GetOption(Bit, e.Row.Cells("Permissions").Value))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A permission check sets or clears its bit of Permissions. A password is stored as its hash once
+    ''' the password and its confirmation match.
+    ''' </summary>
+    Private Sub UserGrid_AfterCellUpdate(ByVal sender As Object, ByVal e As CellEventArgs) Handles UserGrid.AfterCellUpdate
+        Dim theRow As UltraGridRow = e.Cell.Row
+        Dim Bit As Integer = Array.IndexOf(PermissionColumns, e.Cell.Column.Key)
+
+        If Bit > 0 Then
+            theRow.Cells("Permissions").Value = SetOption(Bit, e.Cell.Value, theRow.Cells("Permissions").Value)
+        ElseIf e.Cell.Column.Key = "Password" Or e.Cell.Column.Key = "ConfirmPassword" Then
+            If theRow.Cells("Password").Value & "" = theRow.Cells("ConfirmPassword").Value & "" Then
+                theRow.Cells("HashPassword").Value = HashThePassword(theRow.Cells("Password").Value & "")
+            ElseIf e.Cell.Column.Key = "ConfirmPassword" Then
+                MsgBox("The password and its confirmation do not match - the password is not changed.", MsgBoxStyle.Exclamation, "Confirm Password")
+            End If
+        End If
     End Sub
 
     Private Sub LoadActivityCodes()
@@ -488,20 +614,7 @@ Partial Public Class MainForm
                 ' SetupTabControl_ActiveTabChanged never fires here. The grid on the current
                 ' sub-tab is saved in this handler instead.
                 Case "Setup"
-                    Select Case SetupTabControl.ActiveTab.Key
-                        Case "Activity"
-                            UpdateActivityGrid()
-                        Case "ActivityTypes"
-                            UpdateActivityTypeGrid()
-                        Case "Participation"
-                            UpdateParticipationGrid()
-                        Case "Accounts"
-                            UpdateAccountGrid()
-                        Case "Relationships"
-                            UpdateRelationshipGrid()
-                        Case "Users"
-                            UpdateUserGrid()
-                    End Select
+                    UpdateSetupTab(SetupTabControl.ActiveTab.Key)
 
             End Select
         Catch ex As Exception
@@ -516,24 +629,33 @@ Partial Public Class MainForm
         Try
 
             If e.PreviousActiveTab Is Nothing Then Exit Sub
-            Select Case e.PreviousActiveTab.Key
-                Case "Activity"
-                    UpdateActivityGrid()
-                Case "ActivityTypes"
-                    UpdateActivityTypeGrid()
-                Case "Participation"
-                    UpdateParticipationGrid()
-                Case "Accounts"
-                    UpdateAccountGrid()
-                Case "Relationships"
-                    UpdateRelationshipGrid()
-                Case "Users"
-                    UpdateUserGrid()
-            End Select
+            UpdateSetupTab(e.PreviousActiveTab.Key)
         Catch ex As Exception
             PostErrorLog("M935", "Unable to update records after setup tab change: " & _
             ex.Message, "MainForm", "SetupTabControl")
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Saves the setup page being left: its grid, or the database settings its options changed.
+    ''' </summary>
+    Private Sub UpdateSetupTab(ByVal Key As String)
+        Select Case Key
+            Case "Activity"
+                UpdateActivityGrid()
+            Case "ActivityTypes"
+                UpdateActivityTypeGrid()
+            Case "Participation"
+                UpdateParticipationGrid()
+            Case "Accounts"
+                UpdateAccountGrid()
+            Case "Relationships"
+                UpdateRelationshipGrid()
+            Case "Users"
+                UpdateUserGrid()
+            Case "Membership", "Database"
+                theLocalSetting.UpdateLocalSetting()
+        End Select
     End Sub
 
     Private Sub AllowNull_ItemNotInList(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinEditors.ValidationErrorEventArgs) Handles ActivityLookupCombo.ItemNotInList, _
@@ -600,27 +722,44 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub UpdateActivityGrid()
-        ' Body: Setup tab issue
+        SetupActivityOnlyGrid.UpdateData()
+        theCategory.UpdateCategoryOnlyUpdateableDS()
+        theCategory.CategoryDS()
+        theCategory.MemberCategoryDS()
+        LoadActivityCodes()
     End Sub
 
     Private Sub UpdateActivityTypeGrid()
-        ' Body: Setup tab issue
+        SetupActivityTypeOnlyGrid.UpdateData()
+        theCategory.UpdateCategoryTypeOnlyUpdateableDS()
+        theCategory.CategoryDS()
+        LoadActivityCodes()
     End Sub
 
     Private Sub UpdateParticipationGrid()
-        ' Body: Setup tab issue
+        ParticipationGrid.UpdateData()
+        theParticipation.UpdateParticipation()
+        theParticipation.ParticipationDS()
+        LoadParticipationCodes()
     End Sub
 
     Private Sub UpdateAccountGrid()
-        ' Body: Setup tab issue
+        AccountGrid.UpdateData()
+        theAccount.UpdateAccount()
+        theAccount.AccountDS()
+        LoadAccounts()
     End Sub
 
     Private Sub UpdateRelationshipGrid()
-        ' Body: Setup tab issue
+        RelationshipGrid.UpdateData()
+        theRelationship.UpdateRelationship()
+        theRelationship.RelationshipDS()
+        LoadRelationships()
     End Sub
 
     Private Sub UpdateUserGrid()
-        ' Body: Setup tab issue
+        UserGrid.UpdateData()
+        theUser.UpdateUsers()
     End Sub
 
     Private Property gNameID As Long

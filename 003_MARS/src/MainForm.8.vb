@@ -37,6 +37,14 @@ Partial Public Class MainForm
 			RelationshipDS = theRelationship.RelationshipDS
 			UsersDS = theUser.UsersDS
 
+			' Each setup grid edits the DataSet its class's update method saves.
+			SetupActivityOnlyGrid.SetDataBinding(CategoryOnlyUpdateableDS, "CategoryTable")
+			SetupActivityTypeOnlyGrid.SetDataBinding(CategoryTypeOnlyUpdateableDS, "CategoryType")
+			ParticipationGrid.SetDataBinding(ParticipationUpdateableDS, "Participation")
+			AccountGrid.SetDataBinding(theAccount.AccountUpdateableDS, "Accounts")
+			RelationshipGrid.SetDataBinding(theRelationship.RelationshipUpdateableDS, "Relationships")
+			UserGrid.SetDataBinding(UsersDS, "Users")
+
 			LoadUserSettings()
 			LoadLicense()
 			LoadActivityCodes()
@@ -67,6 +75,9 @@ Partial Public Class MainForm
 	End Sub
 
 	Private Sub MainForm_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+		' Closing the form leaves the setup page it shows, as a tab change does.
+		If MainTabControl.ActiveTab.Key = "Setup" Then UpdateSetupTab(SetupTabControl.ActiveTab.Key)
+		UpdateUserSettings()
 		EndTheProgram()
 	End Sub
 
