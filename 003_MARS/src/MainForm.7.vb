@@ -261,7 +261,7 @@ Partial Public Class MainForm
                     CompactTheDatabase()
             End Select
         Catch ex As Exception
-            PostErrorLog("M971", "Unable to do the database task: " & ex.Message, "MainForm", "DatabaseTaskButton")
+            PostErrorLog("M981", "Unable to do the database task: " & ex.Message, "MainForm", "DatabaseTaskButton")
         End Try
     End Sub
 
@@ -397,7 +397,7 @@ Partial Public Class MainForm
             mySettings.SetSetting("EmailPassword", EncryptTheString(Me.EmailPasswordBox.Text, "<EMAIL_PASSWORD_KEY>"))
             mySettings.SetSetting("MergeDirectory", gMergeDocumentsDirectory)
         Catch ex As Exception
-            PostErrorLog("M970", "Unable to keep your settings: " & ex.Message, "MainForm", "UpdateUserSettings")
+            PostErrorLog("M980", "Unable to keep your settings: " & ex.Message, "MainForm", "UpdateUserSettings")
         End Try
     End Sub
 
