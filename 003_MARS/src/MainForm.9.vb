@@ -180,21 +180,28 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub MergeRecords(ByVal MergeTable As DataTable, ByVal LabelNumber As Integer)
         Try
-            OpenFileDialog1.CheckFileExists = True
-            OpenFileDialog1.InitialDirectory = gMergeDocumentsDirectory
-            OpenFileDialog1.Multiselect = False
-            OpenFileDialog1.Filter = "Merge Documents|*.*"
-            OpenFileDialog1.FileName = ""
-            OpenFileDialog1.Title = "Select the merge document to open..."
-            If OpenFileDialog1.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
+            Dim Document As String = ChooseMergeDocument("Merge Documents|*.*", "Select the merge document to open...")
+            If Document = "" Then Exit Sub
 
             Directory.CreateDirectory(gMergeDataDirectory)
             WriteDelimitedFile(Path.Combine(gMergeDataDirectory, "MergeData.txt"), MergeTable, Nothing, LabelNumber - 1)
-            Process.Start(OpenFileDialog1.FileName)
+            Process.Start(Document)
         Catch ex As Exception
             PostErrorLog("M963", "Unable to merge: " & ex.Message, "MainForm", "MergeRecords")
         End Try
     End Sub
+
+    ''' <summary>A document the user chooses from the merge documents folder, or "" when cancelled.</summary>
+    Private Function ChooseMergeDocument(ByVal Filter As String, ByVal Title As String) As String
+        OpenFileDialog1.CheckFileExists = True
+        OpenFileDialog1.InitialDirectory = gMergeDocumentsDirectory
+        OpenFileDialog1.Multiselect = False
+        OpenFileDialog1.Filter = Filter
+        OpenFileDialog1.FileName = ""
+        OpenFileDialog1.Title = Title
+        If OpenFileDialog1.ShowDialog <> Windows.Forms.DialogResult.OK Then Return ""
+        Return OpenFileDialog1.FileName
+    End Function
 
     ''' <summary>
     ''' Writes the field names (every column when Fields is Nothing) on the first line, BlankRows
@@ -248,18 +255,13 @@ Partial Public Class MainForm
                 Exit Sub
             End If
 
-            OpenFileDialog1.CheckFileExists = True
-            OpenFileDialog1.InitialDirectory = gMergeDocumentsDirectory
-            OpenFileDialog1.Multiselect = False
-            OpenFileDialog1.Filter = "Email Message (text or HTML)|*.*"
-            OpenFileDialog1.FileName = ""
-            OpenFileDialog1.Title = "Select the message to e-mail..."
-            If OpenFileDialog1.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
+            Dim Message As String = ChooseMergeDocument("Email Message (text or HTML)|*.*", "Select the message to e-mail...")
+            If Message = "" Then Exit Sub
 
             If EmailAttachmentCheckbox.Checked Then
-                theAttachment = OpenFileDialog1.FileName
+                theAttachment = Message
             Else
-                theBody = File.ReadAllText(OpenFileDialog1.FileName)
+                theBody = File.ReadAllText(Message)
             End If
 
             LookupResultsLabel.Text = "Sending email, please wait..."
