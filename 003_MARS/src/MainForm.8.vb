@@ -65,7 +65,7 @@ Partial Public Class MainForm
 			End If
 			DatabaseLocationLabel.Text = mySettings.GetSetting("DatabasePath")
 			UpgradeLabel.Text = BuildWebMessage()
-			If UpgradeLabel.Text.Length < 1 Then UpgradeLink.Visible = False
+			If UpgradeLabel.Text.Length < 1 Then UpgradeLink.Visible = False : UpgradeLabel.Visible = False
 
 			HelpTabControl_ActiveTabChanged(HelpTabControl, Nothing)
 			If gSplashScreen IsNot Nothing Then gSplashScreen.Hide()

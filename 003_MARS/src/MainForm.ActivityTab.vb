@@ -198,6 +198,8 @@ Partial Public Class MainForm
         End If
         row("MembershipStatus") = "Active"
         theName.UpdateMembershipName()
+        ' The Name tab saves against the values it loaded: the name open there is loaded again.
+        If NameID = gNameID Then GetName(NameID)
     End Sub
 
     ''' <summary>

@@ -137,4 +137,4 @@ CREATE VIEW LastActivity AS
 -- The administrator Startup tells a new user about: blank password, every permission (bits 1 to 7).
 INSERT INTO Users (UserID, HashPassword, Permissions, UserOptions) VALUES ('admin', '', 254, 0);
 
-INSERT INTO LocalSetting VALUES ('', '', '', '', 0, 1, 1, 'Years', 1, '2', 31, 2, 204, 0, '');
+INSERT INTO LocalSetting VALUES ('', '', '', '', 0, 1, 1, 'Months', 12, '2', 31, 2, 204, 0, '');

@@ -169,7 +169,7 @@ Public Class ActivityTests
     End Function
 
     ''' <summary>
-    ''' With option 4 on and the new database's setup (start on the activity date, one year, ending
+    ''' With option 4 on and the new database's setup (start on the activity date, 12 months, ending
     ''' the day before, late renewal from the day after expiration): a new member joins and starts
     ''' on the activity date; a renewal runs on from the old expiration, late or early; a renewal
     ''' for a name never a member starts as new. An ordinary participation, or the option off, leaves it.
@@ -180,10 +180,16 @@ Public Class ActivityTests
         Using dialogs As New Dialogs
             Dim form As MainForm = OpenActivityTab(db)
             Try
+                Invoke(form, "InitializeName", 4L)
                 Raise(form.StartBatchButton, "Click")
                 Enter(form, "4", #3/10/2024#, "DUES", "NEW")
                 Raise(form.AddNewButton1, "Click")
                 Assert.Equal("Active|2024-03-10 00:00:00|2024-03-10 00:00:00|2025-03-09 00:00:00", Membership(db, 4))
+                ' The name open on the Name tab shows the update, and its next save goes through.
+                Assert.Equal(#3/9/2025#, form.ExpirationDateCombo.Value)
+                form.CityBox.Text = "Reno"
+                Invoke(form, "UpdateName")
+                Assert.Equal("Reno", Sql(db, "select City from [Name] where NameID = 4"))
 
                 Enter(form, "3", #1/15/2024#, "DUES", "REN")
                 Raise(form.AddNewButton1, "Click")

@@ -226,6 +226,8 @@ Public Class SetupTests
         Using New Dialogs
             Dim form As MainForm = OpenMainForm(db)
             Show(form, "Membership")
+            ' A new database computes the period the page shows in months.
+            Assert.Equal("12 Months", form.MembershipPeriodNumberBox.Text & " " & form.theLocalSetting.MembershipPeriodType)
             form.ExpireMembersDayDelayBox.Text = "45"
             form.MembershipStatusCheckbox.Checked = True
             form.MembershipStartsTypeOptionSet.Value = 2S

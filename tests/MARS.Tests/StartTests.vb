@@ -113,6 +113,8 @@ Public Class StartTests
                 Assert.True(form.NewNameButton.Enabled)
                 Assert.Equal(mySettings.GetSetting("DatabasePath"), form.DatabaseLocationLabel.Text)
                 Assert.Contains("3.19", form.MARSVersionLabel.Text)
+                ' With no upgrade message, its label does not cover the lookup results.
+                Assert.False(form.UpgradeLabel.Visible)
             Finally
                 Session.Dispose(form)
             End Try
