@@ -204,22 +204,24 @@ Namespace Infragistics.Win.UltraWinEditors
         End Sub
 
         ''' <summary>
-        ''' Items are as tall as the set's height shared among as many rows as fit; those that do
-        ''' not fit in a column go on to the next, so a low, wide set lays its items in a row.
+        ''' Items are as tall as the set's height shared among as many lines of text as fit; those
+        ''' that do not fit in a column go on to the next, so a set too low for two lines lays its
+        ''' items in a row. Each is as wide as its text and check circle.
         ''' </summary>
         Private Sub SizeItems()
             If Controls.Count = 0 Then Return
-            Dim textHeight As Integer = Math.Max(1, TextRenderer.MeasureText("Ag", Font).Height - 3)
+            Dim textHeight As Integer = Math.Max(1, TextRenderer.MeasureText("Ag", Font).Height)
             Dim rows As Integer = Math.Max(1, Math.Min(Controls.Count, ClientSize.Height \ textHeight))
             Dim h As Integer = Math.Max(textHeight, ClientSize.Height \ rows)
             For Each c As Control In Controls
-                c.Size = New Size(c.PreferredSize.Width, h)
+                c.Size = New Size(TextRenderer.MeasureText(c.Text, c.Font).Width + 20, h)
             Next
         End Sub
 
-        Protected Overrides Sub OnResize(ByVal eventargs As EventArgs)
-            MyBase.OnResize(eventargs)
+        ''' <summary>Items are sized again before each layout, so the form's scaling does not widen them.</summary>
+        Protected Overrides Sub OnLayout(ByVal levent As LayoutEventArgs)
             SizeItems()
+            MyBase.OnLayout(levent)
         End Sub
 
         Private Sub CheckIndex(ByVal index As Integer)
