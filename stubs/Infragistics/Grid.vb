@@ -1183,6 +1183,27 @@ Namespace Infragistics.Win.UltraWinGrid
             If IsCurrentCellDirty AndAlso TypeOf CurrentCell Is DataGridViewCheckBoxCell Then CommitEdit(DataGridViewDataErrorContexts.Commit)
         End Sub
 
+        Private _downCell As HitTestInfo = HitTestInfo.Nowhere
+        Private _downAt As Point
+
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            _downCell = HitTest(e.X, e.Y)
+            If _downCell.Type = DataGridViewHitTestType.Cell Then _downAt = GetCellDisplayRectangle(_downCell.ColumnIndex, _downCell.RowIndex, False).Location
+            MyBase.OnMouseDown(e)
+        End Sub
+
+        ''' <summary>
+        ''' A click stays on the cell the mouse went down on: going down on another row can scroll the
+        ''' grid to the cell, and Mono finds the clicked cell again under the pointer.
+        ''' </summary>
+        Protected Overrides Sub OnMouseClick(ByVal e As MouseEventArgs)
+            If _downCell.Type = DataGridViewHitTestType.Cell AndAlso _downCell.RowIndex < Rows.Count AndAlso _downCell.ColumnIndex < Columns.Count Then
+                Dim now As Rectangle = GetCellDisplayRectangle(_downCell.ColumnIndex, _downCell.RowIndex, False)
+                If Not now.IsEmpty Then e = New MouseEventArgs(e.Button, e.Clicks, e.X + now.X - _downAt.X, e.Y + now.Y - _downAt.Y, e.Delta)
+            End If
+            MyBase.OnMouseClick(e)
+        End Sub
+
         Protected Overrides Sub OnCellMouseUp(ByVal e As DataGridViewCellMouseEventArgs)
             MyBase.OnCellMouseUp(e)
             If TypeOf CurrentCell Is DataGridViewCheckBoxCell AndAlso IsCurrentCellInEditMode AndAlso Not Equals(CurrentCell.EditedFormattedValue, CurrentCell.FormattedValue) Then EndEdit()
