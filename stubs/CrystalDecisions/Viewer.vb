@@ -76,6 +76,7 @@ Namespace CrystalDecisions.Windows.Forms
         Private Sub AddReport(ByVal report As ReportDocument, ByVal isMain As Boolean)
             Dim title As New Label
             title.AutoSize = True
+            title.UseMnemonic = False
             title.Text = IO.Path.GetFileNameWithoutExtension(report.ResourceName)
             title.Font = New Font(Font.FontFamily, Font.Size * If(isMain, 1.5F, 1.2F), FontStyle.Bold)
             _Content.Controls.Add(title)
@@ -83,6 +84,7 @@ Namespace CrystalDecisions.Windows.Forms
             For Each field As FormulaFieldDefinition In report.DataDefinition.FormulaFields.Fields
                 Dim line As New Label
                 line.AutoSize = True
+                line.UseMnemonic = False
                 line.Text = field.Name & ": " & FormulaValue(field.Text)
                 _Content.Controls.Add(line)
             Next
@@ -108,6 +110,7 @@ Namespace CrystalDecisions.Windows.Forms
         Private Sub AddTable(ByVal table As DataTable)
             Dim caption As New Label
             caption.AutoSize = True
+            caption.UseMnemonic = False
             caption.Text = table.TableName & " (" & table.Rows.Count & " rows)"
             _Content.Controls.Add(caption)
 
@@ -118,7 +121,13 @@ Namespace CrystalDecisions.Windows.Forms
             grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.DisplayedCells
             grid.Height = Math.Min(grid.ColumnHeadersHeight + (table.Rows.Count + 1) * grid.RowTemplate.Height, 320)
             grid.DataSource = table
+            AddHandler grid.CellFormatting, AddressOf ShowAmpersands
             _Content.Controls.Add(grid)
+        End Sub
+
+        ''' <summary>Mono's grid reads "&" in a cell's text as a mnemonic; doubled, it shows as stored.</summary>
+        Private Shared Sub ShowAmpersands(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs)
+            If TypeOf e.Value Is String Then e.Value = CStr(e.Value).Replace("&", "&&")
         End Sub
 
         Private Sub FitWidths(ByVal sender As Object, ByVal e As EventArgs)
