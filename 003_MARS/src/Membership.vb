@@ -136,7 +136,7 @@ Module Membership
         End If
 
         If dtActivityDate > dtMSEndingDate And gMainForm.theLocalSetting.RenewalStartsOnDay = 1 Then
-            dteRenewalEnd = MembershipEndDate(MembershipStartDate(dtActivityDate))
+            dteRenewalEnd = MembershipEndDate(dtActivityDate)
         End If
 
         If dtActivityDate <= dtMSEndingDate Then

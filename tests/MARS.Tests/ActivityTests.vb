@@ -364,7 +364,7 @@ Public Class ActivityTests
             s.RenewalStartsOnDay = 1
             s.MembershipStartsOnDay = 1
             Assert.Equal(#3/1/2025#, RenewalStartDate(#12/31/2024#, #3/5/2025#, False))
-            Assert.Equal(#2/28/2026#, RenewalEndDate(#12/31/2024#, #3/5/2025#, False))
+            Assert.Equal(#3/4/2026#, RenewalEndDate(#12/31/2024#, #3/5/2025#, False))
             s.MembershipEndsType = "1"
             Assert.Equal(#12/31/2024#, RenewalStartDate(#12/31/2024#, #12/1/2024#, False))
             Assert.Equal(#12/31/2025#, RenewalEndDate(#12/31/2024#, #12/1/2024#, False))
