@@ -733,14 +733,11 @@ Namespace Infragistics.Win.UltraWinGrid
     Public Class InitializeRowEventArgs
         Inherits EventArgs
 
-        Friend Sub New(ByVal row As UltraGridRow, ByVal reInitialize As Boolean)
+        Friend Sub New(ByVal row As UltraGridRow)
             Me.Row = row
-            Me.ReInitialize = reInitialize
         End Sub
 
         Public ReadOnly Property Row() As UltraGridRow
-        ''' <summary>True when the row was initialized before and its data has changed.</summary>
-        Public ReadOnly Property ReInitialize() As Boolean
     End Class
 
     Public Class CellEventArgs
@@ -785,7 +782,7 @@ Namespace Infragistics.Win.UltraWinGrid
     ''' table columns the layout does not name are added after them (hidden when SetDataBinding is
     ''' told so). Override decides whether the user may add rows (the add box's button), delete them
     ''' (Delete key) and change them. Raises InitializeRow for each row shown, AfterCellUpdate when a
-    ''' cell's value changes, DoubleClickRow and ClickCellButton.
+    ''' cell's value changes, and DoubleClickRow.
     ''' </summary>
     Public Class UltraGrid
         Inherits UserControl
@@ -805,7 +802,6 @@ Namespace Infragistics.Win.UltraWinGrid
         Public Event InitializeRow As EventHandler(Of InitializeRowEventArgs)
         Public Event AfterCellUpdate As EventHandler(Of CellEventArgs)
         Public Event DoubleClickRow As EventHandler(Of DoubleClickRowEventArgs)
-        Public Event ClickCellButton As EventHandler(Of CellEventArgs)
 
         Public Sub New()
             _view = New GridView(Me)
@@ -865,26 +861,6 @@ Namespace Infragistics.Win.UltraWinGrid
             Get
                 Return New RowsCollection(Me)
             End Get
-        End Property
-
-        ''' <summary>The row holding the current cell, or Nothing.</summary>
-        Public Property ActiveRow() As UltraGridRow
-            Get
-                If _view.CurrentRow Is Nothing OrElse _view.CurrentRow.IsNewRow Then Return Nothing
-                Return New UltraGridRow(_view.CurrentRow, _band)
-            End Get
-            Set(ByVal value As UltraGridRow)
-                If value Is Nothing OrElse value.GridRow Is Nothing Then
-                    _view.CurrentCell = Nothing
-                    Return
-                End If
-                For Each cell As DataGridViewCell In value.GridRow.Cells
-                    If cell.Visible Then
-                        _view.CurrentCell = cell
-                        Return
-                    End If
-                Next
-            End Set
         End Property
 
         Friend ReadOnly Property DataRows() As List(Of UltraGridRow)
@@ -1008,7 +984,7 @@ Namespace Infragistics.Win.UltraWinGrid
             r.Tag = InitializedMark
             _initializing = True
             Try
-                RaiseEvent InitializeRow(Me, New InitializeRowEventArgs(New UltraGridRow(r, _band), False))
+                RaiseEvent InitializeRow(Me, New InitializeRowEventArgs(New UltraGridRow(r, _band)))
             Finally
                 _initializing = False
             End Try
@@ -1034,10 +1010,6 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Friend Sub RaiseDoubleClickRow(ByVal rowIndex As Integer)
             RaiseEvent DoubleClickRow(Me, New DoubleClickRowEventArgs(New UltraGridRow(_view.Rows(rowIndex), _band)))
-        End Sub
-
-        Friend Sub RaiseClickCellButton(ByVal rowIndex As Integer, ByVal columnIndex As Integer)
-            RaiseEvent ClickCellButton(Me, New CellEventArgs(New UltraGridCell(New UltraGridRow(_view.Rows(rowIndex), _band), _view.Columns(columnIndex).Name)))
         End Sub
 
         ''' <summary>Shows the layout's settings on the grid.</summary>
@@ -1228,11 +1200,6 @@ Namespace Infragistics.Win.UltraWinGrid
             TextRenderer.DrawText(e.Graphics, caption, If(f, e.CellStyle.Font), r, SystemColors.ControlText,
                 TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine)
             e.Handled = True
-        End Sub
-
-        Protected Overrides Sub OnCellContentClick(ByVal e As DataGridViewCellEventArgs)
-            MyBase.OnCellContentClick(e)
-            If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso TypeOf Columns(e.ColumnIndex) Is DataGridViewButtonColumn Then _owner.RaiseClickCellButton(e.RowIndex, e.ColumnIndex)
         End Sub
 
         ''' <summary>Password columns show stars; drop-down columns show their list's text.</summary>

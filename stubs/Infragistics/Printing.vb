@@ -39,20 +39,7 @@ Namespace Infragistics.Win.Printing
         End Sub
 
         Private Function UnitsPerInch(ByVal g As Graphics) As Single
-            Select Case g.PageUnit
-                Case GraphicsUnit.Display
-                    Return 100
-                Case GraphicsUnit.Point
-                    Return 72
-                Case GraphicsUnit.Inch
-                    Return 1
-                Case GraphicsUnit.Document
-                    Return 300
-                Case GraphicsUnit.Millimeter
-                    Return 25.4F
-                Case Else
-                    Return g.DpiY
-            End Select
+            Return If(g.PageUnit = GraphicsUnit.Display, 100, g.DpiY)
         End Function
     End Module
 

@@ -57,22 +57,14 @@ Namespace Infragistics.Win
     ''' <summary>An integer setting that may be left at its default.</summary>
     Public Structure DefaultableInteger
         Private ReadOnly _value As Integer
-        Private ReadOnly _isSet As Boolean
 
         Public Sub New(ByVal value As Integer)
             _value = value
-            _isSet = True
         End Sub
 
         Public ReadOnly Property Value() As Integer
             Get
                 Return _value
-            End Get
-        End Property
-
-        Public ReadOnly Property IsDefault() As Boolean
-            Get
-                Return Not _isSet
             End Get
         End Property
     End Structure
