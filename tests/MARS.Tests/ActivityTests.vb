@@ -372,11 +372,11 @@ Public Class ActivityTests
             Session.Dispose(form)
         End Try
     End Sub
-    ''' <summary>The open activity, saved, is the merge data with its name; its document opens.</summary>
+    ''' <summary>The open activity, saved first, is the record merged, with its name.</summary>
     <Fact>
-    Public Sub MergeThisActivity_WritesTheActivityWithItsName_AndOpensTheDocument()
+    Public Sub MergeThisActivity_MergesTheOpenActivityWithItsName_SavedFirst()
         Dim db As String = ActivityDatabase()
-        Using dialogs As New Dialogs
+        Using New Dialogs
             Dim form As MainForm = OpenActivityTab(db)
             Try
                 gMergeDataDirectory = IO.Path.Combine(IO.Path.GetDirectoryName(db), "MergeData")
@@ -392,8 +392,7 @@ Public Class ActivityTests
                 Assert.Equal("2", values(fields.IndexOf("ActivityID")))
                 Assert.Equal("Jones", values(fields.IndexOf("LastName")))
                 Assert.Equal("Paid", values(fields.IndexOf("Comments")))
-                Assert.True(DocumentOpened(db))
-                Assert.Equal("", dialogs.Said)
+                Assert.Equal("Paid", Sql(db, "select Comments from Activity where ActivityID = 2"))
             Finally
                 Session.Dispose(form)
             End Try

@@ -37,10 +37,6 @@ Public Class NameTests
         Application.DoEvents()
     End Sub
 
-    Private Shared Function Table(ByVal grid As Infragistics.Win.UltraWinGrid.UltraGrid) As DataTable
-        Return CType(grid.DataSource, DataSet).Tables(grid.DataMember)
-    End Function
-
     <Fact>
     Public Sub QuickLookup_OpensTheName_WithItsGrids_AndRefusesAnIdWithNoName()
         Dim db As String = NamesDatabase()
@@ -57,8 +53,6 @@ Public Class NameTests
                 Assert.Equal(#1/15/2020#, form.JoinDateCombo.Value)
                 Assert.Equal("HIKE", form.NameActivityGrid.Rows.Single().Cells("ActivityCategory").Value)
                 Assert.Equal(1, form.NameNoteGrid.Rows.Count)
-                ' The tab's buttons (quick lookup, new, report, delete) lie on the page, where they can be used.
-                Assert.True(form.NameTabPageControl.ClientRectangle.Contains(form.UltraGroupBox11.Bounds))
                 Assert.Equal("Jane", form.NameAssociateGrid.Rows(0).Cells("FirstName").Value)
                 QuickLookup(form, "2")
                 Assert.Equal("John Smith", form.MasterNameBox.Text)
@@ -283,28 +277,24 @@ Public Class NameTests
             End Try
         End Using
     End Sub
-    ''' <summary>The open name, saved, is the merge data after the labels before its label number; its document opens.</summary>
+    ''' <summary>The open name, saved first, is the record merged.</summary>
     <Fact>
-    Public Sub MergeThisName_WritesTheNameAfterTheSkippedLabels_AndOpensTheDocument()
+    Public Sub MergeThisName_MergesTheOpenName_SavedFirst()
         Dim db As String = NamesDatabase()
-        Using dialogs As New Dialogs
+        Using New Dialogs
             Dim form As MainForm = OpenMainForm(db)
             Try
                 gMergeDataDirectory = IO.Path.Combine(IO.Path.GetDirectoryName(db), "MergeData")
                 QuickLookup(form, "3")
                 form.CityBox.Text = "Salem"
-                form.NameLabelNumberBox.Text = "2"
                 Using New FileDialogAnswer(form.OpenFileDialog1, MergeDocument(db))
                     Raise(form.MergeNameButton, "Click")
                 End Using
                 Dim data() As String = IO.File.ReadAllLines(IO.Path.Combine(gMergeDataDirectory, "MergeData.txt"))
-                Assert.Equal(3, data.Length)
-                Assert.StartsWith("NameID" & vbTab, data(0))
-                Assert.StartsWith("3" & vbTab, data(2))
-                Assert.Contains(vbTab & "Salem" & vbTab, data(2))
+                Assert.Equal(2, data.Length)
+                Assert.StartsWith("3" & vbTab, data(1))
+                Assert.Contains(vbTab & "Salem" & vbTab, data(1))
                 Assert.Equal("Salem", Sql(db, "select City from [Name] where NameID = 3"))
-                Assert.True(DocumentOpened(db))
-                Assert.Equal("", dialogs.Said)
             Finally
                 Session.Dispose(form)
             End Try

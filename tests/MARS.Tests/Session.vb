@@ -53,6 +53,22 @@ Friend Module Session
         Return gMainForm
     End Function
 
+    ''' <summary>Closes the form inside the program's loop, as a user does; only EndTheProgram (Application.Exit) ends the loop.</summary>
+    Sub CloseTheProgram(ByVal form As MainForm)
+        Dim closer As New Timer With {.Interval = 100}
+        AddHandler closer.Tick, Sub()
+                                    closer.Stop()
+                                    form.Close()
+                                End Sub
+        closer.Start()
+        Application.Run()
+    End Sub
+
+    ''' <summary>The table a grid shows and edits.</summary>
+    Function Table(ByVal grid As Infragistics.Win.UltraWinGrid.UltraGrid) As DataTable
+        Return CType(grid.DataSource, DataSet).Tables(grid.DataMember)
+    End Function
+
     ''' <summary>Takes the form down without ending the test run (closing it ends the program).</summary>
     Sub Dispose(ByVal form As Form)
         form.Hide()

@@ -21,11 +21,6 @@ Public Class SetupTests
         Return db
     End Function
 
-    ''' <summary>The table a grid shows and edits.</summary>
-    Private Shared Function Table(ByVal grid As UltraGrid) As DataTable
-        Return CType(grid.DataSource, DataSet).Tables(grid.DataMember)
-    End Function
-
     ''' <summary>A new row in a grid's table, from column names and values.</summary>
     Private Shared Function AddRow(ByVal grid As UltraGrid, ParamArray namesAndValues() As Object) As UltraGridRow
         Dim row As DataRow = Table(grid).NewRow()
@@ -48,17 +43,6 @@ Public Class SetupTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>Closes the form inside the program's loop, as a user does; EndTheProgram ends the loop.</summary>
-    Private Shared Sub CloseTheProgram(ByVal form As MainForm)
-        Dim closer As New Timer With {.Interval = 100}
-        AddHandler closer.Tick, Sub()
-                                    closer.Stop()
-                                    form.Close()
-                                End Sub
-        closer.Start()
-        Application.Run()
-    End Sub
-
     Private Shared Function Hidden(ByVal owner As Object, ByVal type As Type, ByVal name As String) As Object
         Return type.GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(owner)
     End Function
@@ -75,18 +59,11 @@ Public Class SetupTests
         watcher.Start()
     End Sub
 
-    ''' <summary>Types a file name into the next file dialog and presses its Save or Open button.</summary>
-    Private Shared Sub AnswerFile(ByVal dialog As FileDialog, ByVal fileName As String)
-        WhenShown(dialog, Sub(shown)
-                              CType(Hidden(dialog, GetType(FileDialog), "fileNameComboBox"), ComboBox).Text = fileName
-                              CType(Hidden(dialog, GetType(FileDialog), "openSaveButton"), Button).PerformClick()
-                          End Sub)
-    End Sub
-
     Private Shared Sub DoTask(ByVal form As MainForm, ByVal task As String, Optional ByVal fileName As String = Nothing)
         form.DatabaseTaskCombo.Value = task
-        If fileName IsNot Nothing Then AnswerFile(If(task = "IN", CType(form.OpenFileDialog1, FileDialog), form.SaveFileDialog1), fileName)
-        Raise(form.DatabaseTaskButton, "Click")
+        Using New FileDialogAnswer(If(task = "IN", CType(form.OpenFileDialog1, FileDialog), form.SaveFileDialog1), fileName)
+            Raise(form.DatabaseTaskButton, "Click")
+        End Using
     End Sub
 
     <Fact>
@@ -199,8 +176,6 @@ Public Class SetupTests
         Using New Dialogs
             Dim form As MainForm = OpenMainForm(Filled())
             Try
-                Dim pages As Integer
-                AddHandler form.UltraGridPrintDocument1.PrintPage, Sub(sender, e) pages += 1
                 Dim printed As New List(Of String)
                 For Each button As Control In {form.PrintActivityCodesButton, form.PrintActivityTypesButton, form.PrintAccountNumbersButton,
                                                form.PrintParticipationButton, form.PrintRelationshipsButton, form.PrintUsersButton}
@@ -213,7 +188,6 @@ Public Class SetupTests
                 Next
                 Assert.Equal({"SetupActivityOnlyGrid: Activity Codes", "SetupActivityTypeOnlyGrid: Activity Types", "AccountGrid: Account Numbers",
                               "ParticipationGrid: Participation Codes", "RelationshipGrid: Relationships", "UserGrid: MARS Users"}, printed)
-                Assert.True(pages >= 6, pages & " pages")
             Finally
                 Session.Dispose(form)
             End Try

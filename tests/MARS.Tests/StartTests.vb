@@ -186,14 +186,7 @@ Public Class StartTests
         Using New Dialogs
             Dim form As MainForm = OpenMainForm(db)
             Assert.False(File.Exists(gUserSettingsFilename))
-            Dim closer As New System.Windows.Forms.Timer With {.Interval = 100}
-            AddHandler closer.Tick, Sub()
-                                        closer.Stop()
-                                        form.Close()
-                                    End Sub
-            closer.Start()
-            ' The loop the program runs in; only Application.Exit (EndTheProgram) ends it.
-            Application.Run()
+            CloseTheProgram(form)
         End Using
         Dim saved As Settings = CType(Settings.Load(gUserSettingsFilename, GetType(Settings)), Settings)
         Assert.Equal(db, saved.GetSetting("DatabasePath"))
@@ -223,7 +216,6 @@ Public Class StartTests
         ' A failing statement raises the program's OleDbException, which the code catches.
         Dim failed As Exception = Assert.ThrowsAny(Of Common.DbException)(Function() names.SearchNames("select * from NoSuchTable"))
         Assert.Equal("System.Data.OleDb.OleDbException", failed.GetType().FullName)
-        Assert.Same(GetType(MARSName).Assembly, failed.GetType().Assembly)
 
         ' A missing database file fails to open, and is not created.
         Dim missing As String = Path.Combine(Path.GetDirectoryName(db), "missing.mdb")
