@@ -379,13 +379,9 @@ Public Class ActivityTests
         Using New Dialogs
             Dim form As MainForm = OpenActivityTab(db)
             Try
-                gMergeDataDirectory = IO.Path.Combine(IO.Path.GetDirectoryName(db), "MergeData")
                 Lookup(form, "2")
                 form.CommentsBox.Text = "Paid"
-                Using New FileDialogAnswer(form.OpenFileDialog1, MergeDocument(db))
-                    Raise(form.MergeActivityButton, "Click")
-                End Using
-                Dim data() As String = IO.File.ReadAllLines(IO.Path.Combine(gMergeDataDirectory, "MergeData.txt"))
+                Dim data() As String = Merge(form, db, form.MergeActivityButton)
                 Assert.Equal(2, data.Length)
                 Dim fields As New List(Of String)(data(0).Split(ControlChars.Tab))
                 Dim values() As String = data(1).Split(ControlChars.Tab)

@@ -299,20 +299,13 @@ Public Class LookupTests
     <Fact>
     Public Sub Merge_WritesTheMergeData_FromTheLabelNumber_AndOpensTheDocument()
         Dim db As String = LookupDatabase()
-        Dim folder As String = Path.GetDirectoryName(db)
         Using dialogs As New Dialogs
             Dim form As MainForm = OpenMainForm(db)
             Try
-                gMergeDataDirectory = Path.Combine(folder, "MergeData")
-                Dim document As String = MergeDocument(db)
-
                 form.LookupCityBox.Text = "Boston"
                 Found(form)
                 form.LabelNumberBox.Text = "3"
-                Using New FileDialogAnswer(form.OpenFileDialog1, document)
-                    Raise(form.MergeButton, "Click")
-                End Using
-                Dim data() As String = File.ReadAllLines(Path.Combine(gMergeDataDirectory, "MergeData.txt"))
+                Dim data() As String = Merge(form, db, form.MergeButton)
                 Assert.Equal(5, data.Length)
                 Assert.StartsWith("NameID" & vbTab, data(0))
                 Assert.Equal(New String(ControlChars.Tab, data(0).Split(ControlChars.Tab).Length - 1), data(1))

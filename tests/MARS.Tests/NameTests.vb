@@ -284,13 +284,9 @@ Public Class NameTests
         Using New Dialogs
             Dim form As MainForm = OpenMainForm(db)
             Try
-                gMergeDataDirectory = IO.Path.Combine(IO.Path.GetDirectoryName(db), "MergeData")
                 QuickLookup(form, "3")
                 form.CityBox.Text = "Salem"
-                Using New FileDialogAnswer(form.OpenFileDialog1, MergeDocument(db))
-                    Raise(form.MergeNameButton, "Click")
-                End Using
-                Dim data() As String = IO.File.ReadAllLines(IO.Path.Combine(gMergeDataDirectory, "MergeData.txt"))
+                Dim data() As String = Merge(form, db, form.MergeNameButton)
                 Assert.Equal(2, data.Length)
                 Assert.StartsWith("3" & vbTab, data(1))
                 Assert.Contains(vbTab & "Salem" & vbTab, data(1))

@@ -95,6 +95,18 @@ Friend Module Session
         Return document
     End Function
 
+    ''' <summary>
+    ''' Merges through one of the form's merge buttons into a MergeData folder beside the database,
+    ''' choosing the merge document as a user does, and gives the merge data's lines.
+    ''' </summary>
+    Function Merge(ByVal form As MainForm, ByVal db As String, ByVal button As Object) As String()
+        gMergeDataDirectory = Path.Combine(Path.GetDirectoryName(db), "MergeData")
+        Using New FileDialogAnswer(form.OpenFileDialog1, MergeDocument(db))
+            Raise(button, "Click")
+        End Using
+        Return File.ReadAllLines(Path.Combine(gMergeDataDirectory, "MergeData.txt"))
+    End Function
+
     ''' <summary>Whether the merge document was opened (it notes so within a few seconds).</summary>
     Function DocumentOpened(ByVal db As String) As Boolean
         Dim opened As String = Path.Combine(Path.GetDirectoryName(db), "opened.txt")
