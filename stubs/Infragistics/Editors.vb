@@ -198,7 +198,6 @@ Namespace Infragistics.Win.UltraWinEditors
             Finally
                 _updating = False
             End Try
-            SizeItems()
             _checkedIndex = -1
             CheckIndex(_items.IndexOfValue(keep))
         End Sub
