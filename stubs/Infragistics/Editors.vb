@@ -330,7 +330,18 @@ Namespace Infragistics.Win.UltraWinEditors
         End Property
 
         Public Property ItemAppearance() As Appearance
+
+        ''' <summary>Typed text is completed from the items' text.</summary>
         Public Property AutoComplete() As Boolean
+            Get
+                Return AutoCompleteMode <> AutoCompleteMode.None
+            End Get
+            Set(ByVal value As Boolean)
+                AutoCompleteSource = AutoCompleteSource.ListItems
+                AutoCompleteMode = If(value, AutoCompleteMode.Append, AutoCompleteMode.None)
+            End Set
+        End Property
+
         Public Property HideSelection() As Boolean = True
 
         Public Property DropDownListWidth() As Integer

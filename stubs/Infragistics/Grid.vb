@@ -1202,7 +1202,21 @@ Namespace Infragistics.Win.UltraWinGrid
             e.Handled = True
         End Sub
 
-        ''' <summary>Password columns show stars; drop-down columns show their list's text.</summary>
+        Private _painting As Boolean
+
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            _painting = True
+            Try
+                MyBase.OnPaint(e)
+            Finally
+                _painting = False
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' Password columns show stars; drop-down columns show their list's text. Mono's grid reads "&" in the
+        ''' text it paints as a mnemonic, so there it is doubled to show as stored; an editor or a print gets it as stored.
+        ''' </summary>
         Protected Overrides Sub OnCellFormatting(ByVal e As DataGridViewCellFormattingEventArgs)
             MyBase.OnCellFormatting(e)
             If e.ColumnIndex < 0 Then Return
@@ -1217,6 +1231,7 @@ Namespace Infragistics.Win.UltraWinGrid
                 e.Value = If(shown, e.Value).ToString()
                 e.FormattingApplied = True
             End If
+            If _painting AndAlso TypeOf e.Value Is String Then e.Value = CStr(e.Value).Replace("&", "&&")
         End Sub
 
         Protected Overrides Sub OnEditingControlShowing(ByVal e As DataGridViewEditingControlShowingEventArgs)
