@@ -23,9 +23,10 @@ Public Class SerializableData
                 Directory.CreateDirectory(theDirectory)
             End If
 
-            Dim myStream As New FileStream(filename, FileMode.Create)
-            Me.Save(myStream)
-            myStream.Close()
+            Using myStream As New FileStream(filename, FileMode.Create)
+                Me.Save(myStream)
+            End Using
+            Save = True
         Catch ex As Exception
             PostErrorLog("SD101", "Unable to save file " & filename & ": " & ex.Message, "SerializableData", "SaveFile")
         End Try
@@ -44,9 +45,9 @@ Public Class SerializableData
         End If
 
         Try
-            Dim newfile As New FileStream(filename, FileMode.Open)
-            Load = Load(newfile, newType)
-            newfile.Close()
+            Using newfile As New FileStream(filename, FileMode.Open)
+                Load = Load(newfile, newType)
+            End Using
         Catch
             Return Activator.CreateInstance(newType)
         End Try
@@ -54,7 +55,7 @@ Public Class SerializableData
 
     Public Shared Function Load(ByVal url As String, ByVal newtype As Type, ByVal IsURL As Boolean) As Object
         If IsURL = False Then
-            Load(url, newtype)
+            Return Load(url, newtype)
         End If
 
         Try
@@ -62,19 +63,20 @@ Public Class SerializableData
             Dim myWebRequest As WebRequest = WebRequest.Create(url)
 
             ' Get the WebResponse object
-            Dim myWebResponse As WebResponse = myWebRequest.GetResponse()
+            Using myWebResponse As WebResponse = myWebRequest.GetResponse()
 
-            ' The WebResponse supplies us with a Stream, 
-            '   which is our information source
-            Dim streamResponse As Stream = myWebResponse.GetResponseStream()
+                ' The WebResponse supplies us with a Stream, 
+                '   which is our information source
+                Dim streamResponse As Stream = myWebResponse.GetResponseStream()
 
-            'And then just use our normal Load(Stream) routine
+                'And then just use our normal Load(Stream) routine
 
-            Dim loadResult As Object = Load(streamResponse, newtype)
+                Dim loadResult As Object = Load(streamResponse, newtype)
 
-            streamResponse.Close()
+                streamResponse.Close()
 
-            Return loadResult
+                Return loadResult
+            End Using
 
         Catch ex As Exception
             Return Activator.CreateInstance(newtype)
@@ -317,7 +319,7 @@ Module Utility
 
     Function MakeBatchID() As String
         MakeBatchID = Year(Now()) & "-" & Format(Now(), "MM") & "-" & Format(Now(), "dd") & "-" & _
-        Format(Now(), "hh") & "-" & Format(Now(), "mm")
+        Format(Now(), "HH") & "-" & Format(Now(), "mm")
     End Function
 
 
@@ -343,10 +345,10 @@ Module Utility
         Try
             If myWebSettings Is Nothing Then Exit Try
 
-            Select Case myWebSettings.GetSetting("CurrentVersion")
-                Case Is > "3.19"
+            Select Case New Version(myWebSettings.GetSetting("CurrentVersion"))
+                Case Is > New Version("3.19")
                     sMsg = myWebSettings.GetSetting("Description")
-                Case "3.19"
+                Case New Version("3.19")
                     sMsg = ""
                 Case Else
                     sMsg = ""
@@ -411,44 +413,45 @@ Module Utility
             Dim smtpAddress As String
             SendEmailAsynch = True
 
-            Dim myMail As Mail.MailMessage = New Mail.MailMessage
-            Dim myFromMailAddress As Mail.MailAddress = New Mail.MailAddress(gMainForm.MyEmailAddressBox.Text)
-            Dim myAttachment As Mail.Attachment
+            Using myMail As Mail.MailMessage = New Mail.MailMessage
+                Dim myFromMailAddress As Mail.MailAddress = New Mail.MailAddress(gMainForm.MyEmailAddressBox.Text)
+                Dim myAttachment As Mail.Attachment
 
-            myMail.From = myFromMailAddress
+                myMail.From = myFromMailAddress
 
-            Dim myToMailAddress As Mail.MailAddress = New Mail.MailAddress(theAddress, theName)
-            myMail.To.Add(myToMailAddress)
+                Dim myToMailAddress As Mail.MailAddress = New Mail.MailAddress(theAddress, theName)
+                myMail.To.Add(myToMailAddress)
 
-            myMail.Subject = gMainForm.SubjectBox.Text
-            myMail.Body = theBody
+                myMail.Subject = gMainForm.SubjectBox.Text
+                myMail.Body = theBody
 
-            If UCase(theBody).IndexOf("<HTML>") > -1 Then myMail.IsBodyHtml = True ' //if we detect html, then make it so
+                If UCase(theBody).IndexOf("<HTML>") > -1 Then myMail.IsBodyHtml = True ' //if we detect html, then make it so
 
-            If theAttachment.Length > 4 Then ' //attach the specific file
-                myAttachment = New Mail.Attachment(theAttachment)
+                If theAttachment.Length > 4 Then ' //attach the specific file
+                    myAttachment = New Mail.Attachment(theAttachment)
 
-                myMail.Attachments.Add(myAttachment)
-            End If
+                    myMail.Attachments.Add(myAttachment)
+                End If
 
-            myMail.DeliveryNotificationOptions = Mail.DeliveryNotificationOptions.OnFailure
+                myMail.DeliveryNotificationOptions = Mail.DeliveryNotificationOptions.OnFailure
 
-            Dim userState As Object
-            userState = myMail
+                Dim userState As Object
+                userState = myMail
 
-            smtpAddress = gMainForm.SMTPServerBox.Text
+                smtpAddress = gMainForm.SMTPServerBox.Text
 
-            Dim mySmtpClient As Mail.SmtpClient
-            mySmtpClient = New Mail.SmtpClient(smtpAddress)
+                Dim mySmtpClient As Mail.SmtpClient
+                mySmtpClient = New Mail.SmtpClient(smtpAddress)
 
-            If gMainForm.ServerCheckbox.Checked = True Then
-                Dim SMTPUserInfo As System.Net.NetworkCredential = New System.Net.NetworkCredential(gMainForm.EmailAccountNameBox.Text, gMainForm.EmailPasswordBox.Text)
+                If gMainForm.ServerCheckbox.Checked = True Then
+                    Dim SMTPUserInfo As System.Net.NetworkCredential = New System.Net.NetworkCredential(gMainForm.EmailAccountNameBox.Text, gMainForm.EmailPasswordBox.Text)
 
-                mySmtpClient.UseDefaultCredentials = False
-                mySmtpClient.Credentials = SMTPUserInfo
-            End If
+                    mySmtpClient.UseDefaultCredentials = False
+                    mySmtpClient.Credentials = SMTPUserInfo
+                End If
 
-            mySmtpClient.Send(myMail)
+                mySmtpClient.Send(myMail)
+            End Using
 
         Catch ex As Exception
             Return False
