@@ -89,8 +89,9 @@ Public Class Account
 
         Try
             ' Only rows added, changed or deleted since the fill are sent. A failure is logged
-            ' rather than raised.
+            ' rather than raised, and gives False.
             daUpdateable.Update(dsUpdateable.Tables("Accounts"))
+            Return True
         Catch ex As Exception
             PostErrorLog("ACCT101", "Unable to update Accounts: " & ex.Message, "Account", "UpdateAccount")
         End Try

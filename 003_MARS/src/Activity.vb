@@ -129,9 +129,9 @@ Public Class Activity
             ' calls must match the order of the placeholders in the SQL.
             .CommandText = "INSERT INTO Activity " & _
                             "(NameKey,  ActivityDate , ActivityCategory , Participation , " & _
-                            "[ActivityInformation], [Count] , Hours , " & _
+                            "[ActivityInformation], [Count] , Hours , Amount , " & _
                             "[LookupFlag] ) " & _
-                            "VALUES (@NameKey, @ActivityDate, @ActivityCategory, @Participation, @ActivityInformation, @Count, @Hours, @LookupFlag)"
+                            "VALUES (@NameKey, @ActivityDate, @ActivityCategory, @Participation, @ActivityInformation, @Count, @Hours, @Amount, @LookupFlag)"
 
             With .Parameters
                 .Add(New OleDbParameter("@NameKey", OleDbType.Integer, 8, "NameKey"))
@@ -141,6 +141,7 @@ Public Class Activity
                 .Add(New OleDbParameter("@ActivityInformation", OleDbType.VarChar, 255, "ActivityInformation"))
                 .Add(New OleDbParameter("@Count", OleDbType.Integer, 8, "Count"))
                 .Add(New OleDbParameter("@Hours", OleDbType.Double, 8, "Hours"))
+                .Add(New OleDbParameter("@Amount", OleDbType.Double, 8, "Amount"))
                 .Add(New OleDbParameter("@LookupFlag", OleDbType.VarChar, 1, "LookupFlag"))
             End With
         End With
@@ -148,7 +149,7 @@ Public Class Activity
         With cmUpdate
             .CommandText = "UPDATE [Activity] SET [ActivityDate] = @ActivityDate , " & _
                             "[ActivityCategory] = @ActivityCategory , [Participation] = @Participation , [ActivityInformation] = @ActivityInformation, " & _
-                            "[Count] = @Count , [Hours] = @Hours , [LookupFlag] = @LookupFlag  WHERE ActivityID =  @ActivityID "
+                            "[Count] = @Count , [Hours] = @Hours , [Amount] = @Amount , [LookupFlag] = @LookupFlag  WHERE ActivityID =  @ActivityID "
             With .Parameters
                 .Add(New OleDbParameter("@ActivityDate", OleDbType.Date, 4, "ActivityDate"))
                 .Add(New OleDbParameter("@ActivityCategory", OleDbType.VarChar, 10, "ActivityCategory"))
@@ -156,6 +157,7 @@ Public Class Activity
                 .Add(New OleDbParameter("@ActivityInformation", OleDbType.VarChar, 255, "ActivityInformation"))
                 .Add(New OleDbParameter("@Count", OleDbType.Integer, 8, "Count"))
                 .Add(New OleDbParameter("@Hours", OleDbType.Double, 8, "Hours"))
+                .Add(New OleDbParameter("@Amount", OleDbType.Double, 8, "Amount"))
                 .Add(New OleDbParameter("@LookupFlag", OleDbType.VarChar, 1, "LookupFlag"))
                 ' ActivityID is added last because its placeholder comes last, in the WHERE
                 ' clause.
@@ -293,6 +295,7 @@ Public Class Activity
                 If dsName.HasChanges Then
                     daName.Update(dsName.Tables("Activity"))
                 End If
+                UpdateNameActivity = True
             Catch ex As Exception
                 ' The adapter stops at the first failing row, so rows sent before it stay written.
                 ' The error is logged and not raised.
@@ -318,6 +321,7 @@ Public Class Activity
     Public Function UpdateOneActivity() As Boolean
         Try
             daOneActivity.Update(dsOneActivity.Tables("Activity"))
+            Return True
         Catch ex As Exception
             Utility.PostErrorLog("A102", "Unable to update activity record: " & ex.Message, "Activity", "UpdateOneActivity")
         End Try
@@ -334,20 +338,23 @@ Public Class Activity
         ' ExecuteNonQuery and ExecuteScalar need an open connection. Fill opens and closes it by
         ' itself.
         conn.Open()
-        sCommand = "insert into Activity ([Count], Hours, Amount, [LookupFlag]) values (1, 0, 0, 'Y')"
-        cmCommand = New OleDbCommand
-        cmCommand.Connection = conn
-        cmCommand.CommandText = sCommand
-        cmCommand.CommandType = CommandType.Text
-        cmCommand.ExecuteNonQuery()
+        Try
+            sCommand = "insert into Activity ([Count], Hours, Amount, [LookupFlag]) values (1, 0, 0, 'Y')"
+            cmCommand = New OleDbCommand
+            cmCommand.Connection = conn
+            cmCommand.CommandText = sCommand
+            cmCommand.CommandType = CommandType.Text
+            cmCommand.ExecuteNonQuery()
 
-        ''retrieve new activity id
-        sCommand = "Select @@IDENTITY"
-        ' Read on the same open connection before Close, since @@IDENTITY only reports inserts
-        ' made on this connection.
-        cmCommand.CommandText = sCommand
-        ActivityID = cmCommand.ExecuteScalar
-        conn.Close()
+            ''retrieve new activity id
+            sCommand = "Select @@IDENTITY"
+            ' Read on the same open connection before Close, since @@IDENTITY only reports inserts
+            ' made on this connection.
+            cmCommand.CommandText = sCommand
+            ActivityID = cmCommand.ExecuteScalar
+        Finally
+            conn.Close()
+        End Try
 
         Return ActivityID
     End Function
@@ -385,6 +392,7 @@ Public Class Activity
 		' Only OleDbException is caught here; any other exception reaches the caller.
 		Try
 			daEmpty.Update(dsEmpty.Tables("EmptyActivity"))
+			Return True
         Catch ex As OleDbException
             Utility.PostErrorLog("A103", "Unable to update activity: " & ex.Message, "Activity", "UpdateEmptyActivity")
 		End Try

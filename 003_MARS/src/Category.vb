@@ -149,6 +149,7 @@ Public Class Category
 
         Try
             daCategoryTypeOnlyUpdateable.Update(dsCategoryTypeOnlyUpdateable.Tables("CategoryType"))
+            Return True
         Catch ex As Exception
             Utility.PostErrorLog("C301", "Unable to update activity types: " & ex.Message,
                                  "Category", "UpdateCategoryTypeOnlyUpdateableDS")
@@ -191,6 +192,7 @@ Public Class Category
     Public Function UpdateCategoryOnlyUpdateableDS() As Boolean
         Try
             daCategoryOnlyUpdateable.Update(dsCategoryOnlyUpdateable.Tables("CategoryTable"))
+            Return True
         Catch ex As Exception
             Utility.PostErrorLog("C501", "Unable to update activity codes: " & ex.Message, "Category", "UpdateCategoryOnlyUpdateableDS")
         End Try

@@ -69,6 +69,7 @@ Public Class ErrorLog
         ' A failed insert is shown to the user in a message box, not raised to the caller.
         Try
             cmCommand.ExecuteNonQuery()
+            OK = True
         Catch ex As Exception
             MsgBox("Unable to update error log: " & ex.Message, MsgBoxStyle.Exclamation, "Update error")
         End Try

@@ -69,17 +69,18 @@ Public Class LocalSetting
                 Me.MembershipStartsOnDay = sqlcomputer("MembershipStartsOnDay")
                 Me.MembershipPeriodType = sqlcomputer("MembershipPeriodType") & ""
                 Me.MembershipPeriodNumber = sqlcomputer("MembershipPeriodNumber")
-                Me.MembershipEndsType = sqlcomputer("MembershipEndsType")
+                Me.MembershipEndsType = sqlcomputer("MembershipEndsType") & ""
                 Me.MembershipEndsOnDay = sqlcomputer("MembershipEndsOnDay")
                 Me.RenewalStartsOnDay = sqlcomputer("RenewalStartsOnDay")
                 Me.DatabaseVersion = sqlcomputer("DatabaseVersion")
                 Me.LocalOptions = sqlcomputer("LocalOptions")
-                Me.OrgName = sqlcomputer("OrgName")
-                sqlcomputer.Close()
+                Me.OrgName = sqlcomputer("OrgName") & ""
             End If
         Catch ex As Exception
             PostErrorLog("LS101", "Unable to retrieve database settings: " & ex.Message, "LocalSetting", "GetLocalSetting")
 
+        Finally
+            sqlcomputer.Close()
         End Try
 
         
@@ -121,6 +122,7 @@ Public Class LocalSetting
         sqlSmd.Parameters.AddWithValue("OrgName", Me.OrgName & "")
         Try
             sqlSmd.ExecuteNonQuery()
+            UpdateLocalSetting = True
         Catch ex As Exception
             PostErrorLog("LS102", "Unable to update database settings: " & ex.Message, "LocalSetting", "UpdateLocalSetting")
         End Try

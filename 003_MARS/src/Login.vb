@@ -26,7 +26,7 @@ Public Class Login
 
         OpenFileDialog1.ValidateNames = True
 
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
 
         DatabaseBox.Text = OpenFileDialog1.FileName
 

@@ -265,6 +265,7 @@ Public Class MARSName
 
         Try
             daAssoc.Update(dsAssoc.Tables("Associates"))
+            Return True
         Catch ex As OleDbException
             ' Failed rows keep their pending changes in dsAssoc, because the error is only
             ' logged.
@@ -281,6 +282,7 @@ Public Class MARSName
                 dsName.Tables("MARSName").Rows(0).Item("DateModified") = Now.Date
             End If
             daName.Update(dsName.Tables("MARSName"))
+            Return True
 
         Catch ex As OleDbException
             PostErrorLog("MN203", "Unable to update name: " & ex.Message, "MARSName", "UpdateName")
@@ -292,6 +294,7 @@ Public Class MARSName
 
         Try
             daMembershipName.Update(dsMembershipName.Tables("MARSName"))
+            Return True
 
         Catch ex As OleDbException
             PostErrorLog("MN301", "Unable to update membership name: " & ex.Message, "MARSName", "UpdateMemebershipName")
@@ -363,26 +366,27 @@ Public Class MARSName
         conn.ConnectionString = MARSConnectionString
 
         conn.Open()
+        Try
 
+            'create a name with current date set - that's the best we can do
+            'until they type something in
+            theSQL = "insert into Name (NameStatus, MasterNameID, [DateCreated]) values ('Active', 0, #" & Now.Date.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "#)"
 
-        'create a name with current date set - that's the best we can do
-        'until they type something in
-        theSQL = "insert into Name (NameStatus, MasterNameID, [DateCreated]) values ('Active', 0, #" & Now.Date & "#)"
+            cmd = New OleDbCommand()
+            cmd.Connection = conn
+            cmd.CommandText = theSQL
+            cmd.CommandType = CommandType.Text
 
-        cmd = New OleDbCommand()
-        cmd.Connection = conn
-        cmd.CommandText = theSQL
-        cmd.CommandType = CommandType.Text
-
-        'create the record
-        cmd.ExecuteNonQuery()
-        ' Read the identity on the still-open connection, right after the insert and before
-        ' conn.Close. A new connection would not see the value generated here.
-        theSQL = "Select @@IDENTITY"
-        cmd.CommandText = theSQL
-        NewID = cmd.ExecuteScalar
-
-        conn.Close()
+            'create the record
+            cmd.ExecuteNonQuery()
+            ' Read the identity on the still-open connection, right after the insert and before
+            ' conn.Close. A new connection would not see the value generated here.
+            theSQL = "Select @@IDENTITY"
+            cmd.CommandText = theSQL
+            NewID = cmd.ExecuteScalar
+        Finally
+            conn.Close()
+        End Try
         Return NewID
     End Function
 
@@ -462,9 +466,9 @@ Public Class MARSName
             da.Fill(theDataset, "AllRecords")
             ' The relation links each row of the caller's first table (ChildColumn) to its
             ' parent in AllRecords (ParentColumn). Tables(0) must be the caller's own table,
-            ' not the newly filled AllRecords. Adding the relation also creates constraints on
-            ' both tables.
-            theDataset.Relations.Add("MyRelation", theDataset.Tables("AllRecords").Columns(ParentColumn), theDataset.Tables(0).Columns(ChildColumn))
+            ' not the newly filled AllRecords. The relation creates no constraints, so a row
+            ' without a parent is skipped below rather than refused.
+            theDataset.Relations.Add("MyRelation", theDataset.Tables("AllRecords").Columns(ParentColumn), theDataset.Tables(0).Columns(ChildColumn), False)
 
             'dtDestination is, for example, a list of records in tblAlertssToTable where the Alert criteria is
             'potentially a match to recipient
@@ -483,9 +487,7 @@ Public Class MARSName
                 End If
             Next
             theDataset.Relations.Remove("MyRelation")
-            ' Removing the relation leaves its constraints in place. Both tables must be
-            ' cleared first, or removing AllRecords fails while the child table still
-            ' references it.
+            ' Any constraints left on either table are cleared before AllRecords is removed.
             theDataset.Tables("AllRecords").Constraints.Clear()
             theDataset.Tables(0).Constraints.Clear()
             ' The caller's DataSet is left with only the tables it had before the call.
@@ -591,10 +593,10 @@ Public Class MARSName
         Dim dr As OleDbDataReader
 
 
-        fn = Replace(FirstName, "'", "''")
-        ln = Replace(LastName, "'", "''")
-        sa = Replace(StreetAddress, "'", "''")
-        z = Replace(Zip, "'", "''")
+        fn = Replace(Microsoft.VisualBasic.Left(FirstName, 4), "'", "''")
+        ln = Replace(Microsoft.VisualBasic.Left(LastName, 4), "'", "''")
+        sa = Replace(Microsoft.VisualBasic.Left(StreetAddress, 4), "'", "''")
+        z = Replace(Microsoft.VisualBasic.Left(Zip, 5), "'", "''")
 
         ' Zip and last name are required for the check. Doubling quotes never changes whether
         ' a value is empty, so testing after escaping is equivalent.
@@ -607,7 +609,7 @@ Public Class MARSName
         ' Matches on the first 4 characters of first name, last name and street, and the first
         ' 5 of zip, so "Margaret" and "Margie" at "12 Oak St" compare equal on "Marg%" and "12
         ' O%". The nameid <> condition keeps the record from matching itself.
-        theSQL = "select * from [Name] where nameid <> " & NameID & " and [FirstName] like '" & Microsoft.VisualBasic.Left(fn, 4) & "%' and [LastName] like '" & Microsoft.VisualBasic.Left(ln, 4) & "%' and [StreetAddress] like '" & Microsoft.VisualBasic.Left(sa, 4) & "%' and zip like '" & Microsoft.VisualBasic.Left(z, 5) & "%' "
+        theSQL = "select * from [Name] where nameid <> " & NameID & " and [FirstName] like '" & fn & "%' and [LastName] like '" & ln & "%' and [StreetAddress] like '" & sa & "%' and zip like '" & z & "%' "
 
         conn.ConnectionString = MARSConnectionString
 
@@ -829,6 +831,7 @@ Public Class Notes
 
                 da.Update(ds.Tables("Notes"))
             End If
+            Return True
 
 
         Catch ex As Exception

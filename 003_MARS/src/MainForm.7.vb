@@ -64,7 +64,7 @@ Partial Public Class MainForm
             ' file's folder, and the section written there is what makes it split on tabs and take
             ' column names from the first line. The name matching below depends on those header
             ' names.
-            CreateSchemaINI(importFile)
+            If Not CreateSchemaINI(importFile) Then Exit Sub
 
             fInfo = New FileInfo(importFile)
             FilePath = fInfo.DirectoryName
@@ -85,6 +85,7 @@ Partial Public Class MainForm
 
             expDS = New DataSet
             dadapter.Fill(expDS, "ImportNames")
+            info.Close()
 
             ImportDS = theName.ImportNamesDS
 
@@ -189,7 +190,7 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub CreateSchemaINI(ByVal ImportFile As String)
+    Private Function CreateSchemaINI(ByVal ImportFile As String) As Boolean
         Dim NewFile As FileInfo
         Dim fs As FileStream
         Dim Filepath As String
@@ -203,12 +204,12 @@ Partial Public Class MainForm
 
         Try
             ' FileMode.Create replaces any schema.ini already in the import folder, including
-            ' sections for other files. If it can't be opened, the user is told and nothing is
-            ' written, but ImportNames still goes on to read the file.
+            ' sections for other files. If it can't be opened, the user is told, nothing is
+            ' written and False stops the import.
             fs = New FileStream(SchemaFileName, FileMode.Create)
         Catch
             MsgBox("Can't access '" & SchemaFileName & "' - it is probably being used by another program.  Close this file and then try again.", MsgBoxStyle.Exclamation, "File in Use")
-            Exit Sub
+            Exit Function
         End Try
         Dim sw As New StreamWriter(fs)
 
@@ -222,8 +223,9 @@ Partial Public Class MainForm
 
         sw.Close()
         fs.Close()
+        Return True
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Runs the task chosen in DatabaseTaskCombo. A new database (CR, and CL before this one's codes

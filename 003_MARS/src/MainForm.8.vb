@@ -376,6 +376,7 @@ Partial Public Class MainForm
 				NameNoteGrid.DisplayLayout.Override.AllowDelete = Infragistics.Win.DefaultableBoolean.True
 				NameNoteGrid.DisplayLayout.Override.AllowUpdate = Infragistics.Win.DefaultableBoolean.True
 				NameAssociateGrid.DisplayLayout.Override.AllowAddNew = AllowAddNew.Yes
+				NameAssociateGrid.DisplayLayout.Override.AllowDelete = Infragistics.Win.DefaultableBoolean.True
 				NameAssociateGrid.DisplayLayout.Override.AllowUpdate = Infragistics.Win.DefaultableBoolean.True
 				NameActivityGrid.DisplayLayout.Override.AllowAddNew = AllowAddNew.Yes
 				NameActivityGrid.DisplayLayout.Override.AllowDelete = Infragistics.Win.DefaultableBoolean.True

@@ -18,9 +18,9 @@ Module Membership
                 ' e.g. 10 Feb 2023 gives 28 Feb 2023.
                 dteHoldDate = DateSerial(Year(dteHoldDate), Month(dteHoldDate), lngLastDayOfMonth)
             Else
-                ' DateSerial rolls an overflowing day into the next month, e.g. day 30 in February
-                ' 2023 gives 2 Mar 2023.
-                dteHoldDate = DateSerial(Year(dteHoldDate), Month(dteHoldDate), gMainForm.theLocalSetting.MembershipStartsOnDay)
+                ' A day past the month's end gives its last day, e.g. day 30 in February 2023
+                ' gives 28 Feb 2023.
+                dteHoldDate = DateSerial(Year(dteHoldDate), Month(dteHoldDate), Math.Min(gMainForm.theLocalSetting.MembershipStartsOnDay, LastDayOfMonth(dteHoldDate, False)))
             End If
             dteReturnDate = dteHoldDate
         End If
@@ -136,7 +136,7 @@ Module Membership
         End If
 
         If dtActivityDate > dtMSEndingDate And gMainForm.theLocalSetting.RenewalStartsOnDay = 1 Then
-            dteRenewalEnd = MembershipEndDate(dtActivityDate)
+            dteRenewalEnd = MembershipEndDate(MembershipStartDate(dtActivityDate))
         End If
 
         If dtActivityDate <= dtMSEndingDate Then

@@ -63,8 +63,10 @@ Public Class Participation
 
     Function UpdateParticipation() As Boolean
         Try
-            ' Only rows changed since the last fill are sent. A failure is logged, not rethrown.
+            ' Only rows changed since the last fill are sent. A failure is logged, not rethrown,
+            ' and gives False.
             daUpdateable.Update(dsUpdateable.Tables("Participation"))
+            Return True
         Catch ex As Exception
             PostErrorLog("P101", "Unable to update participation codes: " & ex.Message, "Participation", "UpdateParticipation")
         End Try

@@ -62,8 +62,10 @@ Public Class Relationship
 
     Function UpdateRelationship() As Boolean
         Try
-            ' Only rows changed since the last fill are sent. A failure is logged, not rethrown.
+            ' Only rows changed since the last fill are sent. A failure is logged, not rethrown,
+            ' and gives False.
             daUpdateable.Update(dsUpdateable.Tables("Relationships"))
+            Return True
         Catch ex As Exception
             PostErrorLog("R101", "Unable to update Relationships: " & ex.Message, "Relationship", "UpdateRelationship")
         End Try

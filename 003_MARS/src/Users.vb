@@ -51,6 +51,7 @@ Public Class Users
 
     Function UpdateUsers() As Boolean
         da.Update(ds.Tables("Users"))
+        Return True
     End Function
 
     ''' <summary>

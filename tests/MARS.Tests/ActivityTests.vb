@@ -337,7 +337,7 @@ Public Class ActivityTests
             s.MembershipStartsOnDay = 1
             Assert.Equal(#3/1/2024#, MembershipStartDate(#3/17/2024#))
             s.MembershipStartsOnDay = 30
-            Assert.Equal(#3/2/2023#, MembershipStartDate(#2/10/2023#))
+            Assert.Equal(#2/28/2023#, MembershipStartDate(#2/10/2023#))
             s.MembershipStartsOnDay = 31
             Assert.Equal(#2/28/2023#, MembershipStartDate(#2/10/2023#))
 
@@ -364,7 +364,7 @@ Public Class ActivityTests
             s.RenewalStartsOnDay = 1
             s.MembershipStartsOnDay = 1
             Assert.Equal(#3/1/2025#, RenewalStartDate(#12/31/2024#, #3/5/2025#, False))
-            Assert.Equal(#3/4/2026#, RenewalEndDate(#12/31/2024#, #3/5/2025#, False))
+            Assert.Equal(#2/28/2026#, RenewalEndDate(#12/31/2024#, #3/5/2025#, False))
             s.MembershipEndsType = "1"
             Assert.Equal(#12/31/2024#, RenewalStartDate(#12/31/2024#, #12/1/2024#, False))
             Assert.Equal(#12/31/2025#, RenewalEndDate(#12/31/2024#, #12/1/2024#, False))

@@ -172,7 +172,8 @@ End Class
 
 ''' <summary>
 ''' Answers a file dialog of the program (e.g. form.SaveFileDialog1) while it lives, the way a user
-''' would: the next time it shows, the given file name is typed and Open/Save pressed.
+''' would: the next time it shows, the given file name is typed and Open/Save pressed (Cancel for
+''' no file name).
 ''' </summary>
 Friend Class FileDialogAnswer
     Implements IDisposable
@@ -194,6 +195,7 @@ Friend Class FileDialogAnswer
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _Timer.Tick
         Dim f As Form = CType(Part("form"), Form)
         If f IsNot Nothing AndAlso f.Visible Then
+            If FileName Is Nothing Then CType(Part("cancelButton"), Button).PerformClick() : Return
             CType(Part("fileNameComboBox"), ComboBox).Text = FileName
             CType(Part("openSaveButton"), Button).PerformClick()
         End If

@@ -421,9 +421,16 @@ Public Class SetupTests
                                  String.Join(vbTab, "Inactive", "Evans", "98", "", "Eli", "Eli E.", "10") & vbCrLf)
         Dim firstNames As String = Path.Combine(folder, "first.txt")
         File.WriteAllText(firstNames, "NameStatus" & vbTab & "FirstName" & vbCrLf & "Active" & vbTab & "Fay" & vbCrLf)
-        Using New Dialogs
+        ' A folder whose schema.ini can't be written imports nothing.
+        Dim blocked As String = Path.Combine(Path.GetDirectoryName(db), "blocked")
+        Directory.CreateDirectory(Path.Combine(blocked, "schema.ini"))
+        File.Copy(names, Path.Combine(blocked, "names.txt"))
+        Using dialogs As New Dialogs
             Dim form As MainForm = OpenMainForm(db)
             Try
+                DoTask(form, "IN", Path.Combine(blocked, "names.txt"))
+                Assert.StartsWith("File in Use: ", dialogs.Said)
+                Assert.Equal(0L, Sql(db, "select count(*) from [Name]"))
                 DoTask(form, "IN", names)
                 DoTask(form, "IN", firstNames)
             Finally

@@ -77,6 +77,16 @@ Public Class StartTests
         ' A stored hash (auto logon) that no longer matches gives the auto-logon message.
         hash = HashThePassword("old")
         Assert.Equal("Unable to auto-logon.  Enter your User ID and password.", theUser.CheckUserPassword("admin", "", hash))
+
+        ' Browse cancelled keeps the database path the login had, with no message.
+        Dim login As New Login
+        login.DatabaseBox.Text = db
+        Using dialogs As New Dialogs, answer As New FileDialogAnswer(login.OpenFileDialog1, Nothing)
+            Raise(login.BrowseButton, "Click")
+            Assert.Equal(db, login.DatabaseBox.Text)
+            Assert.Equal("", dialogs.Said)
+        End Using
+        Session.Dispose(login)
     End Sub
 
     Private Shared Function CodedDatabase() As String
@@ -111,6 +121,7 @@ Public Class StartTests
                 Next
                 Assert.True(form.SetupTabControl.Tabs("Users").Enabled)
                 Assert.True(form.NewNameButton.Enabled)
+                Assert.Equal(Infragistics.Win.DefaultableBoolean.True, form.NameAssociateGrid.DisplayLayout.Override.AllowDelete)
                 Assert.Equal(mySettings.GetSetting("DatabasePath"), form.DatabaseLocationLabel.Text)
                 Assert.Contains("3.19", form.MARSVersionLabel.Text)
                 ' With no upgrade message, its label does not cover the lookup results.
@@ -216,6 +227,30 @@ Public Class StartTests
         ' A failing statement raises the program's OleDbException, which the code catches.
         Dim failed As Exception = Assert.ThrowsAny(Of Common.DbException)(Function() names.SearchNames("select * from NoSuchTable"))
         Assert.Equal("System.Data.OleDb.OleDbException", failed.GetType().FullName)
+
+        ' A found name no longer on file is left out of the records matched to the lookup.
+        Dim found As DataSet = names.SearchNames("select NameID as ID from [Name]")
+        Sql(db, "delete from [Name] where NameID = " & first)
+        Assert.Equal(second, CLng(names.GetMatchingSearchRecordsDS(found, "select * from [Name]", "NameID", "ID", "Name").Tables("Name").Rows.Cast(Of DataRow)().Single()("NameID")))
+
+        ' With no settings row, reading them leaves the connection free for the next read.
+        Sql(db, "delete from LocalSetting")
+        Dim settings As New LocalSetting
+        settings.GetLocalSetting()
+        settings.GetLocalSetting()
+
+        ' A code table's save says whether it was saved; a code whose key is already on file is refused.
+        Using New Dialogs
+            Dim accounts As New Account, participations As New Participation, relationships As New Relationship
+            For i As Integer = 1 To 2
+                accounts.AccountUpdateableDS().Tables(0).Rows.Add("100", "Dues")
+                participations.ParticipationUpdateableDS().Tables(0).Rows.Add("ATT", "Attended", "", "A")
+                relationships.RelationshipUpdateableDS().Tables(0).Rows.Add("Spouse", "Spouse")
+                Assert.Equal(i = 1, accounts.UpdateAccount())
+                Assert.Equal(i = 1, participations.UpdateParticipation())
+                Assert.Equal(i = 1, relationships.UpdateRelationship())
+            Next
+        End Using
 
         ' A missing database file fails to open, and is not created.
         Dim missing As String = Path.Combine(Path.GetDirectoryName(db), "missing.mdb")
