@@ -156,17 +156,16 @@ Friend Class SearchControl
     End Property
     ''' <summary>
     ''' Default property, so an instance can be indexed directly as ctl(i). Reading fails before any
-    ''' item is set or past the last index set.
+    ''' item is set or past the highest index set.
     ''' </summary>
     Default Public Property SelectedItem(ByVal theIndex As Long) As Boolean
         Get
             SelectedItem = mySelectedArray(theIndex)
         End Get
         Set(ByVal Value As Boolean)
-            ' ReDim Preserve sizes the array to exactly theIndex + 1 elements. Setting a lower
-            ' index after a higher one truncates the higher items, so items must be set in
-            ' ascending order.
-            ReDim Preserve mySelectedArray(theIndex)
+            ' ReDim Preserve grows the array to theIndex + 1 elements only when it is shorter, so
+            ' setting a lower index after a higher one keeps the higher items.
+            If mySelectedArray Is Nothing OrElse theIndex > UBound(mySelectedArray) Then ReDim Preserve mySelectedArray(theIndex)
             mySelectedArray(theIndex) = Value
         End Set
     End Property
@@ -175,9 +174,8 @@ Friend Class SearchControl
             ValueItem = myValueArray(theIndex)
         End Get
         Set(ByVal Value As Long)
-            ' Same sizing rule as SelectedItem: set values in ascending index order, or later
-            ' items are lost.
-            ReDim Preserve myValueArray(theIndex)
+            ' Same sizing rule as SelectedItem: the array only grows.
+            If myValueArray Is Nothing OrElse theIndex > UBound(myValueArray) Then ReDim Preserve myValueArray(theIndex)
             myValueArray(theIndex) = Value
         End Set
     End Property
@@ -187,9 +185,8 @@ Friend Class SearchControl
             TextItem = myTextArray(theIndex)
         End Get
         Set(ByVal Value As String)
-            ' Same sizing rule as SelectedItem: set text in ascending index order, or later items
-            ' are lost.
-            ReDim Preserve myTextArray(theIndex)
+            ' Same sizing rule as SelectedItem: the array only grows.
+            If myTextArray Is Nothing OrElse theIndex > UBound(myTextArray) Then ReDim Preserve myTextArray(theIndex)
             myTextArray(theIndex) = Value
         End Set
     End Property
@@ -201,8 +198,8 @@ Friend Class SearchControl
             SelectedArray = mySelectedArray
         End Get
         Set(ByVal Value As Boolean())
-            ' Keeps the caller's array. A later SelectedItem set replaces it with a resized array,
-            ' after which the caller's copy no longer tracks this control.
+            ' Keeps the caller's array. A later SelectedItem set past its end replaces it with a
+            ' resized array, after which the caller's copy no longer tracks this control.
             mySelectedArray = Value
         End Set
     End Property

@@ -164,7 +164,7 @@ Module StringFunctions
         End If
 
         If intCount = LocateCount Then
-            pjLocateStringTokens = intLStart
+            pjLocateStringTokens = InStr(intLStart, strText, theLeftToken, vbTextCompare)
         Else
             pjLocateStringTokens = 0
         End If
@@ -352,6 +352,10 @@ Module StringFunctions
                 theEndPos = theStartPos + 1
                 theCurrentSingleChar = Mid(theString, theStartPos, 1)
                 theNextSingleChar = Mid(theString, theEndPos, 1)
+                ' Without delimiters a one-character name is already accepted by what follows it.
+                If theCurrentChar = "" And Not IsAlphaNumeric(theNextSingleChar) Then
+                    bReject = False
+                End If
                 ' Keep reading until the next character is not an identifier character and the
                 ' candidate has been accepted by a closing delimiter, a dot, a space or another
                 ' non-identifier character.

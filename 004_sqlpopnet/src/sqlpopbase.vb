@@ -423,7 +423,7 @@ Partial Friend Class sqlpopbase
                                 HoldWhere = HoldWhere & " AND "
                             End If
 
-                            HoldWhere = HoldWhere & mySQLPhrase
+                            HoldWhere = HoldWhere & "(" & mySQLPhrase & ")"
 
                             AltNeededTables = pjAppendArray(NeededTables, _
                             ExtractTables(mySQLPhrase, True))
@@ -473,7 +473,7 @@ Partial Friend Class sqlpopbase
                                 myNotWhere = myNotWhere & " AND "
                             End If
 
-                            myNotWhere = myNotWhere & mySQLPhrase
+                            myNotWhere = myNotWhere & "(" & mySQLPhrase & ")"
 
                             myOtherTableList = pjAppendArray(myOtherTables, _
                                                 ExtractTables(mySQLPhrase, True))
@@ -818,6 +818,7 @@ Partial Friend Class sqlpopbase
                     = True Then
                     If myBoolean = True Then
                         ScanControls(myControl)
+                        If HoldErrNumber > 0 Then Return HoldErrNumber
                     End If
                 End If
 

@@ -199,10 +199,39 @@ Public Class SqlpopTests
     Public Sub SecondPartHasItsOwnGateAndListToken()
         Dim pairTag As String = "sql TRUE Checked where [Name].[Member] = 1; FALSE Checked where [Name].[Member] = 0"
         Assert.Equal(" WHERE ([Name].[Member] = 1)", Generate(NewSqlpop(), Gate("MemberBox", True, pairTag)).SQLWhere)
-        Assert.Equal(" WHERE [Name].[Member] = 0", Generate(NewSqlpop(), Gate("MemberBox", False, pairTag)).SQLWhere)
+        Assert.Equal(" WHERE ([Name].[Member] = 0)", Generate(NewSqlpop(), Gate("MemberBox", False, pairTag)).SQLWhere)
 
         Dim pop As sqlpop = Generate(NewSqlpop(), StateList("sql order by [Name].[State]; where [Name].[State] = '@ANY Selected@'", 1))
-        Assert.Equal(" WHERE [Name].[State] = 'NH'", pop.SQLWhere)
+        Assert.Equal(" WHERE ([Name].[State] = 'NH')", pop.SQLWhere)
+    End Sub
+
+    ' A second part's OR stays inside its own parentheses when joined to the other conditions.
+    <Fact>
+    Public Sub SecondPartIsParenthesizedLikeTheFirst()
+        Dim pop As sqlpop = Generate(NewSqlpop(), Box("CityBox", "Boston", "sql where [Name].[City] = '@Text@'"),
+            StateList("sql order by [Name].[State]; where [Name].[State] = '@ANY Selected@'", 0, 1))
+        Assert.Equal(" WHERE ([Name].[City] = 'Boston') AND (([Name].[State] = 'MA') OR ([Name].[State] = 'NH'))", pop.SQLWhere)
+    End Sub
+
+    ' An error in a control inside a container stops the scan as it does at the top level.
+    <Fact>
+    Public Sub ErrorInANestedControlStopsTheScan()
+        Dim inner As New Panel With {.Name = "Inner"}
+        inner.Controls.Add(Box("", "x", "sql where [Name].[A] = 1"))
+        Dim pop As sqlpop = NewSqlpop()
+        Assert.Equal(508L, pop.ScanControls(FormWith(inner, Box("Columns", "", SelectName))))
+        pop.GenerateSQL()
+        Assert.Equal(508L, pop.ErrNumber)
+    End Sub
+
+    ' Without delimiters a one-character name ends where it ends: "2*Name.Qty" names table Name.
+    <Fact>
+    Public Sub OneCharacterNameWithoutDelimiters()
+        Dim pop As New sqlpop
+        pop.Clear()
+        pop.ScanControls(FormWith(Box("Columns", "", "sql select Name.NameID"), Box("QtyBox", "", "sql where Name.Total >= 2*Name.Qty")))
+        Assert.Equal(0L, pop.GenerateSQL())
+        Assert.Equal(" WHERE (Name.Total >= 2*Name.Qty)", pop.SQLWhere)
     End Sub
 
     ' Each error the code raises for a bad tag.
