@@ -129,9 +129,9 @@ Public Class Activity
             ' calls must match the order of the placeholders in the SQL.
             .CommandText = "INSERT INTO Activity " & _
                             "(NameKey,  ActivityDate , ActivityCategory , Participation , " & _
-                            "[ActivityInformation], [Count] , Hours , Amount , " & _
+                            "[ActivityInformation], [Count] , Hours , " & _
                             "[LookupFlag] ) " & _
-                            "VALUES (@NameKey, @ActivityDate, @ActivityCategory, @Participation, @ActivityInformation, @Count, @Hours, @Amount, @LookupFlag)"
+                            "VALUES (@NameKey, @ActivityDate, @ActivityCategory, @Participation, @ActivityInformation, @Count, @Hours, @LookupFlag)"
 
             With .Parameters
                 .Add(New OleDbParameter("@NameKey", OleDbType.Integer, 8, "NameKey"))
@@ -141,7 +141,6 @@ Public Class Activity
                 .Add(New OleDbParameter("@ActivityInformation", OleDbType.VarChar, 255, "ActivityInformation"))
                 .Add(New OleDbParameter("@Count", OleDbType.Integer, 8, "Count"))
                 .Add(New OleDbParameter("@Hours", OleDbType.Double, 8, "Hours"))
-                .Add(New OleDbParameter("@Amount", OleDbType.Double, 8, "Amount"))
                 .Add(New OleDbParameter("@LookupFlag", OleDbType.VarChar, 1, "LookupFlag"))
             End With
         End With
@@ -149,7 +148,7 @@ Public Class Activity
         With cmUpdate
             .CommandText = "UPDATE [Activity] SET [ActivityDate] = @ActivityDate , " & _
                             "[ActivityCategory] = @ActivityCategory , [Participation] = @Participation , [ActivityInformation] = @ActivityInformation, " & _
-                            "[Count] = @Count , [Hours] = @Hours , [Amount] = @Amount , [LookupFlag] = @LookupFlag  WHERE ActivityID =  @ActivityID "
+                            "[Count] = @Count , [Hours] = @Hours , [LookupFlag] = @LookupFlag  WHERE ActivityID =  @ActivityID "
             With .Parameters
                 .Add(New OleDbParameter("@ActivityDate", OleDbType.Date, 4, "ActivityDate"))
                 .Add(New OleDbParameter("@ActivityCategory", OleDbType.VarChar, 10, "ActivityCategory"))
@@ -157,7 +156,6 @@ Public Class Activity
                 .Add(New OleDbParameter("@ActivityInformation", OleDbType.VarChar, 255, "ActivityInformation"))
                 .Add(New OleDbParameter("@Count", OleDbType.Integer, 8, "Count"))
                 .Add(New OleDbParameter("@Hours", OleDbType.Double, 8, "Hours"))
-                .Add(New OleDbParameter("@Amount", OleDbType.Double, 8, "Amount"))
                 .Add(New OleDbParameter("@LookupFlag", OleDbType.VarChar, 1, "LookupFlag"))
                 ' ActivityID is added last because its placeholder comes last, in the WHERE
                 ' clause.

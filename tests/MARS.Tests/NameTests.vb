@@ -131,7 +131,7 @@ Public Class NameTests
             Try
                 form.MainTabControl.ActiveTab = form.MainTabControl.Tabs("Name")
                 QuickLookup(form, "3")
-                Table(form.NameActivityGrid).Rows.Add(Nothing, Nothing, #6/15/2024#, "HIKE", "ATT", Nothing, 1, 2, 12.5)
+                Table(form.NameActivityGrid).Rows.Add(Nothing, Nothing, #6/15/2024#, "HIKE", "ATT", Nothing, 1, 2)
                 Table(form.NameNoteGrid).Rows.Add(Nothing, Nothing, DBNull.Value, "Met at the hike")
                 Dim associate As DataRow = Table(form.NameAssociateGrid).NewRow()
                 associate("FirstName") = "Tom"
@@ -139,7 +139,7 @@ Public Class NameTests
                 Table(form.NameAssociateGrid).Rows.Add(associate)
                 LeaveTab(form)
                 Assert.Equal("", dialogs.Said)
-                Assert.Equal("2024-06-15 00:00:00|HIKE|ATT|12.5", Sql(db, "select ActivityDate || '|' || ActivityCategory || '|' || Participation || '|' || Amount from Activity where NameKey = 3"))
+                Assert.Equal("2024-06-15 00:00:00|HIKE|ATT", Sql(db, "select ActivityDate || '|' || ActivityCategory || '|' || Participation from Activity where NameKey = 3"))
                 Assert.Equal(1L, Sql(db, "select count(*) from Notes where NameID = 3 and PostedDate is not null"))
                 Assert.Equal("Spouse|3", Sql(db, "select MasterRelationship || '|' || MasterNameID from [Name] where FirstName = 'Tom'"))
                 Assert.Equal("HIKE", form.NameActivityGrid.Rows.Single().Cells("ActivityCategory").Value)
