@@ -242,6 +242,8 @@ Public Class MARSName
         'defaults the informal and formal greetings if the user has not supplied 
         'custom ones.
         For Each dr In dsAssoc.Tables("Associates").Rows
+            ' A deleted row is only sent as a delete; reading its fields would throw.
+            If dr.RowState = DataRowState.Deleted Then Continue For
             ' Testing IsDBNull first with OrElse keeps Length from being called on a DBNull. A
             ' greeting under 2 characters, such as "J", counts as missing and is rebuilt.
             If IsDBNull(dr.Item("InformalGreeting")) OrElse _

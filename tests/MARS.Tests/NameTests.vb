@@ -145,6 +145,11 @@ Public Class NameTests
                 Assert.Equal("HIKE", form.NameActivityGrid.Rows.Single().Cells("ActivityCategory").Value)
                 Assert.Equal("Met at the hike", form.NameNoteGrid.Rows(0).Cells("Notes").Value)
                 Assert.Equal("Tom", form.NameAssociateGrid.Rows(0).Cells("FirstName").Value)
+                ' An associate deleted from the grid is deleted with the rest of the save.
+                Table(form.NameAssociateGrid).Rows(0).Delete()
+                LeaveTab(form)
+                Assert.Equal("", dialogs.Said)
+                Assert.Equal(0L, Sql(db, "select count(*) from [Name] where FirstName = 'Tom'"))
             Finally
                 Session.Dispose(form)
             End Try
