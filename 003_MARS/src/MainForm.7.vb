@@ -79,13 +79,16 @@ Partial Public Class MainForm
             isql = "SELECT * FROM [" & FileName & "]"
 
             info = New OleDbConnection(PostAddress)
-            info.Open()
+            Try
+                info.Open()
 
-            dadapter = New OleDbDataAdapter(isql, info)
+                dadapter = New OleDbDataAdapter(isql, info)
 
-            expDS = New DataSet
-            dadapter.Fill(expDS, "ImportNames")
-            info.Close()
+                expDS = New DataSet
+                dadapter.Fill(expDS, "ImportNames")
+            Finally
+                info.Close()
+            End Try
 
             ImportDS = theName.ImportNamesDS
 
