@@ -66,7 +66,7 @@ Public Class Login
     End Sub
 
     Private Sub Login_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Text = "MARS 3.19 Login"
+        Me.Text = "MARS " & MARSVersion & " Login"
 
         DatabaseBox.Text = mySettings.GetSetting("DatabasePath")
         UserNameBox.Text = mySettings.GetSetting("UserID")

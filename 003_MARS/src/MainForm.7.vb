@@ -124,7 +124,7 @@ Partial Public Class MainForm
             If HonoricResult = 0 Or NameResult = 0 Then FirstNameDataUsed = False
             If Greeting = 0 Then GreetingDataUsed = False
 
-            Dim informalGreeting As Integer = Utility.GetOption(6, theLocalSetting.LocalOptions)
+            Dim informalGreeting As Integer = Utility.GetOption(LocalSetting.DatabaseOptions.doInformalSalutationHonLastName, theLocalSetting.LocalOptions)
 
             For Each CurrentRow In CurrentTable.Rows
                 NewRow = ImportDS.Tables(0).NewRow
@@ -416,7 +416,7 @@ Partial Public Class MainForm
     Private ReadOnly PermissionColumns() As String = {"", "LookupNames", "LookupAll", "NameView", "NameEdit", "ActivityView", "ActivityEdit", "Admin"}
 
     Private Sub UserGrid_InitializeRow(ByVal sender As Object, ByVal e As InitializeRowEventArgs) Handles UserGrid.InitializeRow
-        For Bit As Integer = 1 To 7
+        For Bit As Integer = 1 To Users.UserPermissions.upSetup
             e.Row.Cells(PermissionColumns(Bit)).Value = CBool(GetOption(Bit, e.Row.Cells("Permissions").Value))
         Next
     End Sub
@@ -711,7 +711,7 @@ Partial Public Class MainForm
         ' Esc reloads the current name or activity from storage, dropping unsaved edits on that
         ' tab. It does this only when a record is loaded (ID > 0); otherwise the key is not marked
         ' handled.
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = ChrW(Keys.Escape) Then
 
             If MainTabControl.ActiveTab.Key = "Name" And gNameID > 0 Then
                 GetName(gNameID)

@@ -98,9 +98,9 @@ Partial Public Class MainForm
 			' Option bits 3 to 6 of LocalOptions must match the positions the SetOption calls in
 			' the handlers below use. Changing a position in only one place splits the reads from
 			' the writes.
-			AllowAutoLogonCheckbox.CheckedValue = CBool(Utility.GetOption(5, theLocalSetting.LocalOptions))
-			MembershipStatusCheckbox.CheckedValue = CBool(Utility.GetOption(3, theLocalSetting.LocalOptions))
-			UpdateMembershipCheckbox.CheckedValue = CBool(Utility.GetOption(4, theLocalSetting.LocalOptions))
+			AllowAutoLogonCheckbox.CheckedValue = CBool(Utility.GetOption(LocalSetting.DatabaseOptions.doAllowAutoLogon, theLocalSetting.LocalOptions))
+			MembershipStatusCheckbox.CheckedValue = CBool(Utility.GetOption(LocalSetting.DatabaseOptions.doWarnMSStatusNewActivity, theLocalSetting.LocalOptions))
+			UpdateMembershipCheckbox.CheckedValue = CBool(Utility.GetOption(LocalSetting.DatabaseOptions.doUpdateMSNewActivity, theLocalSetting.LocalOptions))
             MembershipStartsTypeOptionSet.Value = theLocalSetting.MembershipStartsType
             MembershipStartsOnDayBox.Text = theLocalSetting.MembershipStartsOnDay
             MembershipEndsTypeOptionSet.Value = theLocalSetting.MembershipEndsType
@@ -110,7 +110,7 @@ Partial Public Class MainForm
             ExpireMembersDayDelayBox.Text = theLocalSetting.ExpireMembersDayDelay
 			' The raw option value goes to the option set, so its item values must match what
 			' GetOption returns for bit 6.
-			InformalSalutationOptionSet.Value = Utility.GetOption(6, theLocalSetting.LocalOptions)
+			InformalSalutationOptionSet.Value = Utility.GetOption(LocalSetting.DatabaseOptions.doInformalSalutationHonLastName, theLocalSetting.LocalOptions)
 
             ' Appending "" turns a Nothing setting into an empty string before it reaches the
             ' control.
@@ -138,11 +138,11 @@ Partial Public Class MainForm
 		End Try
 	End Sub
 	Private Sub AllowAutoLogonCheckbox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AllowAutoLogonCheckbox.CheckedChanged
-		If gClosing Then theLocalSetting.LocalOptions = SetOption(5, AllowAutoLogonCheckbox.CheckedValue, theLocalSetting.LocalOptions)
+		If gClosing Then theLocalSetting.LocalOptions = SetOption(LocalSetting.DatabaseOptions.doAllowAutoLogon, AllowAutoLogonCheckbox.CheckedValue, theLocalSetting.LocalOptions)
 	End Sub
 
 	Private Sub InformalSalutationOptionSet_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles InformalSalutationOptionSet.ValueChanged
-        If gClosing Then theLocalSetting.LocalOptions = SetOption(6, InformalSalutationOptionSet.Value, theLocalSetting.LocalOptions)
+        If gClosing Then theLocalSetting.LocalOptions = SetOption(LocalSetting.DatabaseOptions.doInformalSalutationHonLastName, InformalSalutationOptionSet.Value, theLocalSetting.LocalOptions)
     End Sub
 	Private Sub OrganizationBox_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OrganizationBox.ValueChanged
         If gClosing Then theLocalSetting.OrgName = OrganizationBox.Text & ""
@@ -160,10 +160,10 @@ Partial Public Class MainForm
 		If gClosing Then theLocalSetting.DateField2 = DateField2Box.Text & ""
     End Sub
 	Private Sub MembershipStatusCheckbox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MembershipStatusCheckbox.CheckedChanged
-		If gClosing Then theLocalSetting.LocalOptions = SetOption(3, MembershipStatusCheckbox.CheckedValue, theLocalSetting.LocalOptions)
+		If gClosing Then theLocalSetting.LocalOptions = SetOption(LocalSetting.DatabaseOptions.doWarnMSStatusNewActivity, MembershipStatusCheckbox.CheckedValue, theLocalSetting.LocalOptions)
     End Sub
 	Private Sub UpdateMembershipCheckbox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpdateMembershipCheckbox.CheckedChanged
-        If gClosing Then theLocalSetting.LocalOptions = SetOption(4, UpdateMembershipCheckbox.CheckedValue, theLocalSetting.LocalOptions)
+        If gClosing Then theLocalSetting.LocalOptions = SetOption(LocalSetting.DatabaseOptions.doUpdateMSNewActivity, UpdateMembershipCheckbox.CheckedValue, theLocalSetting.LocalOptions)
 
     End Sub
 	Private Sub MembershipStartsTypeOptionSet_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MembershipStartsTypeOptionSet.ValueChanged
@@ -282,13 +282,13 @@ Partial Public Class MainForm
 		Try
 
 			Dim theUserPermissions As Long = Startup.theUser.UserIDPermissions
-			LookupNames = GetOption(1, theUserPermissions)
-			LookupAll = GetOption(2, theUserPermissions)
-			NameView = GetOption(3, theUserPermissions)
-			NameEdit = GetOption(4, theUserPermissions)
-			ActivityView = GetOption(5, theUserPermissions)
-			ActivityEdit = GetOption(6, theUserPermissions)
-			Setup = GetOption(7, theUserPermissions)
+			LookupNames = GetOption(Users.UserPermissions.upLookupNames, theUserPermissions)
+			LookupAll = GetOption(Users.UserPermissions.upLookupAll, theUserPermissions)
+			NameView = GetOption(Users.UserPermissions.upNameView, theUserPermissions)
+			NameEdit = GetOption(Users.UserPermissions.upNameEdit, theUserPermissions)
+			ActivityView = GetOption(Users.UserPermissions.upActivityView, theUserPermissions)
+			ActivityEdit = GetOption(Users.UserPermissions.upActivityEdit, theUserPermissions)
+			Setup = GetOption(Users.UserPermissions.upSetup, theUserPermissions)
 			'==disable tabs and buttons stipulated by permissions
 			MainTabControl.Tabs("Lookup").Enabled = False
 			MainTabControl.Tabs("Name").Enabled = False

@@ -489,8 +489,7 @@ Partial Public Class MainForm
             ' not contain a double quote.
             myreport.DataDefinition.FormulaFields("OrganizationName").Text = "formula = """ & theLocalSetting.OrgName & """"
             myreport.DataDefinition.FormulaFields("ReportDescription").Text = "formula = """ & gSuspectedDuplicateReportDescription & """"
-            ' This fixed text also appears in the grid print footer. Keep both the same.
-            myreport.DataDefinition.FormulaFields("MARSVersion").Text = "formula = ""MARS 3.19"""
+            myreport.DataDefinition.FormulaFields("MARSVersion").Text = "formula = ""MARS " & MARSVersion & """"
 
             Dim aForm As New ReportForm
 
@@ -522,7 +521,7 @@ Partial Public Class MainForm
             myreport.SetDataSource(ReportDS)
             myreport.DataDefinition.FormulaFields("OrganizationName").Text = "formula = """ & theLocalSetting.OrgName & """"
             myreport.DataDefinition.FormulaFields("ReportDescription").Text = "formula = """ & gReportDescription & """"
-            myreport.DataDefinition.FormulaFields("MARSVersion").Text = "formula = ""MARS 3.19"""
+            myreport.DataDefinition.FormulaFields("MARSVersion").Text = "formula = ""MARS " & MARSVersion & """"
 
             Dim aForm As New ReportForm
 
@@ -561,7 +560,7 @@ Partial Public Class MainForm
             myreport.SetDataSource(NameDS)
             myreport.DataDefinition.FormulaFields("OrganizationName").Text = "formula = """ & theLocalSetting.OrgName & """"
             myreport.DataDefinition.FormulaFields("ReportDescription").Text = "formula = """ & gReportDescription & """"
-            myreport.DataDefinition.FormulaFields("MARSVersion").Text = "formula = ""MARS 3.19"""
+            myreport.DataDefinition.FormulaFields("MARSVersion").Text = "formula = ""MARS " & MARSVersion & """"
 
             LookupProgressBar.Value = 1
             LookupProgressBar.Refresh()
@@ -630,7 +629,7 @@ Partial Public Class MainForm
             myreport.SetDataSource(myds)
             myreport.DataDefinition.FormulaFields("OrganizationName").Text = "formula = """ & theLocalSetting.OrgName & """"
             myreport.DataDefinition.FormulaFields("ReportDescription").Text = "formula = """ & myReportDescription & """"
-            myreport.DataDefinition.FormulaFields("MARSVersion").Text = "formula = ""MARS 3.19"""
+            myreport.DataDefinition.FormulaFields("MARSVersion").Text = "formula = ""MARS " & MARSVersion & """"
 
             mySubReport = myreport.OpenSubreport("AssociatesSubreport")
             ' Unlike the lookup name report, each subreport is queried for this one record.
@@ -662,7 +661,7 @@ Partial Public Class MainForm
     Private Sub PrintTheGrid(ByVal HeaderDescription As String)
         ' Now is turned into text at this call, so the footer shows when the preview was opened.
         UltraGridPrintDocument1.Footer.TextLeft = Now
-        UltraGridPrintDocument1.Footer.TextCenter = "MARS 3.19"
+        UltraGridPrintDocument1.Footer.TextCenter = "MARS " & MARSVersion
         ' "[Page #]" is replaced with the page number on each printed page.
         UltraGridPrintDocument1.Footer.TextRight = "Page [Page #]"
         UltraGridPrintDocument1.Header.TextLeft = theLocalSetting.OrgName

@@ -100,7 +100,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub TransIDLookupBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TransIDLookupBox.KeyPress
-        If e.KeyChar <> ChrW(13) Then Exit Sub
+        If e.KeyChar <> ChrW(Keys.Enter) Then Exit Sub
         e.Handled = True
         If FindActivity(Val(TransIDLookupBox.Text)) < 0 Then
             MsgBox("There is no activity with the ID '" & TransIDLookupBox.Text & "'.", MsgBoxStyle.Exclamation, "Activity ID Lookup")
@@ -234,7 +234,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub LookupNameBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles LookupFirstNameBox.KeyPress, LookupLastNameBox.KeyPress
-        If e.KeyChar <> ChrW(13) Then Exit Sub
+        If e.KeyChar <> ChrW(Keys.Enter) Then Exit Sub
         e.Handled = True
         LookupNameBox_Leave(sender, e)
     End Sub

@@ -67,7 +67,7 @@ Partial Public Class MainForm
     Private Sub UpdateName()
         If gNameID = 0 OrElse myNameTable Is Nothing OrElse myNameTable.Rows.Count = 0 Then Exit Sub
         Try
-            If InformalBox.Text.Trim = "" Then InformalBox.Text = BuildInformalGreeting(GetOption(6, theLocalSetting.LocalOptions), HonorificBox.Text, FirstNameBox.Text, LastNameBox.Text)
+            If InformalBox.Text.Trim = "" Then InformalBox.Text = BuildInformalGreeting(GetOption(LocalSetting.DatabaseOptions.doInformalSalutationHonLastName, theLocalSetting.LocalOptions), HonorificBox.Text, FirstNameBox.Text, LastNameBox.Text)
             If FormalBox.Text.Trim = "" Then FormalBox.Text = BuildFormalGreeting(HonorificBox.Text, FirstNameBox.Text, LastNameBox.Text)
 
             Dim row As DataRow = myNameTable.Rows(0)
@@ -110,7 +110,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub QuickLookupBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles QuickLookupBox.KeyPress
-        If e.KeyChar <> ChrW(13) Then Exit Sub
+        If e.KeyChar <> ChrW(Keys.Enter) Then Exit Sub
         e.Handled = True
         If Not theName.GetName(Val(QuickLookupBox.Text)) Then
             MsgBox("There is no name with the ID '" & QuickLookupBox.Text & "'.", MsgBoxStyle.Exclamation, "Name ID Lookup")

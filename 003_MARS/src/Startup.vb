@@ -83,9 +83,9 @@ Module Startup
 
                 If theResult = "OK" Then
                     theLocalSetting.GetLocalSetting()
-                    ' A non-zero GetOption(5) opens the main form straight away; zero still shows
+                    ' The AllowAutoLogon option opens the main form straight away; without it Main still shows
                     ' the login form after a successful check.
-                    blnShowStartForm = (GetOption(5, theLocalSetting.LocalOptions) <> 0)
+                    blnShowStartForm = (GetOption(LocalSetting.DatabaseOptions.doAllowAutoLogon, theLocalSetting.LocalOptions) <> 0)
                     If blnShowStartForm = True Then
                         gMainForm = New MainForm
                         gMainForm.Show()

@@ -346,9 +346,9 @@ Module Utility
             If myWebSettings Is Nothing Then Exit Try
 
             Select Case New Version(myWebSettings.GetSetting("CurrentVersion"))
-                Case Is > New Version("3.19")
+                Case Is > New Version(MARSVersion)
                     sMsg = myWebSettings.GetSetting("Description")
-                Case New Version("3.19")
+                Case New Version(MARSVersion)
                     sMsg = ""
                 Case Else
                     sMsg = ""
