@@ -21,7 +21,7 @@ Public Class Activity
 	Public Function ActivityDS() As DataSet
     Dim sCommand As String
     Dim cmCommand As New OleDbCommand
-    Dim cmInsert As OleDbCommandBuilder
+    Dim cb As OleDbCommandBuilder
     'DO THE MASTER RESULTS
     sCommand = "select * from Activity order by ActivityID "
     conn.ConnectionString = Utility.MARSConnectionString
@@ -36,17 +36,17 @@ Public Class Activity
 
     da.SelectCommand = cmCommand
 
-    cmInsert = New OleDbCommandBuilder(da)
+    cb = New OleDbCommandBuilder(da)
     ' Brackets make the generated SQL quote column names such as Count, as the hand-written
     ' commands in NameActivityDS do.
-    cmInsert.QuotePrefix = "["
-    cmInsert.QuoteSuffix = "]"
+    cb.QuotePrefix = "["
+    cb.QuoteSuffix = "]"
 
     ' The command builder derives these from the select's schema, and needs a primary key or
     ' unique column to build the update and delete commands.
-    da.InsertCommand = cmInsert.GetInsertCommand
-    da.DeleteCommand = cmInsert.GetDeleteCommand
-    da.UpdateCommand = cmInsert.GetUpdateCommand
+    da.InsertCommand = cb.GetInsertCommand
+    da.DeleteCommand = cb.GetDeleteCommand
+    da.UpdateCommand = cb.GetUpdateCommand
 
     da.Fill(ds, "Activity")
     Return ds
@@ -55,7 +55,7 @@ Public Class Activity
 	Public Function OneActivityDS(ByVal ActivityID As Long) As DataSet
     Dim sCommand As String
     Dim cmCommand As New OleDbCommand
-    Dim cmInsert As OleDbCommandBuilder
+    Dim cb As OleDbCommandBuilder
     sCommand = "select * from Activity where ActivityID = " & ActivityID
     conn.ConnectionString = Utility.MARSConnectionString
 
@@ -67,13 +67,13 @@ Public Class Activity
 
     daOneActivity.SelectCommand = cmCommand
 		
-    cmInsert = New OleDbCommandBuilder(daOneActivity)
-    cmInsert.QuotePrefix = "["
-    cmInsert.QuoteSuffix = "]"
+    cb = New OleDbCommandBuilder(daOneActivity)
+    cb.QuotePrefix = "["
+    cb.QuoteSuffix = "]"
 
-    daOneActivity.InsertCommand = cmInsert.GetInsertCommand
-    daOneActivity.DeleteCommand = cmInsert.GetDeleteCommand
-    daOneActivity.UpdateCommand = cmInsert.GetUpdateCommand
+    daOneActivity.InsertCommand = cb.GetInsertCommand
+    daOneActivity.DeleteCommand = cb.GetDeleteCommand
+    daOneActivity.UpdateCommand = cb.GetUpdateCommand
 
     daOneActivity.Fill(dsOneActivity, "Activity")
 
@@ -271,20 +271,20 @@ Public Class Activity
     Public Function UpdateNameActivity() As Boolean
         ''first check if everything is ok before submitting to db
         Dim r As DataRow
-        Dim OK As Boolean
-        ' Deleted rows are skipped because reading their field values throws. OK ends up True when
-        ' any remaining row lacks a category, participation or date.
+        Dim Incomplete As Boolean
+        ' Deleted rows are skipped because reading their field values throws. Incomplete ends up
+        ' True when any remaining row lacks a category, participation or date.
         For Each r In dsName.Tables("Activity").Rows
             If r.RowState <> DataRowState.Deleted Then
                 If IsDBNull(r("ActivityCategory")) Or IsDBNull(r("Participation")) Or IsDBNull(r("ActivityDate")) Then
-                    OK = True
+                    Incomplete = True
                 End If
             End If
 
         Next
 
         ' When any row is incomplete, nothing in the batch is sent, including the complete rows.
-        If OK = True Then
+        If Incomplete = True Then
             MsgBox("Your last changes to the activity transactions were incomplete " & _
                    "and have NOT been saved.  Each transaction must have a date, activity, and participation code.", MsgBoxStyle.Exclamation, _
                    "Incomplete Activity Transaction(s)")
@@ -359,7 +359,7 @@ Public Class Activity
     Public Function EmptyActivityDS() As DataSet
 		Dim sCommand As String
         Dim cmCommand As OleDbCommand
-        Dim cmInsert As OleDbCommandBuilder
+        Dim cb As OleDbCommandBuilder
 		'DO THE MASTER RESULTS
 		sCommand = "select * from [Activity] where 1 = 2"
 		conn.ConnectionString = Utility.MARSConnectionString
@@ -373,13 +373,13 @@ Public Class Activity
 
         daEmpty.SelectCommand = cmCommand
 
-        cmInsert = New OleDbCommandBuilder(daEmpty)
-        cmInsert.QuotePrefix = "["
-        cmInsert.QuoteSuffix = "]"
+        cb = New OleDbCommandBuilder(daEmpty)
+        cb.QuotePrefix = "["
+        cb.QuoteSuffix = "]"
 
-        daEmpty.InsertCommand = cmInsert.GetInsertCommand
-        daEmpty.DeleteCommand = cmInsert.GetDeleteCommand
-        daEmpty.UpdateCommand = cmInsert.GetUpdateCommand
+        daEmpty.InsertCommand = cb.GetInsertCommand
+        daEmpty.DeleteCommand = cb.GetDeleteCommand
+        daEmpty.UpdateCommand = cb.GetUpdateCommand
 
         daEmpty.Fill(dsEmpty, "EmptyActivity")
 

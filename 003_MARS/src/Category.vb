@@ -114,7 +114,7 @@ Public Class Category
     Public Function CategoryTypeOnlyUpdateableDS() As DataSet
         Dim sCommand As String
         Dim cmCommand As OleDbCommand
-        Dim cmInsert As OleDbCommandBuilder
+        Dim cb As OleDbCommandBuilder
         'do the CategoryType stuff
         sCommand = "select CategoryType, Description " & _
         "from CategoryType order by CategoryType"
@@ -133,11 +133,11 @@ Public Class Category
 
         ' The generated commands need CategoryType to have a primary key or unique column, and the
         ' select must stay on that one table.
-        cmInsert = New OleDbCommandBuilder(daCategoryTypeOnlyUpdateable)
+        cb = New OleDbCommandBuilder(daCategoryTypeOnlyUpdateable)
 
-        daCategoryTypeOnlyUpdateable.InsertCommand = cmInsert.GetInsertCommand
-        daCategoryTypeOnlyUpdateable.DeleteCommand = cmInsert.GetDeleteCommand
-        daCategoryTypeOnlyUpdateable.UpdateCommand = cmInsert.GetUpdateCommand
+        daCategoryTypeOnlyUpdateable.InsertCommand = cb.GetInsertCommand
+        daCategoryTypeOnlyUpdateable.DeleteCommand = cb.GetDeleteCommand
+        daCategoryTypeOnlyUpdateable.UpdateCommand = cb.GetUpdateCommand
 
         daCategoryTypeOnlyUpdateable.Fill(dsCategoryTypeOnlyUpdateable, "CategoryType")
 
@@ -160,7 +160,7 @@ Public Class Category
     Public Function CategoryOnlyUpdateableDS() As DataSet
         Dim sCommand As String
         Dim cmCommand As OleDbCommand
-        Dim cmInsert As OleDbCommandBuilder
+        Dim cb As OleDbCommandBuilder
         sCommand = "select C.Category, C.Description, C.Comments, C.CategoryType, " & _
                 "C.AccountNumber, C.MaximumCapacity, C.StartDate, C.Status " & _
                 "from Category C order by C.Category"
@@ -176,11 +176,11 @@ Public Class Category
 
         daCategoryOnlyUpdateable.SelectCommand = cmCommand
 
-        cmInsert = New OleDbCommandBuilder(daCategoryOnlyUpdateable)
+        cb = New OleDbCommandBuilder(daCategoryOnlyUpdateable)
 
-        daCategoryOnlyUpdateable.InsertCommand = cmInsert.GetInsertCommand
-        daCategoryOnlyUpdateable.DeleteCommand = cmInsert.GetDeleteCommand
-        daCategoryOnlyUpdateable.UpdateCommand = cmInsert.GetUpdateCommand
+        daCategoryOnlyUpdateable.InsertCommand = cb.GetInsertCommand
+        daCategoryOnlyUpdateable.DeleteCommand = cb.GetDeleteCommand
+        daCategoryOnlyUpdateable.UpdateCommand = cb.GetUpdateCommand
 
         ' The table is filled as CategoryTable, and UpdateCategoryOnlyUpdateableDS must use the
         ' same name.

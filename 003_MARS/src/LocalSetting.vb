@@ -35,17 +35,17 @@ Public Class LocalSetting
         conn.Open()
 
         Dim sqlstring As String = "select * from LocalSetting "
-        Dim sqlSmd As OleDbCommand = New OleDbCommand
-        Dim sqlcomputer As OleDbDataReader
+        Dim sqlCmd As OleDbCommand = New OleDbCommand
+        Dim sqlReader As OleDbDataReader
 
-        sqlSmd.Connection = conn
-        sqlSmd.CommandText = sqlstring
-        sqlSmd.CommandType = CommandType.Text
+        sqlCmd.Connection = conn
+        sqlCmd.CommandText = sqlstring
+        sqlCmd.CommandType = CommandType.Text
 
 
         Try
             ' CloseConnection means that closing the reader also closes conn.
-            sqlcomputer = sqlSmd.ExecuteReader(CommandBehavior.CloseConnection)
+            sqlReader = sqlCmd.ExecuteReader(CommandBehavior.CloseConnection)
         Catch
             ' Any failure to run the query is reported as a wrong kind of database. The function
             ' then exits without reading any settings.
@@ -56,31 +56,31 @@ Public Class LocalSetting
         
         Try
             ' Only the first row is read. With no row, every field keeps its current value.
-            If sqlcomputer.Read Then
+            If sqlReader.Read Then
                 ' Appending "" turns a DBNull into an empty string. The numeric columns have no
                 ' such guard, so a null in one of them throws and is logged as LS101. Fields
                 ' assigned before that point keep their new values.
-                Me.TextField1 = sqlcomputer("TextField1") & ""
-                Me.TextField2 = sqlcomputer("TextField2") & ""
-                Me.DateField1 = sqlcomputer("DateField1") & ""
-                Me.DateField2 = sqlcomputer("DateField2") & ""
-                Me.ExpireMembersDayDelay = sqlcomputer("ExpireMembersDayDelay")
-                Me.MembershipStartsType = sqlcomputer("MembershipStartsType")
-                Me.MembershipStartsOnDay = sqlcomputer("MembershipStartsOnDay")
-                Me.MembershipPeriodType = sqlcomputer("MembershipPeriodType") & ""
-                Me.MembershipPeriodNumber = sqlcomputer("MembershipPeriodNumber")
-                Me.MembershipEndsType = sqlcomputer("MembershipEndsType") & ""
-                Me.MembershipEndsOnDay = sqlcomputer("MembershipEndsOnDay")
-                Me.RenewalStartsOnDay = sqlcomputer("RenewalStartsOnDay")
-                Me.DatabaseVersion = sqlcomputer("DatabaseVersion")
-                Me.LocalOptions = sqlcomputer("LocalOptions")
-                Me.OrgName = sqlcomputer("OrgName") & ""
+                Me.TextField1 = sqlReader("TextField1") & ""
+                Me.TextField2 = sqlReader("TextField2") & ""
+                Me.DateField1 = sqlReader("DateField1") & ""
+                Me.DateField2 = sqlReader("DateField2") & ""
+                Me.ExpireMembersDayDelay = sqlReader("ExpireMembersDayDelay")
+                Me.MembershipStartsType = sqlReader("MembershipStartsType")
+                Me.MembershipStartsOnDay = sqlReader("MembershipStartsOnDay")
+                Me.MembershipPeriodType = sqlReader("MembershipPeriodType") & ""
+                Me.MembershipPeriodNumber = sqlReader("MembershipPeriodNumber")
+                Me.MembershipEndsType = sqlReader("MembershipEndsType") & ""
+                Me.MembershipEndsOnDay = sqlReader("MembershipEndsOnDay")
+                Me.RenewalStartsOnDay = sqlReader("RenewalStartsOnDay")
+                Me.DatabaseVersion = sqlReader("DatabaseVersion")
+                Me.LocalOptions = sqlReader("LocalOptions")
+                Me.OrgName = sqlReader("OrgName") & ""
             End If
         Catch ex As Exception
             PostErrorLog("LS101", "Unable to retrieve database settings: " & ex.Message, "LocalSetting", "GetLocalSetting")
 
         Finally
-            sqlcomputer.Close()
+            sqlReader.Close()
         End Try
 
         
@@ -88,7 +88,7 @@ Public Class LocalSetting
 
     Public Function UpdateLocalSetting() As Boolean
         conn.ConnectionString = MARSConnectionString
-        Dim sqlSmd As OleDbCommand = New OleDbCommand
+        Dim sqlCmd As OleDbCommand = New OleDbCommand
         ' OLE DB ignores parameter names and binds each ? by position, so the AddWithValue calls
         ' below must stay in the same order as the ? marks. Numeric settings are written straight
         ' into the text, and only strings go through parameters. There is no WHERE clause, so
@@ -110,18 +110,18 @@ Public Class LocalSetting
 
         conn.Open()
 
-        sqlSmd.Connection = conn
-        sqlSmd.CommandText = sqlstring
-        sqlSmd.CommandType = CommandType.Text
-        sqlSmd.Parameters.AddWithValue("TextField1", Me.TextField1 & "")
-        sqlSmd.Parameters.AddWithValue("TextField2", Me.TextField2 & "")
-        sqlSmd.Parameters.AddWithValue("DateField1", Me.DateField1 & "")
-        sqlSmd.Parameters.AddWithValue("DateField2", Me.DateField2 & "")
-        sqlSmd.Parameters.AddWithValue("MembershipPeriodType", Me.MembershipPeriodType & "")
-        sqlSmd.Parameters.AddWithValue("MembershipEndsType", Me.MembershipEndsType & "")
-        sqlSmd.Parameters.AddWithValue("OrgName", Me.OrgName & "")
+        sqlCmd.Connection = conn
+        sqlCmd.CommandText = sqlstring
+        sqlCmd.CommandType = CommandType.Text
+        sqlCmd.Parameters.AddWithValue("TextField1", Me.TextField1 & "")
+        sqlCmd.Parameters.AddWithValue("TextField2", Me.TextField2 & "")
+        sqlCmd.Parameters.AddWithValue("DateField1", Me.DateField1 & "")
+        sqlCmd.Parameters.AddWithValue("DateField2", Me.DateField2 & "")
+        sqlCmd.Parameters.AddWithValue("MembershipPeriodType", Me.MembershipPeriodType & "")
+        sqlCmd.Parameters.AddWithValue("MembershipEndsType", Me.MembershipEndsType & "")
+        sqlCmd.Parameters.AddWithValue("OrgName", Me.OrgName & "")
         Try
-            sqlSmd.ExecuteNonQuery()
+            sqlCmd.ExecuteNonQuery()
             UpdateLocalSetting = True
         Catch ex As Exception
             PostErrorLog("LS102", "Unable to update database settings: " & ex.Message, "LocalSetting", "UpdateLocalSetting")

@@ -23,28 +23,28 @@ Partial Public Class MainForm
             Dim CurrentRow As DataRow
             Dim CurrentTable As DataTable
             Dim FirstNameDataUsed As Boolean
-            Dim PostAddress As String
+            Dim ImportConnectionString As String
             Dim dadapter As OleDbDataAdapter
             Dim expDS As DataSet
             Dim ImportDS As DataSet
             Dim fInfo As FileInfo
 
-            Dim GreetingDataUsed As Boolean
+            Dim HonorificDataUsed As Boolean
             Dim FilePath As String
             Dim FileName As String
             Dim ImportBatchID As String
-            Dim sGreeting As String
+            Dim sHonorific As String
 
-            Dim HonoricResult As Integer
+            Dim FirstNameResult As Integer
             Dim NameResult As Integer
             Dim ImportBatchResult As Integer
-            Dim ExpTableName As String
-            Dim Greeting As Integer
+            Dim ExpColumnName As String
+            Dim HonorificResult As Integer
             Dim v As Integer
             Dim importFile As String
             Dim isql As String
 
-            Dim info As OleDbConnection
+            Dim ImportConnection As OleDbConnection
             Dim NewRow As DataRow
 
             OpenFileDialog1.CheckFileExists = True
@@ -73,21 +73,21 @@ Partial Public Class MainForm
             ' The Jet text driver treats the folder as the database and each file in it as a
             ' table, so Data Source is the directory and the file name becomes the table name in
             ' the query.
-            PostAddress = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FilePath & ";" & _
+            ImportConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FilePath & ";" & _
             "Extended Properties=""Text;HDR=NO;"""
 
             isql = "SELECT * FROM [" & FileName & "]"
 
-            info = New OleDbConnection(PostAddress)
+            ImportConnection = New OleDbConnection(ImportConnectionString)
             Try
-                info.Open()
+                ImportConnection.Open()
 
-                dadapter = New OleDbDataAdapter(isql, info)
+                dadapter = New OleDbDataAdapter(isql, ImportConnection)
 
                 expDS = New DataSet
                 dadapter.Fill(expDS, "ImportNames")
             Finally
-                info.Close()
+                ImportConnection.Close()
             End Try
 
             ImportDS = theName.ImportNamesDS
@@ -99,20 +99,19 @@ Partial Public Class MainForm
             CurrentTable = expDS.Tables(0)
 
             FirstNameDataUsed = True
-            GreetingDataUsed = True
+            HonorificDataUsed = True
 
 
             ' Column 0 is never examined here, so an index still at zero means that header was not
-            ' found. Note that HonoricResult holds the FirstName column and Greeting holds the
-            ' Honorific column.
+            ' found.
             For v = 1 To CurrentTable.Columns.Count - 1
 
-                ExpTableName = CurrentTable.Columns.Item(v).ColumnName
-                Select Case ExpTableName
+                ExpColumnName = CurrentTable.Columns.Item(v).ColumnName
+                Select Case ExpColumnName
                     Case "Honorific"
-                        Greeting = v
+                        HonorificResult = v
                     Case "FirstName"
-                        HonoricResult = v
+                        FirstNameResult = v
                     Case "LastName"
                         NameResult = v
                     Case "NameBatch"
@@ -121,8 +120,8 @@ Partial Public Class MainForm
                 End Select
             Next v
 
-            If HonoricResult = 0 Or NameResult = 0 Then FirstNameDataUsed = False
-            If Greeting = 0 Then GreetingDataUsed = False
+            If FirstNameResult = 0 Or NameResult = 0 Then FirstNameDataUsed = False
+            If HonorificResult = 0 Then HonorificDataUsed = False
 
             Dim informalGreeting As Integer = Utility.GetOption(LocalSetting.DatabaseOptions.doInformalSalutationHonLastName, theLocalSetting.LocalOptions)
 
@@ -131,36 +130,36 @@ Partial Public Class MainForm
 
                 For v = 0 To CurrentTable.Columns.Count - 1
 
-                    ExpTableName = CurrentTable.Columns.Item(v).ColumnName
+                    ExpColumnName = CurrentTable.Columns.Item(v).ColumnName
 
                     ' NameID from the file is never copied into the new row.
-                    If ExpTableName <> "NameID" Then
+                    If ExpColumnName <> "NameID" Then
 
 
                         ' A file column with no matching field in the import table, or a value
                         ' that can't be stored in that field, is skipped for this cell only; the
                         ' rest of the row still imports.
                         Try
-                            NewRow(ExpTableName) = CurrentRow(v)
+                            NewRow(ExpColumnName) = CurrentRow(v)
                         Catch : End Try
                     End If
                 Next v
 
-                sGreeting = ""
+                sHonorific = ""
                 ' Greetings are built only when the file gave none and both FirstName and LastName
                 ' headers were found. Appending "" turns a DBNull cell into an empty string before
                 ' it is passed on.
                 If IsDBNull(NewRow("InformalGreeting")) And FirstNameDataUsed = True Then
 
-                    If GreetingDataUsed = True Then sGreeting = CurrentRow(Greeting) & ""
-                    NewRow("InformalGreeting") = Utility.BuildInformalGreeting(informalGreeting, sGreeting, CurrentRow(HonoricResult) & "", CurrentRow(NameResult) & "")
+                    If HonorificDataUsed = True Then sHonorific = CurrentRow(HonorificResult) & ""
+                    NewRow("InformalGreeting") = Utility.BuildInformalGreeting(informalGreeting, sHonorific, CurrentRow(FirstNameResult) & "", CurrentRow(NameResult) & "")
 
                 End If
 
-                ' sGreeting is filled only inside the informal branch above. When the file
+                ' sHonorific is filled only inside the informal branch above. When the file
                 ' supplied InformalGreeting, the formal greeting is built with an empty honorific.
                 If IsDBNull(NewRow("FormalGreeting")) And FirstNameDataUsed = True Then
-                    NewRow("FormalGreeting") = Utility.BuildFormalGreeting(sGreeting, CurrentRow(HonoricResult) & "", CurrentRow(NameResult) & "")
+                    NewRow("FormalGreeting") = Utility.BuildFormalGreeting(sHonorific, CurrentRow(FirstNameResult) & "", CurrentRow(NameResult) & "")
                 End If
 
                 NewRow("MasterNameID") = 0

@@ -88,12 +88,12 @@ Partial Public Class MainForm
 	'                   SETTINGS FOR LOCALSETTING ROUTINES
 	'========================================================================
 	Private Sub LoadLocalSetting()
-		' gClosing is False while the controls are being filled, so the change handlers below skip
+		' gSettingsLoaded is False while the controls are being filled, so the change handlers below skip
 		' writing the loaded values straight back into theLocalSetting. It becomes True only after
 		' every control is filled. If anything here throws, it stays False and no later edit on
 		' this form reaches the settings.
 		Try
-			gClosing = False
+			gSettingsLoaded = False
 			theLocalSetting.GetLocalSetting()
 			' Option bits 3 to 6 of LocalOptions must match the positions the SetOption calls in
 			' the handlers below use. Changing a position in only one place splits the reads from
@@ -132,46 +132,46 @@ Partial Public Class MainForm
 			' the field to. Only the displayed text follows the custom name.
 			OtherLookupCombo.Items.Add("TextField1", theLocalSetting.TextField1)
 			OtherLookupCombo.Items.Add("TextField2", theLocalSetting.TextField2)
-			gClosing = True
+			gSettingsLoaded = True
 		Catch ex As Exception
 			PostErrorLog("M937", "Unable  to load database settings - data may be corrupt: " & ex.Message, "MainForm", "LoadLocalSetting")
 		End Try
 	End Sub
 	Private Sub AllowAutoLogonCheckbox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AllowAutoLogonCheckbox.CheckedChanged
-		If gClosing Then theLocalSetting.LocalOptions = SetOption(LocalSetting.DatabaseOptions.doAllowAutoLogon, AllowAutoLogonCheckbox.CheckedValue, theLocalSetting.LocalOptions)
+		If gSettingsLoaded Then theLocalSetting.LocalOptions = SetOption(LocalSetting.DatabaseOptions.doAllowAutoLogon, AllowAutoLogonCheckbox.CheckedValue, theLocalSetting.LocalOptions)
 	End Sub
 
 	Private Sub InformalSalutationOptionSet_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles InformalSalutationOptionSet.ValueChanged
-        If gClosing Then theLocalSetting.LocalOptions = SetOption(LocalSetting.DatabaseOptions.doInformalSalutationHonLastName, InformalSalutationOptionSet.Value, theLocalSetting.LocalOptions)
+        If gSettingsLoaded Then theLocalSetting.LocalOptions = SetOption(LocalSetting.DatabaseOptions.doInformalSalutationHonLastName, InformalSalutationOptionSet.Value, theLocalSetting.LocalOptions)
     End Sub
 	Private Sub OrganizationBox_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OrganizationBox.ValueChanged
-        If gClosing Then theLocalSetting.OrgName = OrganizationBox.Text & ""
+        If gSettingsLoaded Then theLocalSetting.OrgName = OrganizationBox.Text & ""
     End Sub
 	Private Sub TextField1Box_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextField1Box.ValueChanged
-		If gClosing Then theLocalSetting.TextField1 = TextField1Box.Text & ""
+		If gSettingsLoaded Then theLocalSetting.TextField1 = TextField1Box.Text & ""
     End Sub
 	Private Sub TextField2Box_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextField2Box.ValueChanged
-		If gClosing Then theLocalSetting.TextField2 = TextField2Box.Text & ""
+		If gSettingsLoaded Then theLocalSetting.TextField2 = TextField2Box.Text & ""
     End Sub
 	Private Sub DateField1Box_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateField1Box.ValueChanged
-		If gClosing Then theLocalSetting.DateField1 = DateField1Box.Text & ""
+		If gSettingsLoaded Then theLocalSetting.DateField1 = DateField1Box.Text & ""
     End Sub
 	Private Sub DateField2Box_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateField2Box.ValueChanged
-		If gClosing Then theLocalSetting.DateField2 = DateField2Box.Text & ""
+		If gSettingsLoaded Then theLocalSetting.DateField2 = DateField2Box.Text & ""
     End Sub
 	Private Sub MembershipStatusCheckbox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MembershipStatusCheckbox.CheckedChanged
-		If gClosing Then theLocalSetting.LocalOptions = SetOption(LocalSetting.DatabaseOptions.doWarnMSStatusNewActivity, MembershipStatusCheckbox.CheckedValue, theLocalSetting.LocalOptions)
+		If gSettingsLoaded Then theLocalSetting.LocalOptions = SetOption(LocalSetting.DatabaseOptions.doWarnMSStatusNewActivity, MembershipStatusCheckbox.CheckedValue, theLocalSetting.LocalOptions)
     End Sub
 	Private Sub UpdateMembershipCheckbox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpdateMembershipCheckbox.CheckedChanged
-        If gClosing Then theLocalSetting.LocalOptions = SetOption(LocalSetting.DatabaseOptions.doUpdateMSNewActivity, UpdateMembershipCheckbox.CheckedValue, theLocalSetting.LocalOptions)
+        If gSettingsLoaded Then theLocalSetting.LocalOptions = SetOption(LocalSetting.DatabaseOptions.doUpdateMSNewActivity, UpdateMembershipCheckbox.CheckedValue, theLocalSetting.LocalOptions)
 
     End Sub
 	Private Sub MembershipStartsTypeOptionSet_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MembershipStartsTypeOptionSet.ValueChanged
-        If gClosing Then theLocalSetting.MembershipStartsType = MembershipStartsTypeOptionSet.Value
+        If gSettingsLoaded Then theLocalSetting.MembershipStartsType = MembershipStartsTypeOptionSet.Value
 
     End Sub
 	Private Sub MembershipStartsOnDayBox_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MembershipStartsOnDayBox.ValueChanged
-		If Not gClosing Then Exit Sub
+		If Not gSettingsLoaded Then Exit Sub
 		Try
 			' Option Strict Off lets the text convert on assignment. Non-numeric or empty text
 			' throws, and day 1 is stored instead. The box keeps the typed text, so the box and
@@ -182,7 +182,7 @@ Partial Public Class MainForm
 		End Try
 	End Sub
 	Private Sub MembershipPeriodNumberBox_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MembershipPeriodNumberBox.ValueChanged
-		If Not gClosing Then Exit Sub
+		If Not gSettingsLoaded Then Exit Sub
 		Try
 			' Text that does not convert, including an empty box, stores the default of 12.
 			theLocalSetting.MembershipPeriodNumber = MembershipPeriodNumberBox.Text
@@ -192,11 +192,11 @@ Partial Public Class MainForm
 
     End Sub
 	Private Sub MembershipEndsTypeOptionSet_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MembershipEndsTypeOptionSet.ValueChanged
-        If gClosing Then theLocalSetting.MembershipEndsType = MembershipEndsTypeOptionSet.Value
+        If gSettingsLoaded Then theLocalSetting.MembershipEndsType = MembershipEndsTypeOptionSet.Value
 
     End Sub
 	Private Sub MembershipEndsOnDayBox_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MembershipEndsOnDayBox.ValueChanged
-		If Not gClosing Then Exit Sub
+		If Not gSettingsLoaded Then Exit Sub
 		Try
 			' Text that does not convert, including an empty box, stores the default of 31.
 			theLocalSetting.MembershipEndsOnDay = MembershipEndsOnDayBox.Text
@@ -206,10 +206,10 @@ Partial Public Class MainForm
 
     End Sub
 	Private Sub RenewalStartsOnDayOptionSet_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RenewalStartsOnDayOptionSet.ValueChanged
-        If gClosing Then theLocalSetting.RenewalStartsOnDay = RenewalStartsOnDayOptionSet.Value
+        If gSettingsLoaded Then theLocalSetting.RenewalStartsOnDay = RenewalStartsOnDayOptionSet.Value
     End Sub
     Private Sub ExpireMembersDayDelayBox_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExpireMembersDayDelayBox.ValueChanged
-        If Not gClosing Then Exit Sub
+        If Not gSettingsLoaded Then Exit Sub
         Try
             ' Text that does not convert, including an empty box, stores the default of 30 days.
             theLocalSetting.ExpireMembersDayDelay = ExpireMembersDayDelayBox.Text

@@ -443,19 +443,19 @@ Partial Public Class MainForm
     ''' ReportDS.
     ''' </summary>
     Private Function LookupRecordsDS() As DataSet
-        Dim sqlstatement1 As String
-        Dim sqlstatementT As String
+        Dim sqlNameStatement As String
+        Dim sqlActivityStatement As String
 
-        sqlstatementT = ""
+        sqlActivityStatement = ""
         Select Case gLastLookupType
             Case "A"
                 ' Lookup for Activity
-                sqlstatementT = "SELECT Activity.*, Name.*, AccountNumber.Description AS AccountDescription, Participation.Description AS ParticipationDescription, CategoryType.Description AS ActivityTypeDescription, Category.Description as CategoryDescription, Category.StartDate, Category.MaximumCapacity, Category.Comments FROM ((((Activity LEFT JOIN AccountNumber ON Activity.AccountNumber = AccountNumber.AccountNumber) LEFT JOIN Name ON Activity.NameKey = Name.NameID) LEFT JOIN Category ON Activity.ActivityCategory = Category.Category) LEFT JOIN Participation ON Activity.Participation = Participation.Participation) LEFT JOIN CategoryType ON Category.CategoryType = CategoryType.CategoryType "
-                sqlstatementT = sqlstatementT & sqlpop1.SQLWhere & gSqlOrderBy
+                sqlActivityStatement = "SELECT Activity.*, Name.*, AccountNumber.Description AS AccountDescription, Participation.Description AS ParticipationDescription, CategoryType.Description AS ActivityTypeDescription, Category.Description as CategoryDescription, Category.StartDate, Category.MaximumCapacity, Category.Comments FROM ((((Activity LEFT JOIN AccountNumber ON Activity.AccountNumber = AccountNumber.AccountNumber) LEFT JOIN Name ON Activity.NameKey = Name.NameID) LEFT JOIN Category ON Activity.ActivityCategory = Category.Category) LEFT JOIN Participation ON Activity.Participation = Participation.Participation) LEFT JOIN CategoryType ON Category.CategoryType = CategoryType.CategoryType "
+                sqlActivityStatement = sqlActivityStatement & sqlpop1.SQLWhere & gSqlOrderBy
         End Select
 
         ' Name reports add the membership category description to each name row.
-        sqlstatement1 = "Select Name.*, Category.Description as MembershipDescription  FROM Name LEFT JOIN Category ON Name.MembershipCategory = Category.Category"
+        sqlNameStatement = "Select Name.*, Category.Description as MembershipDescription  FROM Name LEFT JOIN Category ON Name.MembershipCategory = Category.Category"
 
 
         ' Only the first preview after a lookup queries the data. Later report choices reuse
@@ -463,9 +463,9 @@ Partial Public Class MainForm
         If gReportMatchTable = False Then
             Select Case gLastLookupType
                 Case "N"
-                    ReportDS = theName.GetMatchingSearchRecordsDS(LookupDS, sqlstatement1, "NameID", "ID", "Name")
+                    ReportDS = theName.GetMatchingSearchRecordsDS(LookupDS, sqlNameStatement, "NameID", "ID", "Name")
                 Case "A"
-                    ReportDS = theName.SearchNames(sqlstatementT)
+                    ReportDS = theName.SearchNames(sqlActivityStatement)
             End Select
             gReportMatchTable = True
 

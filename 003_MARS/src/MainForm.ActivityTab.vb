@@ -52,9 +52,9 @@ Partial Public Class MainForm
                 Select Case f.Key
                     Case "ActivityID"
                     Case "NameKey"
-                        SetNameField(row, f.Key, CLng(Val(ActivityNameIDBox.Text)))
+                        SetRowField(row, f.Key, CLng(Val(ActivityNameIDBox.Text)))
                     Case Else
-                        SetNameField(row, f.Key, f.Value.Value)
+                        SetRowField(row, f.Key, f.Value.Value)
                 End Select
             Next
             theActivity.UpdateOneActivity()
@@ -155,7 +155,7 @@ Partial Public Class MainForm
             Dim NewTable As DataTable = theActivity.EmptyActivityDS().Tables("EmptyActivity")
             Dim row As DataRow = NewTable.NewRow
             For Each f As KeyValuePair(Of String, Object) In ActivityControls()
-                If f.Key <> "ActivityID" Then SetNameField(row, f.Key, f.Value.Value)
+                If f.Key <> "ActivityID" Then SetRowField(row, f.Key, f.Value.Value)
             Next
             row("NameKey") = NameID
             NewTable.Rows.Add(row)

@@ -75,9 +75,9 @@ Partial Public Class MainForm
                 Select Case f.Key
                     Case "NameID", "DateCreated", "DateModified"
                     Case "MasterNameID"
-                        SetNameField(row, f.Key, CLng(Val(MasterIDBox.Text)))
+                        SetRowField(row, f.Key, CLng(Val(MasterIDBox.Text)))
                     Case Else
-                        SetNameField(row, f.Key, f.Value.Value)
+                        SetRowField(row, f.Key, f.Value.Value)
                 End Select
             Next
             theName.UpdateName()
@@ -104,7 +104,7 @@ Partial Public Class MainForm
     ''' Sets a column only when the value differs, so a name that was only viewed keeps its
     ''' modified date. An empty value is stored as null.
     ''' </summary>
-    Private Sub SetNameField(ByVal row As DataRow, ByVal column As String, ByVal value As Object)
+    Private Sub SetRowField(ByVal row As DataRow, ByVal column As String, ByVal value As Object)
         If value Is Nothing OrElse (TypeOf value Is String AndAlso value = "") Then value = DBNull.Value
         If (row(column) & "") <> (value & "") Then row(column) = value
     End Sub

@@ -268,7 +268,7 @@ Private components As System.ComponentModel.IContainer
 	''' <summary>
 	''' This starts False when the form is constructed and stays False until code sets it.
 	''' </summary>
-	Private gClosing As Boolean
+	Private gSettingsLoaded As Boolean
 	''' <summary>
 	''' Both of these are Strings and start as Nothing. VB's = and &amp; operators treat Nothing as
 	''' an empty string, but calling a member such as Length on one before assignment throws.

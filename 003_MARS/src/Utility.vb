@@ -100,7 +100,7 @@ Public Class Settings
     <Xml.Serialization.XmlIgnore()> Private mySets As New ArrayList
 
     <Xml.Serialization.XmlElement(ElementName:="Setting")> _
-    Public Property a() As Setting()
+    Public Property Items() As Setting()
         Get
             Dim newSets(0 To mySets.Count - 1) As Setting
             mySets.CopyTo(newSets)
@@ -476,7 +476,7 @@ Module Utility
         Try
             Dim _Catalog As New ADOX.Catalog()
             Dim _Connection As New ADODB.Connection()
-            Dim envar As MARSName
+            Dim theName As MARSName
 
             _Connection.ConnectionString = MARSConnectionString
             _Connection.Open()
@@ -495,11 +495,11 @@ Module Utility
             _Connection.Close()
             _Connection = Nothing
 
-            envar = New MARSName
+            theName = New MARSName
             Dim Sql As String
 
             Sql = "Update LocalSetting set DatabaseVersion = 203"
-            envar.ExecuteSQL(Sql, True)
+            theName.ExecuteSQL(Sql, True)
         Catch ex As Exception
             PostErrorLog("U203", "Unable to update database to latest version.  If this error continues, contact the vendor for assistance.  Error: " & ex.Message, "Utility", "UpdateDatabase203")
         End Try
@@ -510,32 +510,32 @@ Module Utility
         Dim theString As String = ""
 
         Try
-            Dim envar As New MARSName
+            Dim theName As New MARSName
 
             theString = "Alter Table Name Alter Column State Text (50)"
-            envar.ExecuteSQL(theString, True)
+            theName.ExecuteSQL(theString, True)
 
             theString = "Alter Table Name Alter Column StreetAddress Text (255)"
-            envar.ExecuteSQL(theString, True)
+            theName.ExecuteSQL(theString, True)
 
             theString = "Alter Table Name Alter Column Country Text (255)"
-            envar.ExecuteSQL(theString, True)
+            theName.ExecuteSQL(theString, True)
 
             theString = "Alter Table Name Alter Column Honorific Text (50)"
-            envar.ExecuteSQL(theString, True)
+            theName.ExecuteSQL(theString, True)
 
             theString = "Alter Table Name Alter Column Company Text (100)"
-            envar.ExecuteSQL(theString, True)
+            theName.ExecuteSQL(theString, True)
 
             theString = "Alter Table Activity Alter Column Hours double"
-            envar.ExecuteSQL(theString, True)
+            theName.ExecuteSQL(theString, True)
 
             theString = "Alter Table Activity Alter Column Amount double"
-            envar.ExecuteSQL(theString, True)
+            theName.ExecuteSQL(theString, True)
 
             theString = "Update LocalSetting set DatabaseVersion = 204"
 
-            envar.ExecuteSQL(theString, True)
+            theName.ExecuteSQL(theString, True)
         Catch ex As Exception
             PostErrorLog("U204", "Unable to update database to latest version.  If this error continues, contact the vendor for assistance.  Error: " & ex.Message & ": " & theString, "Utility", "UpdateDatabase204")
         End Try
