@@ -92,8 +92,7 @@ Partial Public Class MainForm
 
             ImportDS = theName.ImportNamesDS
 
-            Dim sNewBatchID As String = Utility.MakeBatchID
-            ImportBatchID = sNewBatchID
+            ImportBatchID = Utility.MakeBatchID
 
 
             CurrentTable = expDS.Tables(0)

@@ -375,28 +375,24 @@ Partial Public Class MainForm
                 ' address (True). For example, (False, True) is "Similar Last Name and Address".
                 ' The call takes no lookup data.
                 Case "SuspectedDuplicatesFA"
-                    Dim dupsReport As New SuspectedDuplicates
                     SuspectedDupsDS = theName.SuspectedDuplicates(True, True)
                     gSuspectedDuplicateReportDescription = "Similar First Name and Address"
-                    DoTheSuspectReport(dupsReport)
+                    DoTheSuspectReport(New SuspectedDuplicates)
 
                 Case "SuspectedDuplicatesLA"
-                    Dim dupsReport As New SuspectedDuplicates
                     SuspectedDupsDS = theName.SuspectedDuplicates(False, True)
                     gSuspectedDuplicateReportDescription = "Similar Last Name and Address"
-                    DoTheSuspectReport(dupsReport)
+                    DoTheSuspectReport(New SuspectedDuplicates)
 
                 Case "SuspectedDuplicatesF"
-                    Dim dupsReport As New SuspectedDuplicates
                     SuspectedDupsDS = theName.SuspectedDuplicates(True, False)
                     gSuspectedDuplicateReportDescription = "Similar First Name"
-                    DoTheSuspectReport(dupsReport)
+                    DoTheSuspectReport(New SuspectedDuplicates)
 
                 Case "SuspectedDuplicatesL"
-                    Dim dupsReport As New SuspectedDuplicates
                     SuspectedDupsDS = theName.SuspectedDuplicates(False, False)
                     gSuspectedDuplicateReportDescription = "Similar Last Name"
-                    DoTheSuspectReport(dupsReport)
+                    DoTheSuspectReport(New SuspectedDuplicates)
 
 
                 Case "ActivityDetail"

@@ -435,9 +435,6 @@ Module Utility
 
                 myMail.DeliveryNotificationOptions = Mail.DeliveryNotificationOptions.OnFailure
 
-                Dim userState As Object
-                userState = myMail
-
                 smtpAddress = gMainForm.SMTPServerBox.Text
 
                 Dim mySmtpClient As Mail.SmtpClient
@@ -464,9 +461,7 @@ Module Utility
         If IsDBNull(theString) Then
             Return String.Empty
         Else
-            Dim theString2 As String = CStr(theString)
-
-            Return Replace(theString2, "'", "''")
+            Return Replace(theString, "'", "''")
         End If
     End Function
 
