@@ -80,9 +80,9 @@ Friend Module NodeFunctions
         For i = 0 To UBound(theNodeSegments, 2)
 
             'Populate segments with the node data so it can be held in a structure 
-            theSegment.LeftNode = theNodeSegments(0, i)
-            theSegment.RightNode = theNodeSegments(1, i)
-            theSegment.Direction = theNodeSegments(2, i)
+            theSegment.LeftNode = theNodeSegments(cLeftNode, i)
+            theSegment.RightNode = theNodeSegments(cRightNode, i)
+            theSegment.Direction = theNodeSegments(cDirection, i)
 
             'capture the node data in a simple structure array
             ReDim Preserve NodeSegments(i)
@@ -333,15 +333,15 @@ Friend Module NodeFunctions
 
         ' The blank first column is filled in place. After that, each segment widens the array by
         ' one column.
-        If PathArray(0, NextPair) = "" Then
-            PathArray(0, NextPair) = theNodeSegment.LeftNode
-            PathArray(1, NextPair) = theNodeSegment.RightNode
-            PathArray(2, NextPair) = theNodeSegment.Direction
+        If PathArray(cLeftNode, NextPair) = "" Then
+            PathArray(cLeftNode, NextPair) = theNodeSegment.LeftNode
+            PathArray(cRightNode, NextPair) = theNodeSegment.RightNode
+            PathArray(cDirection, NextPair) = theNodeSegment.Direction
         Else
             ReDim Preserve PathArray(2, NextPair + 1)
-            PathArray(0, NextPair + 1) = theNodeSegment.LeftNode
-            PathArray(1, NextPair + 1) = theNodeSegment.RightNode
-            PathArray(2, NextPair + 1) = theNodeSegment.Direction
+            PathArray(cLeftNode, NextPair + 1) = theNodeSegment.LeftNode
+            PathArray(cRightNode, NextPair + 1) = theNodeSegment.RightNode
+            PathArray(cDirection, NextPair + 1) = theNodeSegment.Direction
         End If
 
     End Function
@@ -389,26 +389,26 @@ Friend Module NodeFunctions
             ' A pair matches in either orientation, and Direction is ignored. The Direction stored
             ' first is kept, and a later call with the same pair but another direction is silently
             ' skipped.
-            If (theNodeSegments(0, i) = LeftNode And _
-            theNodeSegments(1, i) = RightNode) OrElse _
-            (theNodeSegments(0, i) = RightNode And _
-            theNodeSegments(1, i) = LeftNode) Then Exit Function
+            If (theNodeSegments(cLeftNode, i) = LeftNode And _
+            theNodeSegments(cRightNode, i) = RightNode) OrElse _
+            (theNodeSegments(cLeftNode, i) = RightNode And _
+            theNodeSegments(cRightNode, i) = LeftNode) Then Exit Function
         Next
 
         X = UBound(theNodeSegments, 2)
 
         ' A blank last column is reused rather than added. An array with no columns fails at
         ' UBound.
-        If theNodeSegments(0, X) > "" Then
+        If theNodeSegments(cLeftNode, X) > "" Then
             'add another empty segment
             ReDim Preserve theNodeSegments(2, X + 1)
         End If
 
         X = UBound(theNodeSegments, 2)
 
-        theNodeSegments(0, X) = LeftNode
-        theNodeSegments(1, X) = RightNode
-        theNodeSegments(2, X) = Direction
+        theNodeSegments(cLeftNode, X) = LeftNode
+        theNodeSegments(cRightNode, X) = RightNode
+        theNodeSegments(cDirection, X) = Direction
 
     End Function
 
