@@ -575,10 +575,10 @@ Module StringFunctions
         Dim theIndex As Long
 
         If Len(theString) < 2 Then
-            Return CStr(theString)
+            Return theString
         End If
 
-        theResultString = CStr(theString)
+        theResultString = theString
 
         theIndex = 1
         ' Len is re-read each pass because inserted spaces lengthen the string.
@@ -611,9 +611,9 @@ Module StringFunctions
 
         ' Tokens are split on single spaces, and empty tokens from repeated spaces are never
         ' operators. "a >= 1" returns ">=".
-        theTokeCol = pjExtractCollection(CStr(theString), " ")
+        theTokeCol = pjExtractCollection(theString, " ")
         For theCount = 1 To theTokeCol.Count
-            theToke = CStr(theTokeCol(theCount))
+            theToke = theTokeCol(theCount)
             If IsOperatorChar(Mid(theToke, 1, 1)) Then
                 Return theToke
             End If

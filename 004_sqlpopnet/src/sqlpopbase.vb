@@ -1385,7 +1385,7 @@ Partial Friend Class sqlpopbase
     Private Function TestControlTruth(ByVal theSearchControl As sqlpopnet.SearchControl, _
                                       ByVal theNumber As Integer) As Boolean
 
-        Dim flagTrue As Boolean = True
+        Dim myTrue As Boolean = True
         Dim myString As String
         Dim myBoolean As Boolean
 
@@ -1397,7 +1397,7 @@ Partial Friend Class sqlpopbase
             myBoolean = theSearchControl.TrueFalse2
         End If
 
-        If myString = "TRUE" And myBoolean = flagTrue Then
+        If myString = "TRUE" And myBoolean = myTrue Then
             Return True
         End If
 
@@ -2437,7 +2437,7 @@ Partial Friend Class sqlpopbase
 
         On Error GoTo Err1
         GetArrayValue = False
-        theStringValue = Nothing & theArray(theIndex)
+        theStringValue = vbNullString & theArray(theIndex)
         GetArrayValue = True
 
 ExitHere:
