@@ -46,7 +46,7 @@ Public Class SqlpopTests
         Return pop
     End Function
 
-    ' Job 1: controls inside nested containers are found; Clear lets the same form be scanned again.
+    ' Controls inside nested containers are found; Clear lets the same form be scanned again.
     <Fact>
     Public Sub ScanFindsNestedControlsAndClearAllowsRescan()
         Dim inner As New GroupBox With {.Name = "Inner"}
@@ -66,7 +66,7 @@ Public Class SqlpopTests
         Assert.Equal(" WHERE ([Name].[City] = 'Boston')", pop.SQLWhere)
     End Sub
 
-    ' Job 2: every clause property and the whole statement.
+    ' Every clause property and the whole statement.
     <Fact>
     Public Sub GenerateFillsEveryClauseAndTheStatement()
         Dim pop As sqlpop = Generate(NewSqlpop(),
@@ -81,7 +81,7 @@ Public Class SqlpopTests
         Assert.Equal("SELECT [Name].[NameID] FROM [Name] WHERE ([Name].[City] = 'Boston') GROUP BY [Name].[City] ORDER BY [Name].[LastName]", pop.SQL)
     End Sub
 
-    ' Job 3: @Text@ and @Value@, TRUE and FALSE gates, a reference control and a second part.
+    ' @Text@ and @Value@, TRUE and FALSE gates, a reference control and a second part.
     <Fact>
     Public Sub SingleValuesGatesReferenceAndSecondPart()
         Dim age As New NumericUpDown With {.Name = "AgeBox", .Value = 30, .Tag = "sql where [Name].[Age] >= @Value@"}
@@ -95,7 +95,7 @@ Public Class SqlpopTests
         Assert.Equal(" ORDER BY [Name].[LastName]", pop.SQLOrderBy)
     End Sub
 
-    ' Job 4 as MARS uses it: '@ANY Checked@' on a DataCheckedLBV takes the checked rows' keys.
+    ' As MARS uses it: '@ANY Checked@' on a DataCheckedLBV takes the checked rows' keys.
     <Fact>
     Public Sub AnyCheckedTakesTheCheckedItemsOfADataCheckedList()
         Dim codes As New DataTable("Category")
@@ -117,7 +117,7 @@ Public Class SqlpopTests
         Assert.Equal(" WHERE (([Name].[MembershipCategory] = 'BD') OR ([Name].[MembershipCategory] = 'VL'))", pop.SQLWhere)
     End Sub
 
-    ' Job 4: ANY joins the selected items with OR. ALL, here switched on by a CheckBox that refers
+    ' ANY joins the selected items with OR. ALL, here switched on by a CheckBox that refers
     ' to the list, joins them with AND, each further item on its own alias of the table so that
     ' one row can match them all.
     <Fact>
@@ -135,7 +135,7 @@ Public Class SqlpopTests
         Assert.Equal(" FROM ( ( [Name] INNER JOIN [Activity] ON [Name].[NameID] = [Activity].[NameKey] )  INNER JOIN [Activity] AS [Activity_1] ON [Activity].[NameKey] = [Activity_1].[NameKey] ) ", results(1).SQLFrom)
     End Sub
 
-    ' Job 5: a declared join builds the FROM; a control added in code takes part like a scanned one.
+    ' A declared join builds the FROM; a control added in code takes part like a scanned one.
     <Fact>
     Public Sub DeclaredJoinAndAddedControl()
         Dim pop As sqlpop = NewSqlpop()
@@ -147,7 +147,7 @@ Public Class SqlpopTests
         Assert.Equal(" WHERE ([Activity].[Amount] >= 25)", pop.SQLWhere)
     End Sub
 
-    ' Job 6: table delimiter, tag prefix, property delimiter and injection check.
+    ' Table delimiter, tag prefix, property delimiter and injection check.
     <Fact>
     Public Sub SettingsChangeDelimitersPrefixAndInjectionCheck()
         Dim pop As New sqlpop With {.TableDelimiter = sqlpop.TableDelimiters.spDoubleQuotes, .TagPrefix = "sp",
@@ -162,7 +162,7 @@ Public Class SqlpopTests
         Assert.Equal("SELECT ""Name"".""NameID"" FROM ""Name"" WHERE (""Name"".""City"" = 'O'Fallon')", pop.SQL)
     End Sub
 
-    ' Job 7: errors come back as numbers with a description, and the log records the scan.
+    ' Errors come back as numbers with a description, and the log records the scan.
     <Fact>
     Public Sub ErrorsAreReportedByNumberDescriptionAndLog()
         Dim pop As sqlpop = NewSqlpop()
