@@ -210,7 +210,7 @@ Namespace Infragistics.Win.UltraWinGrid
             End Set
         End Property
 
-        ''' <summary>NoEdit or Disabled makes the column's cells read-only.</summary>
+        ''' <summary>NoEdit makes the column's cells read-only.</summary>
         Public Property CellActivation() As Activation
             Get
                 Return _cellActivation

@@ -84,7 +84,7 @@ Namespace Infragistics.Win.Misc
 
         Private _borderStyleOuter As UIElementBorderStyle
 
-        ''' <summary>A border other than None shows as the label's sunken border.</summary>
+        ''' <summary>A border other than None or Default shows as the label's sunken border.</summary>
         Public Property BorderStyleOuter() As UIElementBorderStyle
             Get
                 Return _borderStyleOuter

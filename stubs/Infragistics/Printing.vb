@@ -23,7 +23,7 @@ Namespace Infragistics.Win.Printing
             Using path As New GraphicsPath
                 Do
                     path.Reset()
-                    If shown <> "" Then path.AddString(shown, font.FontFamily, CInt(font.Style), em, PointF.Empty, StringFormat.GenericTypographic)
+                    If shown <> "" Then path.AddString(shown, font.FontFamily, font.Style, em, PointF.Empty, StringFormat.GenericTypographic)
                     If shown = "" OrElse path.GetBounds().Right <= box.Width Then Exit Do
                     shown = shown.Substring(0, shown.Length - 1)
                 Loop
