@@ -13,7 +13,7 @@ Imports System.Data.SqlClient
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-#Region "Designer Part 7"
+#Region " Windows Form Designer generated code "
 
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponentPart7()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MainForm))
