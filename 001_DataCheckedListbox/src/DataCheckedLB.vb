@@ -184,7 +184,7 @@ Public Class DataCheckedLB
             theItemIDString = CStr(theListRowView.Item(Me.ListPrimaryKeyField))
             If GetItemCheckState(ii) = CheckState.Checked Then
                 ReDim Preserve theArray(theCount)
-                theArray(theCount) = CStr(theListRowView.Item(Me.ListPrimaryKeyField))
+                theArray(theCount) = theItemIDString
                 theCount = theCount + 1
             End If
         Next

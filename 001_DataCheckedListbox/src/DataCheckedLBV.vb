@@ -46,7 +46,7 @@ Public Class DataCheckedLBV
             If Me.CheckedIndices.Count = 1 Then
                 theListIndex = Me.CheckedIndices(0)
                 Dim theDataRowView As DataRowView
-                theDataRowView = CType(Me.Items(theListIndex), DataRowView)
+                theDataRowView = Me.Items(theListIndex)
                 Return theDataRowView(Me.ListPrimaryKeyField).ToString
             Else
                 Return "0"
@@ -101,9 +101,9 @@ Public Class DataCheckedLBV
             theJobIDString = CStr(theRecordDataRow.Item(Me.RecordForeignKeyField))
             'Now check to see if this text is present in Listbox.Items, and if so, set Checked = True.
             For ii = 0 To Items.Count - 1
-                theListRowView = CType(Me.Items(CInt(ii)), DataRowView)
+                theListRowView = Me.Items(ii)
                 If theListRowView.Item(Me.ListPrimaryKeyField).ToString = theJobIDString Then
-                    Me.SetItemChecked(CInt(ii), True)
+                    Me.SetItemChecked(ii, True)
                 End If
             Next
         Next
@@ -125,13 +125,13 @@ Public Class DataCheckedLBV
         Dim theChecklistBox As New CheckedListBox
         Dim theListRowView As DataRowView
         For ii = 0 To Items.Count - 1
-            theListRowView = CType(Me.Items(ii), DataRowView)
+            theListRowView = Me.Items(ii)
             If Me.GetItemChecked(ii) = theCheckedStateValue Then
                 theChecklistBox.Items.Add(theListRowView, True)
             End If
         Next
         For ii = 0 To Items.Count - 1
-            theListRowView = CType(Me.Items(ii), DataRowView)
+            theListRowView = Me.Items(ii)
             If Me.GetItemChecked(ii) = False Then
                 theChecklistBox.Items.Add(theListRowView, False)
             End If
@@ -140,7 +140,7 @@ Public Class DataCheckedLBV
         ' holding list.
         Me.Items.Clear()
         For ii = 0 To theChecklistBox.Items.Count - 1
-            theListRowView = CType(theChecklistBox.Items.Item(ii), DataRowView)
+            theListRowView = theChecklistBox.Items.Item(ii)
             Me.Items.Add(theListRowView, theChecklistBox.GetItemChecked(ii))
         Next
     End Function
@@ -157,9 +157,9 @@ Public Class DataCheckedLBV
         Dim theJobisChecked As Boolean
         Dim theJobisPresent As Boolean
         For jj = 0 To Me.Items.Count - 1
-            theListRow = CType(Me.Items(CInt(jj)), DataRowView)
+            theListRow = Me.Items(jj)
             theValue = CStr(theListRow.Item(Me.ListPrimaryKeyField))
-            If Me.GetItemCheckState(CInt(jj)) = CheckState.Checked Then
+            If Me.GetItemCheckState(jj) = CheckState.Checked Then
                 theJobisChecked = True
             Else
                 theJobisChecked = False
@@ -197,10 +197,10 @@ Public Class DataCheckedLBV
         Dim theArray() As String
         Dim theCount As Long
         For ii = 0 To Items.Count - 1
-            Dim theListRowView As DataRowView = CType(Me.Items(CInt(ii)), DataRowView)
+            Dim theListRowView As DataRowView = Me.Items(ii)
             theItemIDString = CStr(theListRowView.Item(Me.ListPrimaryKeyField))
-            If GetItemCheckState(CInt(ii)) = CheckState.Checked Then
-                ReDim Preserve theArray(CInt(theCount))
+            If GetItemCheckState(ii) = CheckState.Checked Then
+                ReDim Preserve theArray(theCount)
                 theArray(theCount) = theItemIDString
                 theCount = theCount + 1
             End If
@@ -211,13 +211,13 @@ Public Class DataCheckedLBV
     Public Function CheckAll()
         Dim ii As Long
         For ii = 0 To Items.Count - 1
-            Me.SetItemChecked(CInt(ii), True)
+            Me.SetItemChecked(ii, True)
         Next
     End Function
     Public Function UncheckAll()
         Dim ii As Long
         For ii = 0 To Items.Count - 1
-            Me.SetItemChecked(CInt(ii), False)
+            Me.SetItemChecked(ii, False)
         Next
     End Function
 
