@@ -31,7 +31,7 @@ Public Class ActivityTests
 
     Private Shared Sub Lookup(ByVal form As MainForm, ByVal id As String)
         form.TransIDLookupBox.Text = id
-        Raise(form.TransIDLookupBox, "KeyPress", New KeyPressEventArgs(ChrW(13)))
+        Raise(form.TransIDLookupBox, "KeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
     End Sub
 
     ''' <summary>Fills the tab's entry as a user does, leaving each box, and saves it with Save / New.</summary>
@@ -101,7 +101,7 @@ Public Class ActivityTests
                 Assert.Equal(Date.Today, form.ActivityDateCombo.Value)
 
                 form.LookupLastNameBox.Text = "jon"
-                Raise(form.LookupLastNameBox, "KeyPress", New KeyPressEventArgs(ChrW(13)))
+                Raise(form.LookupLastNameBox, "KeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
                 Assert.Equal("Mary", form.NameLookupGrid.Rows.Single().Cells("FirstName").Value)
                 Invoke(form.NameLookupGrid, "RaiseDoubleClickRow", 0)
                 Assert.Equal("3|Mary Jones", form.ActivityNameIDBox.Text & "|" & form.ActivityNameDisplayBox.Text)
@@ -169,10 +169,11 @@ Public Class ActivityTests
     End Function
 
     ''' <summary>
-    ''' With option 4 on and the new database's setup (start on the activity date, 12 months, ending
-    ''' the day before, late renewal from the day after expiration): a new member joins and starts
-    ''' on the activity date; a renewal runs on from the old expiration, late or early; a renewal
-    ''' for a name never a member starts as new. An ordinary participation, or the option off, leaves it.
+    ''' With the option to update the membership on a new activity on and the new database's setup
+    ''' (start on the activity date, 12 months, ending the day before, late renewal from the day after
+    ''' expiration): a new member joins and starts on the activity date; a renewal runs on from the old
+    ''' expiration, late or early; a renewal for a name never a member starts as new. An ordinary
+    ''' participation, or the option off, leaves it.
     ''' </summary>
     <Fact>
     Public Sub NewMemberAndRenewal_UpdateTheMembershipByTheSetup_OnlyWithTheOptionOn()
@@ -218,12 +219,12 @@ Public Class ActivityTests
     End Sub
 
     ''' <summary>
-    ''' With option 3 on, a new activity points out a new membership for a member active on its date
+    ''' With the membership status warnings on, a new activity points out a new membership for a member active on its date
     ''' and a renewal for a name never a member; nothing for an expired member's new membership, an
     ''' opened activity, or with the option off.
     ''' </summary>
     <Fact>
-    Public Sub MembershipWarning_OnNewActivity_FollowsTheProcessFlagAndOption3()
+    Public Sub MembershipWarning_OnNewActivity_FollowsTheProcessFlagAndTheWarningOption()
         Using dialogs As New Dialogs
             Dim form As MainForm = OpenActivityTab(ActivityDatabase(8))
             Try
@@ -265,7 +266,7 @@ Public Class ActivityTests
                 form.MainTabControl.ActiveTab = form.MainTabControl.Tabs("Activity")
                 form.CommentsBox.Text = "typo"
                 form.ActivityNameIDBox.Text = "4"
-                Dim esc As New KeyPressEventArgs(ChrW(27))
+                Dim esc As New KeyPressEventArgs(ChrW(Keys.Escape))
                 Raise(form, "KeyPress", esc)
                 Assert.True(esc.Handled)
                 Assert.Equal("paid at the door|3", form.CommentsBox.Text & "|" & form.ActivityNameIDBox.Text)

@@ -27,7 +27,7 @@ Public Class NameTests
 
     Private Shared Sub QuickLookup(ByVal form As MainForm, ByVal id As String)
         form.QuickLookupBox.Text = id
-        Raise(form.QuickLookupBox, "KeyPress", New KeyPressEventArgs(ChrW(13)))
+        Raise(form.QuickLookupBox, "KeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
     End Sub
 
     Private Shared Sub LeaveTab(ByVal form As MainForm)
@@ -164,14 +164,14 @@ Public Class NameTests
             Dim form As MainForm = OpenMainForm(db)
             Try
                 form.MainTabControl.ActiveTab = form.MainTabControl.Tabs("Name")
-                Dim esc As New KeyPressEventArgs(ChrW(27))
+                Dim esc As New KeyPressEventArgs(ChrW(Keys.Escape))
                 Raise(form, "KeyPress", esc)
                 Assert.False(esc.Handled)
 
                 QuickLookup(form, "1")
                 form.FirstNameBox.Text = "Johnny"
                 Table(form.NameNoteGrid).Rows.Add(Nothing, Nothing, DBNull.Value, "Draft")
-                esc = New KeyPressEventArgs(ChrW(27))
+                esc = New KeyPressEventArgs(ChrW(Keys.Escape))
                 Raise(form, "KeyPress", esc)
                 Assert.True(esc.Handled)
                 Assert.Equal("John", form.FirstNameBox.Text)

@@ -132,8 +132,8 @@ Friend Module Session
 End Module
 
 ''' <summary>
-''' Answers every message box while it lives, the way a user would: the given answer (OK when it is
-''' not one of the box's buttons is not a concern of the program), and keeps what each box said.
+''' Answers every message box while it lives, the way a user would, with the given answer (OK by
+''' default; whether the box has that button is not checked), and keeps what each box said.
 ''' </summary>
 Friend Class Dialogs
     Implements IDisposable

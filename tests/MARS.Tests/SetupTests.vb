@@ -10,7 +10,7 @@ Imports Xunit
 ''' </summary>
 Public Class SetupTests
 
-    Private Shared Function Filled() As String
+    Private Shared Function SetupDatabase() As String
         Dim db As String = NewDatabase()
         Sql(db, "insert into CategoryType values ('Membership', 'Membership'); insert into CategoryType values ('EVT', 'Events');" &
                 "insert into Category (Category, Description, CategoryType, AccountNumber, Status) values ('GOLD', 'Gold member', 'Membership', '100', 'A');" &
@@ -68,7 +68,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub CodeGrids_AddEditAndDelete_AreSavedOnLeavingTheirPage_AndShowInTheCombosAndLists()
-        Dim db As String = Filled()
+        Dim db As String = SetupDatabase()
         Using dialogs As New Dialogs
             Dim form As MainForm = OpenMainForm(db)
             Try
@@ -124,7 +124,7 @@ Public Class SetupTests
     End Sub
     <Fact>
     Public Sub Users_ANewUsersPasswordAndPermissions_AreWhatTheyLogInWith_AndAMismatchedConfirmationChangesNothing()
-        Dim db As String = Filled()
+        Dim db As String = SetupDatabase()
         Using dialogs As New Dialogs
             Dim form As MainForm = OpenMainForm(db)
             Try
@@ -174,7 +174,7 @@ Public Class SetupTests
     <Fact>
     Public Sub EachSetupGrid_PrintsThroughThePreview_WithItsTitle()
         Using New Dialogs
-            Dim form As MainForm = OpenMainForm(Filled())
+            Dim form As MainForm = OpenMainForm(SetupDatabase())
             Try
                 Dim printed As New List(Of String)
                 For Each button As Control In {form.PrintActivityCodesButton, form.PrintActivityTypesButton, form.PrintAccountNumbersButton,
@@ -196,7 +196,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub MembershipAndDatabaseOptions_AreKeptAfterClosingAndReopening_AndTheFieldNamesShowOnTheNameTab()
-        Dim db As String = Filled()
+        Dim db As String = SetupDatabase()
         Using New Dialogs
             Dim form As MainForm = OpenMainForm(db)
             Show(form, "Membership")
@@ -238,7 +238,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub ExpireMembers_AfterItsConfirmation_ExpiresActiveMembersPastTheDelay()
-        Dim db As String = Filled()
+        Dim db As String = SetupDatabase()
         Dim daysAgo As Func(Of Integer, String) = Function(days) "'" & Today.AddDays(-days).ToString("yyyy-MM-dd") & " 00:00:00'"
         Sql(db, "update LocalSetting set ExpireMembersDayDelay = 30;" &
                 "insert into Name (FirstName, MembershipStatus, ExpirationDate) values ('Old', 'Active', " & daysAgo(31) & "), ('Edge', 'Active', " & daysAgo(30) & ")," &
@@ -261,7 +261,7 @@ Public Class SetupTests
 
     <Fact>
     Public Sub MySettings_AreKeptAfterClosingAndReopening_WithTheEmailPasswordEncrypted_AndThePrinterChosen()
-        Dim db As String = Filled()
+        Dim db As String = SetupDatabase()
         Using New Dialogs
             Dim form As MainForm = OpenMainForm(db)
             Show(form, "Preferences")
@@ -351,7 +351,7 @@ Public Class SetupTests
     ''' </summary>
     <Fact>
     Public Sub DatabaseTasks_Template_Import_ErrorLog_Backup_NewDatabase_AndCodeClone()
-        Dim db As String = Filled()
+        Dim db As String = SetupDatabase()
         Dim folder As String = Path.GetDirectoryName(db)
         Sql(db, "insert into ErrorLog (ProgramVersion, ErrorDate, ErrorNum, ErrorMessage) values ('3.19', '2024-05-01 10:00:00', 'X1', 'Sample error')")
         Dim clone As String = Path.Combine(folder, "clone.mdb")
@@ -362,7 +362,7 @@ Public Class SetupTests
                 Dim names As String = Path.Combine(folder, "import", "names.txt")
                 Directory.CreateDirectory(Path.GetDirectoryName(names))
                 DoTask(form, "BT", names)
-                Dim header() As String = File.ReadAllText(names).TrimEnd().Split(CChar(vbTab))
+                Dim header() As String = File.ReadAllText(names).TrimEnd().Split(ControlChars.Tab)
                 Assert.Contains("FirstName", header)
                 Assert.DoesNotContain("NameID", header)
 
