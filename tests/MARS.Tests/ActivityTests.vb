@@ -219,9 +219,9 @@ Public Class ActivityTests
     End Sub
 
     ''' <summary>
-    ''' With the membership status warnings on, a new activity points out a new membership for a member active on its date
-    ''' and a renewal for a name never a member; nothing for an expired member's new membership, an
-    ''' opened activity, or with the option off.
+    ''' With the membership status warnings on, a new activity points out a new membership for a
+    ''' member active on its date and a renewal for a name never a member; nothing for an expired
+    ''' member's new membership, an opened activity, or with the option off.
     ''' </summary>
     <Fact>
     Public Sub MembershipWarning_OnNewActivity_FollowsTheProcessFlagAndTheWarningOption()
